@@ -3,8 +3,8 @@ Imports Microsoft.Data.Odbc
 Public Class Configuracion_CLASS
 
     ''' <summary>
-    ''' Print settings for one field: left margin, top margin, font size and bold flag. The members
-    ''' have no declared type, so they hold Object. Loaded values are strings, while defaults are
+    ''' Print settings for one field: left margin, top margin, font size, bold flag and font name. The members
+    ''' other than tipo have no declared type, so they hold Object. Loaded values are strings, while defaults are
     ''' Integer 9999 and 0.
     ''' </summary>
     Structure parametro
@@ -12,6 +12,7 @@ Public Class Configuracion_CLASS
         Dim margen_sup
         Dim tamanio
         Dim negrita
+        Dim tipo As String
     End Structure
 
     ''' <summary>

@@ -147,10 +147,10 @@ Public Class Configuracion_FactA
             Exit Sub
         End If
 
-        Dim cmd_PARAM As New Microsoft.Data.Odbc.OdbcCommand
+        Dim cmd_PARAM As New System.Data.Odbc.OdbcCommand
         cmd_PARAM.Connection = class_ConexionODBC.CONN
 
-        Dim odbctran_param As Microsoft.Data.Odbc.OdbcTransaction
+        Dim odbctran_param As System.Data.Odbc.OdbcTransaction
         ' This is begun outside the Try, so a failure to start the transaction is not caught by
         ' this handler.
         odbctran_param = class_ConexionODBC.CONN.BeginTransaction()
@@ -165,7 +165,7 @@ Public Class Configuracion_FactA
                 .CommandText = "UPDATE conf_sistema SET sys_can_item_fa = ?  "
                 ' ODBC parameters bind by position to the ? marker, not by name. The text from the
                 ' box is sent as it stands.
-                .Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("@sys_can_item_fa", tcan.Text))
+                .Parameters.Add(New System.Data.Odbc.OdbcParameter("@sys_can_item_fa", tcan.Text))
                 .ExecuteNonQuery()
             End With
 

@@ -8,32 +8,32 @@ Public Class Configuracion_PARAM
 
     Private Sub menuGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGuardar.Click
         Dim vin, cad As String
-        Dim odb_cmd As Microsoft.Data.Odbc.OdbcCommand
+        Dim odb_cmd As System.Data.Odbc.OdbcCommand
         ' A row is keyed by factura plus campo, so this check picks INSERT for a new pair and
         ' UPDATE for an existing one.
         If Existe_Campo_Factura(vcampo, vfactura) = False Then
             vin = "INSERT INTO conf_facturas (factura,campo,margen_izq,margen_sup,tamanio_tipog,negrita) VALUES (?,?,?,?,?,? )"
-            odb_cmd = New Microsoft.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("margen_izq", CObj(Convertir(tmar_izq.Text))))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("margen_sup", CObj(Convertir(tmar_sup.Text))))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("tamanio_tipog", CObj(Convertir(ttam.Text))))
+            odb_cmd = New System.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("margen_izq", CObj(Convertir(tmar_izq.Text))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("margen_sup", CObj(Convertir(tmar_sup.Text))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("tamanio_tipog", CObj(Convertir(ttam.Text))))
             ' Bold is stored as the text of the Boolean, which recupero_Configuracion reads back
             ' with Convert.ToBoolean.
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("negrita", CObj(CStr(tneg.Checked))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("negrita", CObj(CStr(tneg.Checked))))
             cad = "Alta de " & vfactura & ": " & vcampo
         Else
             vin = "UPDATE conf_facturas SET margen_izq=?,margen_sup=?,tamanio_tipog=?,negrita= ? WHERE factura=? AND campo =?"
-            odb_cmd = New Microsoft.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
+            odb_cmd = New System.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
             ' ODBC parameters bind by position, not by name, so this order must match the question
             ' marks: the four values first, then factura and campo for the WHERE clause.
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("margen_izq", CObj(Convertir(tmar_izq.Text))))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("margen_sup", CObj(Convertir(tmar_sup.Text))))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("tamanio_tipog", CObj(Convertir(ttam.Text))))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("negrita", CObj(CStr(tneg.Checked))))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("margen_izq", CObj(Convertir(tmar_izq.Text))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("margen_sup", CObj(Convertir(tmar_sup.Text))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("tamanio_tipog", CObj(Convertir(ttam.Text))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("negrita", CObj(CStr(tneg.Checked))))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
             cad = "Modificacion de " & vfactura & ": " & vcampo
         End If
         ' If the command throws, nothing is logged and the form stays open.
@@ -59,13 +59,13 @@ Public Class Configuracion_PARAM
 
     Sub recupero_Configuracion()
 
-        Dim odb_cmd As Microsoft.Data.Odbc.OdbcCommand
-        Dim odb_dr As Microsoft.Data.Odbc.OdbcDataReader
+        Dim odb_cmd As System.Data.Odbc.OdbcCommand
+        Dim odb_dr As System.Data.Odbc.OdbcDataReader
         Dim vin As String
         vin = "SELECT * from conf_facturas WHERE factura=? and campo=? "
-        odb_cmd = New Microsoft.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
-        odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
-        odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
+        odb_cmd = New System.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
+        odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
+        odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
         odb_dr = odb_cmd.ExecuteReader
         If odb_dr.Read = True Then
             tmar_izq.Text = Convert.ToString(odb_dr("margen_izq"))
@@ -117,9 +117,9 @@ Public Class Configuracion_PARAM
             Dim vin, cad As String
             vin = "DELETE FROM  conf_facturas  WHERE factura=? AND campo =?"
             cad = "Eliminacion de " & vfactura & ": " & vcampo
-            Dim odb_cmd As New Microsoft.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
-            odb_cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
+            Dim odb_cmd As New System.Data.Odbc.OdbcCommand(vin, class_ConexionODBC.CONN)
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("factura", CObj(vfactura)))
+            odb_cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("campo", CObj(vcampo)))
             ' If no row matches, nothing is deleted, but the deletion is still logged.
             odb_cmd.ExecuteNonQuery()
             class_ConexionODBC.CargoEventoLog("Campos de Factura", cad)

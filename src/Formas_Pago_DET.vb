@@ -15,13 +15,13 @@ Public Class Formas_Pago_DET
         vedicion = False
     End Sub
     Public Sub ActualizoGrilla()
-        Dim cm As Microsoft.Data.Odbc.OdbcCommand
-        Dim dr As Microsoft.Data.Odbc.OdbcDataReader
+        Dim cm As System.Data.Odbc.OdbcCommand
+        Dim dr As System.Data.Odbc.OdbcDataReader
         Dim sql As String
         ' An empty search gives "%%", which lists every non-null descrip for vfpago_id.
         sql = "SELECT " & vcampo_id & "," & vcampo_desc & ", valor from " & vtabla & " WHERE " & vcampo_desc & " like ? AND fpago_id = '" & vfpago_id & "'  "
-        cm = New Microsoft.Data.Odbc.OdbcCommand(sql, class_ConexionODBC.CONN)
-        cm.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("busqueda", "%" & tbus.Text & "%"))
+        cm = New System.Data.Odbc.OdbcCommand(sql, class_ConexionODBC.CONN)
+        cm.Parameters.Add(New System.Data.Odbc.OdbcParameter("busqueda", "%" & tbus.Text & "%"))
         dr = cm.ExecuteReader
         grilla.Rows.Clear()
         While dr.Read

@@ -21,8 +21,8 @@ Public Class IVA_Tipos
     End Sub
 
     Public Sub ActualizoGrilla()
-        Dim comando As Microsoft.Data.Odbc.OdbcCommand
-        Dim dataReader As Microsoft.Data.Odbc.OdbcDataReader
+        Dim comando As System.Data.Odbc.OdbcCommand
+        Dim dataReader As System.Data.Odbc.OdbcDataReader
         Dim consulta As String
 
         ' An empty search box gives like '%%', which matches every row. Doubling single quotes
@@ -31,7 +31,7 @@ Public Class IVA_Tipos
                     " from " + vtabla + _
                     " WHERE " + vcampo_id + " like '%" + Replace(tbus.Text, "'", "''") + "%' or " + vcampo_desc + " like '%" + Replace(tbus.Text, "'", "''") + "%'  "
 
-        comando = New Microsoft.Data.Odbc.OdbcCommand(consulta, class_ConexionODBC.CONN)
+        comando = New System.Data.Odbc.OdbcCommand(consulta, class_ConexionODBC.CONN)
         dataReader = comando.ExecuteReader()
 
         grilla.Rows.Clear()

@@ -147,6 +147,7 @@ Module LIBRERIAS
             inicioCentral.sys_imp_port = Convert.ToInt16(reg.Item("sys_impresora_fiscal_port"))
             inicioCentral.sys_negocio = Convert.ToString(reg.Item("negocio"))
             inicioCentral.sys_FormaFactura = Convert.ToString(reg.Item("form_factura"))
+            inicioCentral.vWSDL_PTO_VTA = Convert.ToString(reg.Item("pto_venta"))
         Else
             inicioCentral.sys_imp_factA = "Impresora por defecto"
             inicioCentral.sys_imp_factB = "Impresora por defecto"

@@ -32,10 +32,10 @@ Public Class Negocios_HABILITA_REMOTO
     End Sub
     Public Sub Recupero_NEGOCIO_SINC()
         Dim sSQL As String
-        Dim cm As Microsoft.Data.Odbc.OdbcCommand
-        Dim dr As Microsoft.Data.Odbc.OdbcDataReader
+        Dim cm As System.Data.Odbc.OdbcCommand
+        Dim dr As System.Data.Odbc.OdbcDataReader
         sSQL = "SELECT act_remoto, act_remoto_negocio FROM negocios WHERE id ='" & vNegocioID & "' "
-        cm = New Microsoft.Data.Odbc.OdbcCommand(sSQL, class_ConexionODBC.CONN)
+        cm = New System.Data.Odbc.OdbcCommand(sSQL, class_ConexionODBC.CONN)
         dr = cm.ExecuteReader()
         If dr.Read Then
             ' Checked is set before Text, so the CheckedChanged handler runs before the name loads

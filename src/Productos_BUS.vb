@@ -318,9 +318,9 @@ Public Class Productos_BUS
 
     Private Sub CargarImagen()
         On Error Resume Next
-        Dim Com As New Microsoft.Data.Odbc.OdbcCommand("SELECT imagen FROM productos_imagen where prod_id=?  ", CONN)
-        Com.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", grilla(0, grilla.CurrentRow.Index).Value))
-        Dim dr_ As Microsoft.Data.Odbc.OdbcDataReader = Com.ExecuteReader()
+        Dim Com As New System.Data.Odbc.OdbcCommand("SELECT imagen FROM productos_imagen where prod_id=?  ", CONN)
+        Com.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", grilla(0, grilla.CurrentRow.Index).Value))
+        Dim dr_ As System.Data.Odbc.OdbcDataReader = Com.ExecuteReader()
         If dr_.Read Then
             If Not dr_.IsDBNull(0) Then
                 ' GetBytes with a null buffer returns the full length of the field, so the array

@@ -294,9 +294,9 @@ Public Class Productos_BUS_OBJ
         ' Any failure here, such as no current row or unreadable image data, is skipped, and the
         ' previous picture can stay shown.
         On Error Resume Next
-        Dim readerObjFront As Microsoft.Data.Odbc.OdbcDataReader
-        Dim cmd As New Microsoft.Data.Odbc.OdbcCommand("SELECT imagen FROM productos_imagen where prod_id=?  ", class_ConexionODBC.CONN)
-        cmd.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("@prod_id", CStr(Me.grilla.Item(0, Me.grilla.CurrentRow.Index).Value)))
+        Dim readerObjFront As System.Data.Odbc.OdbcDataReader
+        Dim cmd As New System.Data.Odbc.OdbcCommand("SELECT imagen FROM productos_imagen where prod_id=?  ", class_ConexionODBC.CONN)
+        cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("@prod_id", CStr(Me.grilla.Item(0, Me.grilla.CurrentRow.Index).Value)))
         readerObjFront = cmd.ExecuteReader()
         If readerObjFront.Read Then
             If Not readerObjFront.IsDBNull(0) Then

@@ -75,8 +75,8 @@ Public Class Productos_CLASS
     ''' </summary>
     Public Sub New(ByVal unCodigo As String)
         Me.CODIGO = unCodigo
-        Dim CMD As Microsoft.Data.Odbc.OdbcCommand
-        Dim DR As Microsoft.Data.Odbc.OdbcDataReader
+        Dim CMD As System.Data.Odbc.OdbcCommand
+        Dim DR As System.Data.Odbc.OdbcDataReader
         Dim ssql As String
 
 
@@ -85,12 +85,12 @@ Public Class Productos_CLASS
         ' which row that is.
         ssql = "SELECT * FROM view_productos WHERE prod_id = ? OR prod_cod_bulto= ? or prod_cod_alternativo =? "
 
-        CMD = New Microsoft.Data.Odbc.OdbcCommand(ssql, CONN)
+        CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
         ' ODBC binds "?" markers by position, not by name, so the same value is added three times
         ' in the column order of the WHERE clause. A Nothing code is sent as an empty string.
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", If(unCodigo, "")))
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_cod_bulto", If(unCodigo, "")))
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_cod_alternativo", If(unCodigo, "")))
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(unCodigo, "")))
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_cod_bulto", If(unCodigo, "")))
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_cod_alternativo", If(unCodigo, "")))
         DR = CMD.ExecuteReader
 
 
@@ -160,8 +160,8 @@ Public Class Productos_CLASS
     ''' </summary>
     Public Function CantidadVendida(ByVal dias As Integer) As Integer
         Dim Result As Integer
-        Dim CMD As Microsoft.Data.Odbc.OdbcCommand
-        Dim DR As Microsoft.Data.Odbc.OdbcDataReader
+        Dim CMD As System.Data.Odbc.OdbcCommand
+        Dim DR As System.Data.Odbc.OdbcDataReader
         Dim ssql As String
 
 
@@ -169,8 +169,8 @@ Public Class Productos_CLASS
         ' dias goes into the SQL text, while the product code goes in as a parameter.
         ssql = "SELECT f_cantidad_vendida(?, " & dias & ") as cant_vend  "
 
-        CMD = New Microsoft.Data.Odbc.OdbcCommand(ssql, CONN)
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", If(CODIGO, "")))
+        CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(CODIGO, "")))
         DR = CMD.ExecuteReader
 
         If DR.Read Then
@@ -187,12 +187,12 @@ Public Class Productos_CLASS
     ''' </summary>
     Public Function ProveedorMejorPrecio() As String
         Dim ssql As String
-        Dim CMD As Microsoft.Data.Odbc.OdbcCommand
-        Dim DR As Microsoft.Data.Odbc.OdbcDataReader
+        Dim CMD As System.Data.Odbc.OdbcCommand
+        Dim DR As System.Data.Odbc.OdbcDataReader
 
         ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by costo asc, fecha desc limit 1 "
-        CMD = New Microsoft.Data.Odbc.OdbcCommand(ssql, CONN)
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
+        CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
         ' Returned as is when the product has no purchase lines.
         Dim r As String = "No hay datos disponibles"
         DR = CMD.ExecuteReader
@@ -209,12 +209,12 @@ Public Class Productos_CLASS
     ''' </summary>
     Public Function ProveedorPeorPrecio() As String
         Dim ssql As String
-        Dim CMD As Microsoft.Data.Odbc.OdbcCommand
-        Dim DR As Microsoft.Data.Odbc.OdbcDataReader
+        Dim CMD As System.Data.Odbc.OdbcCommand
+        Dim DR As System.Data.Odbc.OdbcDataReader
 
         ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by costo desc, fecha desc limit 1 "
-        CMD = New Microsoft.Data.Odbc.OdbcCommand(ssql, CONN)
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
+        CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
         Dim r As String = "No hay datos disponibles"
         DR = CMD.ExecuteReader
         If DR.Read Then
@@ -229,13 +229,13 @@ Public Class Productos_CLASS
     ''' </summary>
     Public Function ProveedorUltimoPrecio() As String
         Dim ssql As String
-        Dim CMD As Microsoft.Data.Odbc.OdbcCommand
-        Dim DR As Microsoft.Data.Odbc.OdbcDataReader
+        Dim CMD As System.Data.Odbc.OdbcCommand
+        Dim DR As System.Data.Odbc.OdbcDataReader
 
         ' This query sorts on the raw compra_fecha column, not on the formatted fecha text.
         ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by  compra_fecha desc limit 1 "
-        CMD = New Microsoft.Data.Odbc.OdbcCommand(ssql, CONN)
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
+        CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
         Dim r As String = "No hay datos disponibles"
         DR = CMD.ExecuteReader
         If DR.Read Then
@@ -252,12 +252,12 @@ Public Class Productos_CLASS
     ''' </summary>
     Public Function Stock_TOTAL() As Double
         Dim ssql As String
-        Dim CMD As Microsoft.Data.Odbc.OdbcCommand
-        Dim DR As Microsoft.Data.Odbc.OdbcDataReader
+        Dim CMD As System.Data.Odbc.OdbcCommand
+        Dim DR As System.Data.Odbc.OdbcDataReader
 
         ssql = "SELECT sum(prod_stock_act) as StockTotal FROM productos_dep p where prod_id =?  "
-        CMD = New Microsoft.Data.Odbc.OdbcCommand(ssql, CONN)
-        CMD.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
+        CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
+        CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
         DR = CMD.ExecuteReader
         If DR.Read Then
             ' SUM over no matching rows still returns one row, holding NULL. That case is mapped

@@ -115,7 +115,7 @@ Public Class Proveedores_PED_LIST
         End Try
     End Sub
     Private Sub MenuContextualEliminoPedido_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuContextualEliminaPedido.Click
-        Dim command As New Microsoft.Data.Odbc.OdbcCommand()
+        Dim command As New System.Data.Odbc.OdbcCommand()
         ' Reads the order number from column 0 of the current row, so a row must be selected.
         Dim ped_id As Double = grilla.Item(0, grilla.CurrentRow.Index).Value
         Dim qeliminacion As String = "DELETE FROM pedidos where ped_id = '" & ped_id & "' "
@@ -141,7 +141,7 @@ Public Class Proveedores_PED_LIST
             vpasswordactual.Dispose()
 
             command.Connection = class_ConexionODBC.CONN
-            Dim trans As Microsoft.Data.Odbc.OdbcTransaction
+            Dim trans As System.Data.Odbc.OdbcTransaction
             trans = class_ConexionODBC.CONN.BeginTransaction()
             Try
                 command.Connection = class_ConexionODBC.CONN

@@ -34,19 +34,19 @@ Public Class SUB_Rubros_3_ABM
     End Sub
 
     Public Sub ActualizoGrilla()
-        Dim rs As Microsoft.Data.Odbc.OdbcDataReader
+        Dim rs As System.Data.Odbc.OdbcDataReader
         Dim consulta As String
-        Dim command As Microsoft.Data.Odbc.OdbcCommand
+        Dim command As System.Data.Odbc.OdbcCommand
 
 
         ' ODBC binds the ? marks by position, so the parameters must be added in this order
         ' whatever their names.
         consulta = "SELECT " & vcampo_id & "," & vcampo_desc & ",cod_remoto from " & vtabla & " WHERE subrubro_id= ? AND (" & vcampo_id & " like ? or " & vcampo_desc & " like ?)  "
-        command = New Microsoft.Data.Odbc.OdbcCommand(consulta, class_ConexionODBC.CONN)
-        command.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("@subrubro", CStr(vrub_id)))
+        command = New System.Data.Odbc.OdbcCommand(consulta, class_ConexionODBC.CONN)
+        command.Parameters.Add(New System.Data.Odbc.OdbcParameter("@subrubro", CStr(vrub_id)))
         ' An empty search box becomes "%%", which lists every entry of the parent.
-        command.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("@bus1", "%" & Me.tbus.Text & "%"))
-        command.Parameters.Add(New Microsoft.Data.Odbc.OdbcParameter("@bus2", "%" & Me.tbus.Text & "%"))
+        command.Parameters.Add(New System.Data.Odbc.OdbcParameter("@bus1", "%" & Me.tbus.Text & "%"))
+        command.Parameters.Add(New System.Data.Odbc.OdbcParameter("@bus2", "%" & Me.tbus.Text & "%"))
         rs = command.ExecuteReader()
         grilla.Rows.Clear()
         While rs.Read()

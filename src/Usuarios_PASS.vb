@@ -14,9 +14,9 @@ Public Class Usuarios_PASS
 
     Public Function VerificoDatosUsuario() As Boolean
         Dim commandstring As String = "SELECT * from usuarios where usu_nombre =  "
-        Dim cmd As Microsoft.Data.Odbc.OdbcCommand
-        Dim dr As Microsoft.Data.Odbc.OdbcDataReader
-        cmd = New Microsoft.Data.Odbc.OdbcCommand(commandstring, class_ConexionODBC.CONN)
+        Dim cmd As System.Data.Odbc.OdbcCommand
+        Dim dr As System.Data.Odbc.OdbcDataReader
+        cmd = New System.Data.Odbc.OdbcCommand(commandstring, class_ConexionODBC.CONN)
         dr = cmd.ExecuteReader
 
         Dim loret As Boolean = False
@@ -48,7 +48,7 @@ Public Class Usuarios_PASS
 
             If tpas2.Text = tpas3.Text Then
                 vclass_login.ClaveUsuario = tpas2.Text
-                class_ConexionODBC.ExecuteTransaction("Update z_usuarios set usu_clave='" & Replace(tpas2.Text, "'", "''") & "' where usu_id='" & CStr(vclass_login.IdUsuario) & "'")
+                class_ConexionODBC.ExecuteTransaction("Update usuarios set usu_clave='" & Replace(tpas2.Text, "'", "''") & "' where usu_id='" & CStr(vclass_login.IdUsuario) & "'")
                 class_ConexionODBC.CargoEventoLog("Cambio de Clave", "Cambio de Clave de usuario: " & vclass_login.NombreUsuario)
                 Me.Close()
                 Me.Dispose()

@@ -271,11 +271,11 @@ Public Class Ventas_LIQUIDACION
 
     'grabado de factura 
     Private Sub GuardoLIQUIDACION()
-        Dim cmd As New Microsoft.Data.Odbc.OdbcCommand
+        Dim cmd As New System.Data.Odbc.OdbcCommand
         cmd.Connection = class_ConexionODBC.CONN
 
         ' Begun outside the Try, so a failure here reaches the caller with nothing to roll back.
-        Dim tr As Microsoft.Data.Odbc.OdbcTransaction = class_ConexionODBC.CONN.BeginTransaction
+        Dim tr As System.Data.Odbc.OdbcTransaction = class_ConexionODBC.CONN.BeginTransaction
 
         Try
 

@@ -143,7 +143,6 @@ Public Class inicioCentral
 
     Private Sub inicioCentral_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call ControloMenusInicio(False)
-        BarraEstado_Fecha.Text = Format(Now, "dd/MM/yyyy")
         ' This must run before InitializeComponent below, because ApplyResources reads
         ' CurrentUICulture. Setting it afterwards would leave the menus with the neutral
         ' resources.
@@ -156,6 +155,7 @@ Public Class inicioCentral
         ' disabling applied to the discarded items, so it has to be repeated here until login
         ' turns the menus on.
         Call ControloMenusInicio(False)
+        BarraEstado_Fecha.Text = Format(Now, "dd/MM/yyyy")
     End Sub
     ''' <summary>
     ''' Comparisons are exact and case-sensitive. With control enabled, a caja_estado other than

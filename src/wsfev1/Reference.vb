@@ -6,6 +6,7 @@ Imports System.ComponentModel
 Imports System.Diagnostics
 Imports System.Web.Services
 Imports System.Web.Services.Protocols
+Imports System.Xml.Serialization
 
 Namespace wsfev1
 
@@ -1737,4 +1738,865 @@ Namespace wsfev1
 
     End Class
 
+    ''' <summary>
+    ''' The base of FECAEADetResponse. No member of it is read anywhere, so it declares none; the
+    ''' XmlInclude registers the subtype the same way FECabResponse does for its own.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5485"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://ar.gov.afip.dif.FEV1/"),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(FECAEADetResponse))>  _
+    Public Class FEDetResponse
+
+    End Class
+
+    ''' <summary>
+    ''' Request of FECAESolicitar: one header and one detail entry per receipt.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5485"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://ar.gov.afip.dif.FEV1/")>  _
+    Public Class FECAERequest
+
+#Region " Variables locales "
+        Private feCabReqField As FECAECabRequest
+
+        Private feDetReqField() As FECAEDetRequest
+#End Region
+
+        Public Property FeCabReq() As FECAECabRequest
+            Get
+                Return Me.feCabReqField
+            End Get
+            Set(ByVal value As FECAECabRequest)
+                Me.feCabReqField = value
+            End Set
+        End Property
+
+        Public Property FeDetReq() As FECAEDetRequest()
+            Get
+                Return Me.feDetReqField
+            End Get
+            Set(ByVal value() As FECAEDetRequest)
+                Me.feDetReqField = value
+            End Set
+        End Property
+
+    End Class
+
+    ''' <summary>
+    ''' Request header. Integer fields, the same widths as FECabResponse.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5485"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://ar.gov.afip.dif.FEV1/")>  _
+    Public Class FECAECabRequest
+
+#Region " Variables locales "
+        Private cantRegField As Integer
+
+        Private ptoVtaField As Integer
+
+        Private cbteTipoField As Integer
+#End Region
+
+        Public Property CantReg() As Integer
+            Get
+                Return Me.cantRegField
+            End Get
+            Set(ByVal value As Integer)
+                Me.cantRegField = value
+            End Set
+        End Property
+
+        Public Property PtoVta() As Integer
+            Get
+                Return Me.ptoVtaField
+            End Get
+            Set(ByVal value As Integer)
+                Me.ptoVtaField = value
+            End Set
+        End Property
+
+        Public Property CbteTipo() As Integer
+            Get
+                Return Me.cbteTipoField
+            End Get
+            Set(ByVal value As Integer)
+                Me.cbteTipoField = value
+            End Set
+        End Property
+
+    End Class
+
+    ''' <summary>
+    ''' One receipt of the request. Amounts are Double like Cotizacion.MonCotiz, dates are text in
+    ''' the form the service expects, and nothing here checks them.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5485"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://ar.gov.afip.dif.FEV1/")>  _
+    Public Class FECAEDetRequest
+
+#Region " Variables locales "
+        Private conceptoField As Integer
+
+        Private docTipoField As Integer
+
+        ''' <summary>
+        ''' Long, for the same reason as FEAuthRequest.Cuit.
+        ''' </summary>
+        Private docNroField As Long
+
+        Private cbteDesdeField As Long
+
+        Private cbteHastaField As Long
+
+        Private cbteFchField As String
+
+        Private impTotalField As Double
+
+        Private impTotConcField As Double
+
+        Private impNetoField As Double
+
+        Private impOpExField As Double
+
+        Private impTribField As Double
+
+        Private impIVAField As Double
+
+        Private fchServDesdeField As String
+
+        Private fchServHastaField As String
+
+        Private fchVtoPagoField As String
+
+        Private monIdField As String
+
+        Private monCotizField As Double
+#End Region
+
+        Public Property Concepto() As Integer
+            Get
+                Return Me.conceptoField
+            End Get
+            Set(ByVal value As Integer)
+                Me.conceptoField = value
+            End Set
+        End Property
+
+        Public Property DocTipo() As Integer
+            Get
+                Return Me.docTipoField
+            End Get
+            Set(ByVal value As Integer)
+                Me.docTipoField = value
+            End Set
+        End Property
+
+        Public Property DocNro() As Long
+            Get
+                Return Me.docNroField
+            End Get
+            Set(ByVal value As Long)
+                Me.docNroField = value
+            End Set
+        End Property
+
+        Public Property CbteDesde() As Long
+            Get
+                Return Me.cbteDesdeField
+            End Get
+            Set(ByVal value As Long)
+                Me.cbteDesdeField = value
+            End Set
+        End Property
+
+        Public Property CbteHasta() As Long
+            Get
+                Return Me.cbteHastaField
+            End Get
+            Set(ByVal value As Long)
+                Me.cbteHastaField = value
+            End Set
+        End Property
+
+        Public Property CbteFch() As String
+            Get
+                Return Me.cbteFchField
+            End Get
+            Set(ByVal value As String)
+                Me.cbteFchField = value
+            End Set
+        End Property
+
+        Public Property ImpTotal() As Double
+            Get
+                Return Me.impTotalField
+            End Get
+            Set(ByVal value As Double)
+                Me.impTotalField = value
+            End Set
+        End Property
+
+        Public Property ImpTotConc() As Double
+            Get
+                Return Me.impTotConcField
+            End Get
+            Set(ByVal value As Double)
+                Me.impTotConcField = value
+            End Set
+        End Property
+
+        Public Property ImpNeto() As Double
+            Get
+                Return Me.impNetoField
+            End Get
+            Set(ByVal value As Double)
+                Me.impNetoField = value
+            End Set
+        End Property
+
+        Public Property ImpOpEx() As Double
+            Get
+                Return Me.impOpExField
+            End Get
+            Set(ByVal value As Double)
+                Me.impOpExField = value
+            End Set
+        End Property
+
+        Public Property ImpTrib() As Double
+            Get
+                Return Me.impTribField
+            End Get
+            Set(ByVal value As Double)
+                Me.impTribField = value
+            End Set
+        End Property
+
+        Public Property ImpIVA() As Double
+            Get
+                Return Me.impIVAField
+            End Get
+            Set(ByVal value As Double)
+                Me.impIVAField = value
+            End Set
+        End Property
+
+        Public Property FchServDesde() As String
+            Get
+                Return Me.fchServDesdeField
+            End Get
+            Set(ByVal value As String)
+                Me.fchServDesdeField = value
+            End Set
+        End Property
+
+        Public Property FchServHasta() As String
+            Get
+                Return Me.fchServHastaField
+            End Get
+            Set(ByVal value As String)
+                Me.fchServHastaField = value
+            End Set
+        End Property
+
+        Public Property FchVtoPago() As String
+            Get
+                Return Me.fchVtoPagoField
+            End Get
+            Set(ByVal value As String)
+                Me.fchVtoPagoField = value
+            End Set
+        End Property
+
+        Public Property MonId() As String
+            Get
+                Return Me.monIdField
+            End Get
+            Set(ByVal value As String)
+                Me.monIdField = value
+            End Set
+        End Property
+
+        Public Property MonCotiz() As Double
+            Get
+                Return Me.monCotizField
+            End Get
+            Set(ByVal value As Double)
+                Me.monCotizField = value
+            End Set
+        End Property
+
+    End Class
+
+    ''' <summary>
+    ''' Reply of FECAESolicitar. Only Errors and Events are read by the program, so only they are
+    ''' declared; the XmlSerializer skips any other element of the reply.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5485"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute(Namespace:="http://ar.gov.afip.dif.FEV1/")>  _
+    Public Class FECAEResponse
+
+#Region " Variables locales "
+        Private errorsField() As Err
+
+        Private eventsField() As Evt
+#End Region
+
+        Public Property Errors() As Err()
+            Get
+                Return Me.errorsField
+            End Get
+            Set(ByVal value() As Err)
+                Me.errorsField = value
+            End Set
+        End Property
+
+        Public Property Events() As Evt()
+            Get
+                Return Me.eventsField
+            End Get
+            Set(ByVal value() As Evt)
+                Me.eventsField = value
+            End Set
+        End Property
+
+    End Class
+
+    ''' <summary>
+    ''' SOAP client of the service. Only FECAESolicitar is called by the program, so it is the only
+    ''' operation here. Url is the inherited one and has no default: set it before the call.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="ServiceSoap", [Namespace]:="http://ar.gov.afip.dif.FEV1/")>  _
+    Public Class Service
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+
+        ''' <summary>
+        ''' The parameter names are the element names of the request, so Auth and FeCAEReq must
+        ''' not be renamed. The reply element FECAESolicitarResult becomes the FECAEResponse.
+        ''' </summary>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://ar.gov.afip.dif.FEV1/FECAESolicitar", RequestNamespace:="http://ar.gov.afip.dif.FEV1/", ResponseNamespace:="http://ar.gov.afip.dif.FEV1/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function FECAESolicitar(ByVal Auth As FEAuthRequest, ByVal FeCAEReq As FECAERequest) As FECAEResponse
+            Dim results() As Object = Me.Invoke("FECAESolicitar", New Object() {Auth, FeCAEReq})
+            Return CType(results(0),FECAEResponse)
+        End Function
+
+    End Class
+    
+    ''' <summary>
+    ''' Each delegate below is matched by name to one CompletedEventArgs type. A handler must take
+    ''' exactly that argument type, because a method with a different signature cannot be attached
+    ''' to the event.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECAEASolicitarCompletedEventHandler(ByVal sender As Object, ByVal e As FECAEASolicitarCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECAEASinMovimientoConsultarCompletedEventHandler(ByVal sender As Object, ByVal e As FECAEASinMovimientoConsultarCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECAEASinMovimientoInformarCompletedEventHandler(ByVal sender As Object, ByVal e As FECAEASinMovimientoInformarCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECAEARegInformativoCompletedEventHandler(ByVal sender As Object, ByVal e As FECAEARegInformativoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECAEAConsultarCompletedEventHandler(ByVal sender As Object, ByVal e As FECAEAConsultarCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECAESolicitarCompletedEventHandler(ByVal sender As Object, ByVal e As FECAESolicitarCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECompConsultarCompletedEventHandler(ByVal sender As Object, ByVal e As FECompConsultarCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECompTotXRequestCompletedEventHandler(ByVal sender As Object, ByVal e As FECompTotXRequestCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FECompUltimoAutorizadoCompletedEventHandler(ByVal sender As Object, ByVal e As FECompUltimoAutorizadoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEDummyCompletedEventHandler(ByVal sender As Object, ByVal e As FEDummyCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetCotizacionCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetCotizacionCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposMonedasCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposMonedasCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetPtosVentaCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetPtosVentaCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposDocCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposDocCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposIvaCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposIvaCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposPaisesCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposPaisesCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposTributosCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposTributosCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposOpcionalCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposOpcionalCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposConceptoCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposConceptoCompletedEventArgs)
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483")>  _
+    Public Delegate Sub FEParamGetTiposCbteCompletedEventHandler(ByVal sender As Object, ByVal e As FEParamGetTiposCbteCompletedEventArgs)
+    
+    ''' <summary>
+    ''' Event arguments for the tax-type lookup. DebuggerStepThrough makes the debugger step over
+    ''' these members instead of into them. DesignerCategory "code" makes Visual Studio open the
+    ''' file in code view rather than a designer.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposTributosCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        ''' <summary>
+        ''' Holds the values returned by the call in order. This class exposes only the first one,
+        ''' so any further elements are never read.
+        ''' </summary>
+        Private results() As Object
+        
+        ''' <summary>
+        ''' Friend, so only code in this assembly can build these arguments. The results array must
+        ''' hold the response object at index 0 before any handler reads Result.
+        ''' </summary>
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            ' The base class keeps exception, cancelled and userState and exposes them as Error,
+            ' Cancelled and UserState. UserState lets one handler tell apart several calls that
+            ' are running at the same time.
+            MyBase.New(exception, cancelled, userState)
+            ' The array reference is stored, not copied, so later writes to the caller's array
+            ' change what Result returns.
+            Me.results = results
+        End Sub
+        
+        ''' <summary>
+        ''' Result has no backing field. Every read repeats the error check and the cast, so it
+        ''' throws again on each access after a failure. Copy the value to a local once it has been
+        ''' checked.
+        ''' </summary>
+        Public ReadOnly Property Result() As FETributoResponse
+            Get
+                ' Reading Result first checks the outcome. A failed call throws
+                ' TargetInvocationException with Error as its inner exception, and a cancelled
+                ' call throws InvalidOperationException. Handlers should test Error and Cancelled
+                ' before touching Result, or the exception escapes from the event handler.
+                Me.RaiseExceptionIfNecessary
+                ' Only the first element is ever read. An empty array throws
+                ' IndexOutOfRangeException, and a first element of another type throws
+                ' InvalidCastException. Nothing passes through the cast as Nothing, so callers
+                ' must still check Result for Nothing.
+                Return CType(Me.results(0),FETributoResponse)
+            End Get
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' Same pattern as the tax-type arguments, except that Result casts the first element to
+    ''' MonedaResponse. The error and cancellation rules are the same.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposMonedasCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As MonedaResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),MonedaResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposIvaCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As IvaTipoResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),IvaTipoResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposOpcionalCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As OpcionalTipoResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),OpcionalTipoResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposConceptoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As ConceptoTipoResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),ConceptoTipoResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetPtosVentaCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FEPtoVentaResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FEPtoVentaResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposCbteCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As CbteTipoResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),CbteTipoResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposDocCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As DocTipoResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),DocTipoResponse)
+            End Get
+        End Property
+    End Class
+    
+    ''' <summary>
+    ''' The country lookup follows the same rules. A first element of any type other than
+    ''' FEPaisResponse raises InvalidCastException when Result is read.
+    ''' </summary>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetTiposPaisesCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FEPaisResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FEPaisResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECAEASolicitarCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECAEAGetResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECAEAGetResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECAEASinMovimientoConsultarCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECAEASinMovConsResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECAEASinMovConsResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECAEASinMovimientoInformarCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECAEASinMovResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECAEASinMovResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECAEARegInformativoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECAEAResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECAEAResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECAEAConsultarCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECAEAGetResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECAEAGetResponse)
+            End Get
+        End Property
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECAESolicitarCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECAEResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECAEResponse)
+            End Get
+        End Property
+    End Class
+    
+    ''' The four arguments below (receipt query, receipt totals, last authorised receipt and the
+    ''' status check) have no Result: the replies of those operations have no class in this file
+    ''' and nothing reads them. The constructor keeps the same form as the others.
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECompConsultarCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECompTotXRequestCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FECompUltimoAutorizadoCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEDummyCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+    End Class
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "2.0.50727.5483"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code")>  _
+    Public Class FEParamGetCotizacionCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As FECotizacionResponse
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),FECotizacionResponse)
+            End Get
+        End Property
+    End Class
+    
 End Namespace

@@ -1657,9 +1657,9 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
-        Friend ReadOnly Property bravatro() As System.Drawing.Bitmap
+        Friend ReadOnly Property softmanager() As System.Drawing.Bitmap
             Get
-                Dim obj As Object = ResourceManager.GetObject("bravatro", resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject("softmanager", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
