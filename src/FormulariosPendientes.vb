@@ -1,7 +1,6 @@
 ' Pantallas que el menu y otras pantallas abren y que aun no estan escritas. Cada una queda como un
 ' Form vacio con los miembros que usan sus llamadores, hasta que se escriba la pantalla real.
 
-Public Class ALERTAS_LIST : Inherits Form : End Class
 Public Class Clientes_IMPORT : Inherits Form : End Class
 Public Class Clientes_INFORME_CUENTA : Inherits Form : End Class
 Public Class Clientes_LIST : Inherits Form : End Class

@@ -110,6 +110,10 @@ Public Class Logs_LIST
         End Try
     End Sub
 
+    Private Sub menuSalir_Click(sender As Object, e As EventArgs) Handles menuSalir.Click
+        Me.Close()
+    End Sub
+
     Private Sub menuBuscar_Click(sender As Object, e As EventArgs) Handles menuBuscar.Click
         EjecutoConsulta()
     End Sub

@@ -51,6 +51,11 @@ Public Module Ayuda
         Return textos
     End Function
 
+    '''<summary>Dispara un evento de un control como lo haria el usuario (OnCellClick, OnKeyPress...).</summary>
+    Public Sub Disparar(ByVal c As Control, ByVal metodo As String, ByVal args As EventArgs)
+        c.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
+    End Sub
+
     Private Function Campo(ByVal o As Object, ByVal nombre As String) As Object
         Return o.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function
