@@ -73,16 +73,16 @@ for dsn in scc_inventarios sccprof; do
 done
 
 # PDF printer as the default one.
-if ! lpstat -r 2>/dev/null | grep -q "scheduler is running"; then
+if ! LC_ALL=C lpstat -r 2>/dev/null | grep -q "scheduler is running"; then
     $SUDO service cups start >/dev/null 2>&1 || $SUDO cupsd
-    for _ in $(seq 30); do lpstat -r 2>/dev/null | grep -q "scheduler is running" && break; sleep 1; done
-    lpstat -r 2>/dev/null | grep -q "scheduler is running" || falla "CUPS no responde"
+    for _ in $(seq 30); do LC_ALL=C lpstat -r 2>/dev/null | grep -q "scheduler is running" && break; sleep 1; done
+    LC_ALL=C lpstat -r 2>/dev/null | grep -q "scheduler is running" || falla "CUPS no responde"
 fi
 if ! lpstat -p PDF >/dev/null 2>&1; then
     # lpadmin warns that printer drivers are deprecated; only a failure is shown.
     salida="$($SUDO lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>&1)" || falla "lpadmin: $salida"
 fi
-lpstat -d 2>/dev/null | grep -q ": PDF$" || $SUDO lpadmin -d PDF
+LC_ALL=C lpstat -d 2>/dev/null | grep -q ": PDF$" || $SUDO lpadmin -d PDF
 
 [ "${1:-}" = "--setup" ] && exit 0
 
