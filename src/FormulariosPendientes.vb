@@ -1,10 +1,6 @@
 ' Pantallas que el menu y otras pantallas abren y que aun no estan escritas. Cada una queda como un
 ' Form vacio con los miembros que usan sus llamadores, hasta que se escriba la pantalla real.
 
-Public Class Clientes_IMPORT : Inherits Form : End Class
-Public Class Clientes_INFORME_CUENTA : Inherits Form : End Class
-Public Class Clientes_LIST : Inherits Form : End Class
-Public Class Clientes_LIST_TEL : Inherits Form : End Class
 Public Class Productos_EXPORT : Inherits Form : End Class
 Public Class Productos_IMPORT_INV : Inherits Form : End Class
 Public Class Productos_INF_STOCK : Inherits Form : End Class
@@ -24,23 +20,6 @@ Public Class Ventas_LIST_CADUCIDAD : Inherits Form : End Class
 Public Class Ventas_MOVIM_CAJA_LIST : Inherits Form : End Class
 Public Class Ventas_PRESUP : Inherits Form : End Class
 Public Class Ventas_RANKING_PRODUCTOS : Inherits Form : End Class
-
-Public Class Clientes_ABM
-    Inherits Form
-    Public vLlamadoPor As String
-    Public tcod As New TextBox
-    Public Sub RecuperoDatosCLIENTE(ByVal unCliente As Double)
-    End Sub
-End Class
-
-Public Class Clientes_BUS
-    Inherits Form
-    Public vedicion_cliente As Boolean
-    Public vseleccion As Boolean
-    Public Function RetornoProducto() As String
-        Return ""
-    End Function
-End Class
 
 Public Class Entregas_Cant_PROD_MANUAL
     Inherits Form

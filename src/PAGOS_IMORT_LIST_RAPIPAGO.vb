@@ -75,6 +75,10 @@ Public Class PAGOS_IMORT_LIST_RAPIPAGO
         Exportar()
     End Sub
 
+    Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
+        Me.Close()
+    End Sub
+
     Private Sub Exportar()
         ' Variables para exportar
 
