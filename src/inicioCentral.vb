@@ -149,6 +149,8 @@ Public Class inicioCentral
         System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("es")
         ' The constructor has already built the controls once. Clearing them first keeps the
         ' rebuilt menu and status strip from being added on top of the old ones.
+        ' The MDI client goes too, so the rebuild below creates a new one (Mono keeps a cleared one).
+        Me.IsMdiContainer = False
         Me.Controls.Clear()
         InitializeComponent()
         ' InitializeComponent creates new menu items, and they start enabled. The earlier

@@ -56,6 +56,27 @@ Public Module Ayuda
         c.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
     End Sub
 
+    ''' <summary>
+    ''' Corre la accion; cada ventana modal que abra (salvo los mensajes, que contesta Responder)
+    ''' pasa una vez por atender. Devuelve los textos de los mensajes.
+    ''' </summary>
+    Public Function ConDialogos(ByVal accion As Action, ByVal atender As Action(Of Form), Optional ByVal respuesta As DialogResult = DialogResult.Yes) As List(Of String)
+        Dim atendidos As New HashSet(Of Form)
+        Dim reloj As New Timer With {.Interval = 100}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso atendidos.Add(f) Then atender(f)
+                                   Next
+                               End Sub
+        reloj.Start()
+        Try
+            Return Responder(accion, respuesta)
+        Finally
+            reloj.Stop()
+            reloj.Dispose()
+        End Try
+    End Function
+
     Private Function Campo(ByVal o As Object, ByVal nombre As String) As Object
         Return o.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function

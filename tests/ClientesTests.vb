@@ -28,37 +28,11 @@ Public Class ClientesTests
         Return o.GetType().BaseType.GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function
 
-    ''' <summary>Dispara un evento de un control como lo haria el usuario (OnDoubleClick, OnKeyPress...).</summary>
-    Private Shared Sub Disparar(ByVal c As Control, ByVal metodo As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
-    End Sub
-
     ''' <summary>Clave de administrador en Password_CONF: se escribe y se confirma con Enter.</summary>
     Private Shared Sub Autorizo(ByVal clave As Password_CONF)
         clave.tpas1.Text = Ayuda.Clave
         Disparar(clave.tpas1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
-
-    ''' <summary>
-    ''' Corre la accion; cada ventana modal que abra (salvo los mensajes, que contesta Responder)
-    ''' pasa una vez por atender. Devuelve los textos de los mensajes.
-    ''' </summary>
-    Private Shared Function ConDialogos(ByVal accion As Action, ByVal atender As Action(Of Form), Optional ByVal respuesta As DialogResult = DialogResult.Yes) As List(Of String)
-        Dim atendidos As New HashSet(Of Form)
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso atendidos.Add(f) Then atender(f)
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            Return Responder(accion, respuesta)
-        Finally
-            reloj.Stop()
-            reloj.Dispose()
-        End Try
-    End Function
 
     <Fact>
     Public Sub ClienteNuevoDesdeElMenuSeBuscaYSeEdita()
@@ -72,6 +46,7 @@ Public Class ClientesTests
         alta.tdir.Text = "San Martin 100"
         alta.ttel.Text = "4455667"
         alta.chab_cta.Checked = True
+        alta.cloc.Text = "Sin Especificar"
         Assert.Empty(Responder(Sub() alta.menuGuardar.PerformClick()))
         Dim codigo = CInt(alta.tcod.Text)
         Assert.Equal("San Martin 100", Valor("SELECT clie_direccion FROM clientes WHERE clie_id = ?", codigo))
