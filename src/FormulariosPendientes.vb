@@ -8,18 +8,6 @@ Public Class Productos_LIST_BARRAS : Inherits Form : End Class
 Public Class Productos_LIST_PRECIOS : Inherits Form : End Class
 Public Class Productos_LIST_VALORIZADO : Inherits Form : End Class
 Public Class Productos_MOD : Inherits Form : End Class
-Public Class Proveedores_BUS : Inherits Form : End Class
-Public Class Proveedores_COMPRAS_LIST : Inherits Form : End Class
-Public Class Proveedores_LIBRO_IVA_COMPRAS : Inherits Form : End Class
-Public Class Ventas_FISCAL_LIST : Inherits Form : End Class
-Public Class Ventas_GANANCIA_MARCAS : Inherits Form : End Class
-Public Class Ventas_GANANCIA_PROVEEDOR : Inherits Form : End Class
-Public Class Ventas_GANANCIA_RUBRO : Inherits Form : End Class
-Public Class Ventas_LIST : Inherits Form : End Class
-Public Class Ventas_LIST_CADUCIDAD : Inherits Form : End Class
-Public Class Ventas_MOVIM_CAJA_LIST : Inherits Form : End Class
-Public Class Ventas_PRESUP : Inherits Form : End Class
-Public Class Ventas_RANKING_PRODUCTOS : Inherits Form : End Class
 
 Public Class Entregas_Cant_PROD_MANUAL
     Inherits Form
@@ -37,14 +25,6 @@ Public Class Productos_GESTION_ETIQUETAS
     Inherits Form
     Public Sub EjecutoConsulta()
     End Sub
-End Class
-
-Public Class Proveedores_Resumen_Diario
-    Inherits Form
-    Public vseleccion As Boolean
-    Public Function RetornoFecha() As Date
-        Return Today
-    End Function
 End Class
 
 Public Class Ventas_GESTION

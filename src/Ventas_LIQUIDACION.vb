@@ -183,7 +183,7 @@ Public Class Ventas_LIQUIDACION
         Dim wSQL As String
 
         ' Condiciones also resets rep_titulo to empty before it goes to the report.
-        wSQL = "SELECT * FROM view_ventas " & Condiciones()
+        wSQL = "SELECT * FROM (SELECT *, vendedor AS fact_vendedor FROM view_ventas) v WHERE 1= 1 " & Condiciones()
         CrystalReport.AbroReporte_INFORME_VENTAS(wSQL, rep_titulo)
         CrystalReport.Show()
 

@@ -28,7 +28,7 @@ Public Class Ventas_LIST_DET
         Try
             Dim strSql As String
 
-            strSql = "SELECT prod_id as Codigo, prod_desc as Producto, prod_cant as Cant,(prod_precos* prod_cant) as TCosto, (prod_preciou * prod_cant) as TPrecio , fact_estado as Estado,fecha as Fecha, origen as Origen, destino as Destino " & _
+            strSql = "SELECT prod_id as Codigo, prod_desc as Producto, prod_cant as Cant,(prod_precos* prod_cant) as TCosto, (prod_preciou * prod_cant) as TPrecio , fact_estado as Estado,fecha as Fecha, origen as Origen, destino as Destino, numero as Nro " & _
                       "  FROM view_ventas_detalle " & Condiciones()
             Dim oAdp As OdbcDataAdapter = New OdbcDataAdapter(strSql, class_ConexionODBC.CONN_STRING)
             Dim oDs As DataTable = New DataTable
@@ -179,7 +179,7 @@ Public Class Ventas_LIST_DET
         Dim sSql As String
         If grilla.Rows.Count = 0 Then Exit Sub
 
-        nro = grilla.Item(0, grilla.CurrentRow.Index).Value
+        nro = grilla.Item("Nro", grilla.CurrentRow.Index).Value
         sSql = "SELECT * FROM view_ventas_detalle where numero = '" & nro & "' "
         CrystalReport.AbroReporte_VENTAS_DETALLE(sSql)
         CrystalReport.Show()
@@ -188,14 +188,14 @@ Public Class Ventas_LIST_DET
         If grilla.Rows.Count = 0 Then Exit Sub
 
         Dim sSql As String
-        sSql = "SELECT * FROM view_ventas_detalle  WHERE   numero= " & grilla.Item(0, grilla.CurrentRow.Index).Value & " "
+        sSql = "SELECT * FROM view_ventas_detalle  WHERE   numero= " & grilla.Item("Nro", grilla.CurrentRow.Index).Value & " "
         CrystalReport.AbroReporte_REMITO_CLIENTE(sSql, "PEDIDO (X)")
         CrystalReport.Show()
     End Sub
     Private Sub VerGestionDeVentaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerGestionDeVentaToolStripMenuItem.Click
         If grilla.Rows.Count = 0 Then Exit Sub
         Ventas_GESTION.Show()
-        Ventas_GESTION.SeleccionoVentaRemotamente(grilla.Item(0, grilla.CurrentRow.Index).Value)
+        Ventas_GESTION.SeleccionoVentaRemotamente(grilla.Item("Nro", grilla.CurrentRow.Index).Value)
     End Sub
     Private Sub cest_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cest.SelectedIndexChanged
 

@@ -333,6 +333,7 @@ Namespace CrystalDecisions.Windows.Forms
         Private ReadOnly vTitulo As New Label With {.Dock = DockStyle.Top, .AutoSize = True, .Padding = New Padding(4)}
         Private ReadOnly vGrilla As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
         Private ReadOnly vSubgrillas As New List(Of DataGridView)
+        Private ReadOnly vBarra As New ToolStrip With {.Dock = DockStyle.Top}
         Private vReportSource As Object
 
         Public Property ParameterFieldInfo As New ParameterFields
@@ -345,6 +346,8 @@ Namespace CrystalDecisions.Windows.Forms
         Public Sub New()
             Controls.Add(vGrilla)
             Controls.Add(vTitulo)
+            Controls.Add(vBarra)
+            vBarra.Items.Add("Imprimir", Nothing, Sub() TryCast(vReportSource, ReportDocument)?.PrintToPrinter(1, False, 0, 0))
         End Sub
 
         Public Property ReportSource As Object
