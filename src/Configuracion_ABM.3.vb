@@ -94,7 +94,7 @@ Partial Public Class Configuracion_ABM
 
             'CONFIGURACION CODEBAR
             cmd.CommandText = "UPDATE conf_codebar SET cod_visua_alta_venta=?, cod_tamanio_font_alta=?, cod_margen_sup=?, cod_margen_izq=? WHERE cod_id=1"
-            AgregarParametros(cmd, CStr(tip_codestvisua), ccod_font.Text, tcodmarsup.Text, tcodmarizq.Text)
+            AgregarParametros(cmd, CStr(tip_codestvisua), ccod_font.Text, Convertir(tcodmarsup.Text), Convertir(tcodmarizq.Text))
             cmd.ExecuteNonQuery()
             ' The main window gets "True" or "False" here, while the table above receives "1" or
             ' "0" for the same checkbox.
@@ -264,7 +264,14 @@ Partial Public Class Configuracion_ABM
     End Sub
 
     Private Sub bProbarConn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bProbarConn.Click
-
+        ' Tests the web shop connection with the values typed; the message shows the saved ones.
+        AbrirConexion_Remota(Me.tcom_usu.Text, Me.tcom_pas.Text, Me.tcom_host.Text, Me.tcom_db.Text)
+        If EstaConectadaBaseRemota() Then
+            CerrarConexion_Remota()
+            MsgBox("Prueba de Conexion Web: " & vbNewLine & vbNewLine & DatosDeConexion_Remota(), vbInformation, vsistema_nombre)
+        Else
+            MsgBox("Error en la Conexion con la Web: " & Me.tcom_host.Text & " - " & Me.tcom_db.Text, vbCritical, "ATENCION")
+        End If
     End Sub
 
     Private Sub bFileBus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bFileBus.Click

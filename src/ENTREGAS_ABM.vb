@@ -66,11 +66,9 @@ Public Class ENTREGAS_ABM
         grilla.Columns(vcol_ptotal).ReadOnly = True
 
         '6ta Columna
-        grilla.Columns(vcol_costo).Width = 0
         grilla.Columns(vcol_costo).Visible = False
 
         '7ma Columna
-        grilla.Columns(vcol_codalt).Width = 0
         grilla.Columns(vcol_codalt).Visible = False
     End Sub
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////
@@ -154,7 +152,7 @@ Public Class ENTREGAS_ABM
 
     End Sub
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////
-    Private Sub bproducto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bproducto.Click
+    Private Sub bproducto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bproducto.Click, AgregarProductoMENU.Click
         BuscoProducto()
         tcod.Focus()
     End Sub
@@ -222,14 +220,14 @@ Public Class ENTREGAS_ABM
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////
     'AQUI CAPTURO TECLAS ESPECIALES, tales como las teclas de funcion y CTRL+A
     Private Sub CAPTURO_TECLAS_ESPECIALES_EN_FORMULARIO(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' F10 is caught but does nothing. Ctrl+A saves the same way F12 does.
+        ' F10 starts the note again after asking. Ctrl+A saves the same way F12 does.
         If e.KeyCode = Keys.F1 Then BuscoProducto()
         If e.KeyCode = Keys.F2 Then BuscoORIGEN()   'ORIGEN
         If e.KeyCode = Keys.F3 Then BuscoDESTINO()  'DESTINO
         If e.KeyCode = Keys.F4 Then AbrirRapidamenteGestion() ' GESTION
         If e.KeyCode = Keys.F5 Then EntregaDomicilio()
         If e.KeyCode = Keys.F10 Then
-
+            InicializoEntregaConMensaje()
         End If
         If e.KeyCode = Keys.F12 Then FINALIZAR_ENTREGA()
         If e.KeyCode = Keys.A AndAlso e.Modifiers = Keys.Control Then
@@ -246,6 +244,9 @@ Public Class ENTREGAS_ABM
             Ventas_GESTION.SeleccionoVentaRemotamente(VentaNumero)
             Ventas_GESTION.Focus()
         End If
+    End Sub
+    Private Sub bGestion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bGestion.Click
+        AbrirRapidamenteGestion()
     End Sub
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////
     Private Sub BuscoProducto()
@@ -643,14 +644,14 @@ Public Class ENTREGAS_ABM
                 vEntrega.estado_de_venta = "Emitido en Deposito"
             End If
 
-            ' Positional '?' placeholders: 16 here, matched in order by the 16 AgregoParametro
+            ' Positional '?' placeholders: 17 here, matched in order by the 17 AgregoParametro
             ' calls below. trem_externo fills remito_bodega and trem fills remito_interno, so
             ' adding or moving a column means moving its parameter too.
             strSQLFactura = "INSERT INTO factura (fact_fecha,fact_total,fact_subtotal,fact_items,fact_desc,fact_costo,fact_iva,fact_recargo,fact_fpago,fact_fpago_det,fact_cuotas,fact_envio,fact_estado, " + _
                      " fact_responsable,fact_host, fact_ctacte, fact_tipo,fact_vendedor,fact_numero, comision_vendedor, fact_obs, negocio,postnet, tarjeta,combinado_efe,combinado_tar, origen, destino, remito_bodega, remito_interno) " + _
                      " VALUES(?,?,'0',?,'0',?, " + _
                      " '0','0','','',0,?,?,?,?,'0', " + _
-                     " ?,?,'0','0',?, ?,'', '','0','0', ?, ?, ?, ? )"
+                     " ?,?,?,'0',?, ?,'', '','0','0', ?, ?, ?, ? )"
 
             xcmd.CommandText = strSQLFactura
             xcmd.Parameters.Clear()
@@ -664,6 +665,7 @@ Public Class ENTREGAS_ABM
             AgregoParametro(xcmd, vclass_login.HostUsuario)
             AgregoParametro(xcmd, vEntrega.venta_tipo)
             AgregoParametro(xcmd, vEntrega.Vendedor)
+            AgregoParametro(xcmd, vTalonario)
             AgregoParametro(xcmd, vEntrega.Observacion)
             AgregoParametro(xcmd, inicioCentral.sys_negocio)
             AgregoParametro(xcmd, Me.cori.Text)
@@ -772,6 +774,8 @@ Public Class ENTREGAS_ABM
             ' This runs after the commit. If it or the screen reset throws, the message still
             ' shows, the Rollback call fails inside the inner Try, and the saved note stays.
             CargoEventoLogQuery("Entrega", strSQL, strSQLFactura)
+            ' A destination business enabled for remote update gets the note in the exchange database.
+            If RecuperoACTRemoto(cdes.Text) = "1" Then Enviar_Productos_NUBE(vEntrega.factura_numero, cdes.Text, RecuperoNegocioRemoto(cdes.Text))
 
             ' The combos are reloaded after a save, before the screen is reset.
             CargoCombosOrigenDestino()

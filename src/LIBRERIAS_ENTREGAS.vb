@@ -455,6 +455,7 @@ Module LIBRERIAS_ENTREGAS
         '-------------------------------------
         Dim unStockAntOri As Double = Stock_Producto_En_Lugar(unProdID, unOrigenID, tran) 'RECUPERO EL STOCK antes
         Dim unStockNueOri As Double = unStockAntOri + unaCant
+        Dim unStockAntDes As Double = Stock_Producto_En_Lugar(unProdID, unDestinoID, tran)
 
         '-------------------------------------------------------------------
         If Controla_Stock_Dependencia(unOrigenID, tran) = 1 Then 'salgo de holanda entonces chequeo si controla
@@ -463,9 +464,9 @@ Module LIBRERIAS_ENTREGAS
             CargoLogProductoHistorico(unProdID, unaForm, unStockAntOri, unStockNueOri, vclass_login.NombreUsuario, tran)
         End If
         If Controla_Stock_Dependencia(unDestinoID, tran) = 1 Then 'entro al lugar entonces me fijo si controla
-            RESTO_STOCK_DE_UN_PRODUCTO_A_UN_LUGAR(unOrigenID, unProdID, unaCant, tran)
+            SUMO_STOCK_DE_UN_PRODUCTO_A_UN_LUGAR(unDestinoID, unProdID, unaCant, tran)
             unaForm = "Recepcion de Stock desde " & unOrigen & " |  Cantidad: " & unaCant.ToString
-            CargoLogProductoHistorico(unProdID, unaForm, unStockAntOri, unStockNueOri, vclass_login.NombreUsuario, tran)
+            CargoLogProductoHistorico(unProdID, unaForm, unStockAntDes, unStockAntDes + unaCant, vclass_login.NombreUsuario, tran)
         End If
 
 

@@ -86,7 +86,7 @@ Public Class Negocios_ABM
             tord.Text = "1"
             tord.Focus()
             vretorno = False
-        ElseIf tdes.Text = "SIN ESPECIFICAR" Then
+        ElseIf UCase(tdes.Text) = "SIN ESPECIFICAR" Then
             vretorno = False
         End If
         Return vretorno
@@ -119,7 +119,7 @@ Public Class Negocios_ABM
     Private Sub EliminarItem()
         Dim respuesta As MsgBoxResult
         Dim query As String = "DELETE FROM " + vtabla + " WHERE " + vcampo_id + " = '" + tcod.Text.Replace("'", "''") + "' "
-        If tdes.Text = "SIN ESPECIFICAR" Then Exit Sub
+        If UCase(tdes.Text) = "SIN ESPECIFICAR" Then Exit Sub
         ' The check looks up the description, not the id.
         If Existe_DatoEnTabla(tdes.Text, "factura", "negocio") Then
             MsgBox("El Negocio NO puede ser eliminado ya que esta asociada a ventas", MsgBoxStyle.Critical, "ATENCION")

@@ -415,16 +415,11 @@ Partial Public Class VENTAS_ABM
         grilla.Columns.Item(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         grilla.Columns.Item(4).ReadOnly = True
 
-        grilla.Columns.Item(5).Width = 0
         grilla.Columns.Item(5).Visible = False
-        grilla.Columns.Item(6).Width = 0
         grilla.Columns.Item(6).Visible = False
-        grilla.Columns.Item(7).Width = 0
         grilla.Columns.Item(7).Visible = False
-        grilla.Columns.Item(8).Width = 0
         grilla.Columns.Item(8).Visible = False
 
-        grilla.Columns.Item(9).Width = 0
         grilla.Columns.Item(9).Visible = False
     End Sub
 

@@ -30,6 +30,7 @@ Partial Class inicioCentral
         Me.SubMenuCierreCaja = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator12 = New System.Windows.Forms.ToolStripSeparator
         Me.SubMenuVentas = New System.Windows.Forms.ToolStripMenuItem
+        Me.SubMenuPuntoDeVenta = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator19 = New System.Windows.Forms.ToolStripSeparator
         Me.SubMenuGestion = New System.Windows.Forms.ToolStripMenuItem
         Me.SubMenuCierre2 = New System.Windows.Forms.ToolStripMenuItem
@@ -85,6 +86,7 @@ Partial Class inicioCentral
         Me.ListadoDeVentasFiscalToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator
         Me.MovimientosEconomicosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.CargaDeGastosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ProveedoresMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.BusquedaDeProveedoresToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.NuevoProveedorToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -155,7 +157,7 @@ Partial Class inicioCentral
         '
         'GestionMenu
         '
-        Me.GestionMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SubMenuAperturaCaja, Me.SubMenuCierreCaja, Me.ToolStripSeparator12, Me.SubMenuVentas, Me.ToolStripSeparator19, Me.SubMenuGestion, Me.SubMenuCierre2, Me.SubMenuEstadoCuentaClientes, Me.ToolStripSeparator13, Me.SubMenuCheques, Me.SubMenuCheques_Bus})
+        Me.GestionMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SubMenuAperturaCaja, Me.SubMenuCierreCaja, Me.ToolStripSeparator12, Me.SubMenuVentas, Me.SubMenuPuntoDeVenta, Me.ToolStripSeparator19, Me.SubMenuGestion, Me.SubMenuCierre2, Me.SubMenuEstadoCuentaClientes, Me.ToolStripSeparator13, Me.SubMenuCheques, Me.SubMenuCheques_Bus})
         Me.GestionMenu.Name = "GestionMenu"
         resources.ApplyResources(Me.GestionMenu, "GestionMenu")
         '
@@ -181,6 +183,12 @@ Partial Class inicioCentral
         Me.SubMenuVentas.Image = My.Resources.Resources.ventas
         Me.SubMenuVentas.Name = "SubMenuVentas"
         resources.ApplyResources(Me.SubMenuVentas, "SubMenuVentas")
+        '
+        'SubMenuPuntoDeVenta
+        '
+        Me.SubMenuPuntoDeVenta.Image = My.Resources.Resources.ventas
+        Me.SubMenuPuntoDeVenta.Name = "SubMenuPuntoDeVenta"
+        resources.ApplyResources(Me.SubMenuPuntoDeVenta, "SubMenuPuntoDeVenta")
         '
         'ToolStripSeparator19
         '
@@ -386,7 +394,7 @@ Partial Class inicioCentral
         '
         'InformesToolStripMenuItem
         '
-        Me.InformesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.minforme_ventas, Me.ListadoDeVentasDetalladoToolStripMenuItem, Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem, Me.ToolStripSeparator15, Me.SubMenu_InfCierreCaja, Me.SubMenu_InfMov_Caja, Me.ToolStripSeparator14, Me.InformeDeStockToolStripMenuItem, Me.InformeDeStockValorizadoToolStripMenuItem, Me.InformeDeProductosVendidosToolStripMenuItem, Me.InformeDeMovimientosDeStockToolStripMenuItem, Me.GananciaPorProveedorToolStripMenuItem, Me.InformeDeGananciaPorRubroToolStripMenuItem, Me.InformeDeGananciaPorMarcasToolStripMenuItem, Me.ToolStripSeparator16, Me.CierreZToolStripMenuItem, Me.ListadoDeVentasFiscalToolStripMenuItem, Me.ToolStripSeparator18, Me.MovimientosEconomicosToolStripMenuItem})
+        Me.InformesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.minforme_ventas, Me.ListadoDeVentasDetalladoToolStripMenuItem, Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem, Me.ToolStripSeparator15, Me.SubMenu_InfCierreCaja, Me.SubMenu_InfMov_Caja, Me.ToolStripSeparator14, Me.InformeDeStockToolStripMenuItem, Me.InformeDeStockValorizadoToolStripMenuItem, Me.InformeDeProductosVendidosToolStripMenuItem, Me.InformeDeMovimientosDeStockToolStripMenuItem, Me.GananciaPorProveedorToolStripMenuItem, Me.InformeDeGananciaPorRubroToolStripMenuItem, Me.InformeDeGananciaPorMarcasToolStripMenuItem, Me.ToolStripSeparator16, Me.CierreZToolStripMenuItem, Me.ListadoDeVentasFiscalToolStripMenuItem, Me.ToolStripSeparator18, Me.MovimientosEconomicosToolStripMenuItem, Me.CargaDeGastosToolStripMenuItem})
         Me.InformesToolStripMenuItem.Name = "InformesToolStripMenuItem"
         resources.ApplyResources(Me.InformesToolStripMenuItem, "InformesToolStripMenuItem")
         '
@@ -498,6 +506,11 @@ Partial Class inicioCentral
         Me.MovimientosEconomicosToolStripMenuItem.Image = My.Resources.Resources.cashreg
         Me.MovimientosEconomicosToolStripMenuItem.Name = "MovimientosEconomicosToolStripMenuItem"
         resources.ApplyResources(Me.MovimientosEconomicosToolStripMenuItem, "MovimientosEconomicosToolStripMenuItem")
+        '
+        'CargaDeGastosToolStripMenuItem
+        '
+        Me.CargaDeGastosToolStripMenuItem.Name = "CargaDeGastosToolStripMenuItem"
+        resources.ApplyResources(Me.CargaDeGastosToolStripMenuItem, "CargaDeGastosToolStripMenuItem")
         '
         'ProveedoresMenu
         '
@@ -900,6 +913,7 @@ Partial Class inicioCentral
     Friend WithEvents GestionMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SubMenuAperturaCaja As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SubMenuVentas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SubMenuPuntoDeVenta As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SubMenuCierreCaja As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InformesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents minforme_ventas As System.Windows.Forms.ToolStripMenuItem
@@ -938,6 +952,7 @@ Partial Class inicioCentral
     Friend WithEvents DetalleDeGastosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MovimientosEconomicosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CargaDeGastosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InformeDeProductosVendidosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GananciaPorProveedorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InformeDeGananciaPorRubroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

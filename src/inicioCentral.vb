@@ -351,6 +351,11 @@ Public Class inicioCentral
         ENTREGAS_ABM.Focus()
     End Sub
 
+    Private Sub SubMenuPuntoDeVenta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubMenuPuntoDeVenta.Click
+        VENTAS_ABM.Show()
+        VENTAS_ABM.Focus()
+    End Sub
+
     Private Sub AperturaCajaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubMenuAperturaCaja.Click
         'Valido que no haya una caja abierta..
         Call LIBRERIAS.RecuperoConf_Caja()
@@ -518,6 +523,12 @@ Public Class inicioCentral
     Private Sub MovimientosEconomicosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MovimientosEconomicosToolStripMenuItem.Click
         Movimientos_ECONOMICOS.MdiParent = Me
         Movimientos_ECONOMICOS.Show()
+    End Sub
+
+    Private Sub CargaDeGastosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CargaDeGastosToolStripMenuItem.Click
+        ' An expense outside the register, as the GASTOS frame of Movimientos_ECONOMICOS records it.
+        Ventas_Carga_Gastos.ShowDialog()
+        Ventas_Carga_Gastos.Dispose()
     End Sub
 
 

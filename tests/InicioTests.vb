@@ -9,7 +9,7 @@ Public Class InicioTests
     <Fact>
     Public Sub VentanaPrincipalMuestraSuMenuYRecibeSusPantallas()
         IngresarAdministrador()
-        Dim f = LanteVia.My.MyProject.Forms.inicioCentral
+        Dim f As New inicioCentral
         Dim vioInicio As Boolean
         ConDialogos(Sub() f.Show(), Sub(d)
                                         vioInicio = TypeOf d Is inicioLogin
@@ -25,6 +25,7 @@ Public Class InicioTests
         Assert.Contains(LanteVia.My.MyProject.Forms.Logs_LIST, f.MdiChildren)
         Assert.True(f.Controls.OfType(Of MdiClient)().Single().Visible)
         LanteVia.My.MyProject.Forms.Logs_LIST.Close()
+        f.Close()
     End Sub
 
 End Class
