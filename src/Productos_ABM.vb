@@ -963,4 +963,51 @@ Public Class Productos_ABM
         CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(Sql_Grilla)
         CrystalReport.Show()
     End Sub
+
+    ''' <summary>
+    ''' Sends this product's pending web update (the actualizacion_remota row that Guardar queued)
+    ''' to the web shop database now.
+    ''' </summary>
+    Private Sub bEnviarWeb_Click(sender As System.Object, e As System.EventArgs) Handles bEnviarWeb.Click
+        If Not AbroConexionWeb() Then Exit Sub
+        class_ConexionRemota.vProductoID = Me.tcod.Text
+        Try
+            class_ConexionRemota.Enviar_Productos_OS_COMMERCE()
+            MsgBox("Proceso de envio a la web finalizado", MsgBoxStyle.Information, vsistema_nombre)
+        Catch ex As Exception
+            MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, vsistema_nombre)
+        Finally
+            class_ConexionRemota.vProductoID = ""
+            class_ConexionRemota.CerrarConexion_Remota()
+        End Try
+    End Sub
+
+    ''' <summary>Shows the name the web shop holds for this product's alternative code.</summary>
+    Private Sub bVerRemoto_Click(sender As System.Object, e As System.EventArgs) Handles bVerRemoto.Click
+        If Not AbroConexionWeb() Then Exit Sub
+        Dim vDescripcion As String = ""
+        ' The shared table keeps earlier rows, and the last row read gives the name.
+        class_ConexionRemota.vDataTable.Clear()
+        Try
+            vDescripcion = class_ConexionRemota.Recupero_Descripcion_REMOTA(Me.tcodalt.Text)
+            If vDescripcion = "" Then
+                MsgBox("El codigo " & Me.tcodalt.Text & " no existe en la web", MsgBoxStyle.Exclamation, vsistema_nombre)
+            Else
+                MsgBox("Producto en la web: " & vDescripcion, MsgBoxStyle.Information, vsistema_nombre)
+            End If
+        Catch ex As Exception
+            MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, vsistema_nombre)
+        Finally
+            class_ConexionRemota.CerrarConexion_Remota()
+        End Try
+    End Sub
+
+    Private Function AbroConexionWeb() As Boolean
+        class_ConexionRemota.AbrirConexion_Remota(inicioCentral.com_host_usu, inicioCentral.com_host_pas, inicioCentral.com_host, inicioCentral.com_host_db)
+        If Not class_ConexionRemota.EstaConectadaBaseRemota() Then
+            MsgBox("No se pudo conectar a la base de datos de la web: " & inicioCentral.com_host & " - " & inicioCentral.com_host_db, MsgBoxStyle.Critical, vsistema_nombre)
+            Return False
+        End If
+        Return True
+    End Function
 End Class

@@ -67,9 +67,7 @@ Public Class Productos_BUS
         grilla.Columns(2).Width = 70
         grilla.Columns(3).Width = 180
         grilla.Columns(4).Width = 220
-        grilla.Columns(5).Width = 0
         grilla.Columns(5).Visible = False
-        grilla.Columns(6).Width = 0
         grilla.Columns(6).Visible = False
     End Sub
 
