@@ -69,7 +69,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE INFORME DE VENTAS"
-    Public Sub AbroReporte_INFORME_VENTAS(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_INFORME_VENTAS(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_ventas
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -85,6 +85,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -132,12 +133,13 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE INFORME DE STOCK"
-    Public Sub AbroReporte_INFORME_STOCK(ByVal unaQuery As String)
+    Public Sub AbroReporte_INFORME_STOCK(ByVal unaQuery As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_stock_inf
 
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -168,7 +170,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE LISTADO DE PRECIOS"
-    Public Sub AbroReporte_LISTADO_PRECIOS(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_LISTADO_PRECIOS(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_lista_precios
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -183,6 +185,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -195,7 +198,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE COMPRA PROV"
-    Public Sub AbroReporte_COMPRA_PROVEEDOR(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_COMPRA_PROVEEDOR(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_compra_prov
 
 
@@ -212,6 +215,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -253,12 +257,13 @@ Public Class CrystalReport
 
 #Region "ABRO REPORTE VENTAS DETALLE"
 
-    Public Sub AbroReporte_VENTAS_DETALLE(ByVal unaQuery As String)
+    Public Sub AbroReporte_VENTAS_DETALLE(ByVal unaQuery As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_ventas_detalle
 
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -273,7 +278,7 @@ Public Class CrystalReport
 
 #Region "ABRO REPORTE MOVIMIENTOS DE CAJA"
 
-    Public Sub AbroReporte_MOVIMIENTOS_CAJA(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_MOVIMIENTOS_CAJA(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_movim_caja
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -289,6 +294,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -403,7 +409,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE VALORIZADO"
-    Public Sub AbroReporte_INFORME_VALORIZADO(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_INFORME_VALORIZADO(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_valorizado
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -419,6 +425,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -502,7 +509,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE INFORME FISCAL"
-    Public Sub AbroReporte_INFORME_FISCAL(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_INFORME_FISCAL(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_fiscal
 
 
@@ -519,6 +526,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -607,7 +615,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE INFORME DE VENTAS"
-    Public Sub AbroReporte_INFORME_VENTAS_GANANCIA(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_INFORME_VENTAS_GANANCIA(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_ventas_ganancia
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -623,6 +631,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -713,7 +722,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE LIBRO IVA COMPRAS"
-    Public Sub AbroReporte_LIBRO_IVA_COMPRAS(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_LIBRO_IVA_COMPRAS(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_libro_iva_compras
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -729,6 +738,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -785,7 +795,7 @@ Public Class CrystalReport
 #End Region
 
 #Region "ABRO REPORTE GANANCIAS POR PROVEEDOR, MARCA Y RUBRO"
-    Public Sub AbroReporte_INFORME_GANANCIA_PROV_MAR_RUB(ByVal unaQuery As String, ByVal unTitulo As String)
+    Public Sub AbroReporte_INFORME_GANANCIA_PROV_MAR_RUB(ByVal unaQuery As String, ByVal unTitulo As String, ByVal ParamArray parametros() As Object)
         Dim rptlibIVA As New rep_ganancias_prov_mar_rub
 
         Dim TituloField As New CrystalDecisions.Shared.ParameterField
@@ -801,6 +811,7 @@ Public Class CrystalReport
         Dim consulta As String = unaQuery
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
+        AgregoParametros(miAdaptador, parametros)
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 
@@ -973,4 +984,12 @@ Public Class CrystalReport
 #End Region
 
 
+    ''' <summary>
+    ''' Los valores de los "?" de la consulta de un reporte, en orden.
+    ''' </summary>
+    Private Sub AgregoParametros(ByVal unAdaptador As Odbc.OdbcDataAdapter, ByVal parametros() As Object)
+        For Each valor As Object In parametros
+            unAdaptador.SelectCommand.Parameters.Add(New Odbc.OdbcParameter("", valor))
+        Next
+    End Sub
 End Class

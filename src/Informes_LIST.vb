@@ -24,7 +24,7 @@ Partial Public MustInherit Class Informes_LIST
     Protected varchivo As String = "informe"
 
     ' Valores de los "?" de Condiciones(), en orden.
-    Private vparametros As New List(Of String)
+    Protected vparametros As New List(Of String)
 
     Protected MustOverride Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
 
@@ -73,18 +73,6 @@ Partial Public MustInherit Class Informes_LIST
         Return sSQL
     End Function
 
-    ''' <summary>
-    ''' Los reportes reciben la consulta como texto, sin parametros: cada "?" pasa a ser su valor
-    ''' entre comillas, con las comillas y barras del valor dobladas.
-    ''' </summary>
-    Private Function ConValores(ByVal unaConsulta As String) As String
-        For Each valor As String In vparametros
-            Dim i As Integer = unaConsulta.IndexOf("?")
-            unaConsulta = unaConsulta.Substring(0, i) & "'" & Replace(Replace(valor, "\", "\\"), "'", "''") & "'" & unaConsulta.Substring(i + 1)
-        Next
-        Return unaConsulta
-    End Function
-
     Private Function Periodo() As String
         Return "del " & Format(fecha1.Value, "dd/MM/yyyy") & " al " & Format(fecha2.Value, "dd/MM/yyyy")
     End Function
@@ -121,12 +109,12 @@ Partial Public MustInherit Class Informes_LIST
     End Sub
 
     Private Sub menuImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuImprimir.Click
-        Imprimir(ConValores(String.Format(IIf(vconsulta_imp = "", vconsulta, vconsulta_imp), Condiciones())), Periodo())
+        Imprimir(String.Format(IIf(vconsulta_imp = "", vconsulta, vconsulta_imp), Condiciones()), Periodo())
         CrystalReport.Show()
     End Sub
 
     Private Sub bImprimirGanancia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bImprimirGanancia.Click
-        ImprimirGanancia(ConValores(String.Format(vconsulta_imp, Condiciones())), Periodo())
+        ImprimirGanancia(String.Format(vconsulta_imp, Condiciones()), Periodo())
         CrystalReport.Show()
     End Sub
 

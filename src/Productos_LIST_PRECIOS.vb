@@ -40,18 +40,6 @@ Public Class Productos_LIST_PRECIOS
         Return sql & " ORDER BY rubro, prod_descrip "
     End Function
 
-    ''' <summary>
-    ''' The report routines take finished SQL text, so for the report each "?" is replaced, in
-    ''' order, by its value as a quoted literal (quotes and backslashes escaped).
-    ''' </summary>
-    Private Function ConValores(ByVal unaConsulta As String) As String
-        For Each valor As String In parametros
-            Dim i As Integer = unaConsulta.IndexOf("?")
-            unaConsulta = unaConsulta.Substring(0, i) & "'" & valor.Replace("\", "\\").Replace("'", "''") & "'" & unaConsulta.Substring(i + 1)
-        Next
-        Return unaConsulta
-    End Function
-
     Private Sub EjecutoConsulta()
         Try
             Dim dataAdapter As New Odbc.OdbcDataAdapter(Consulta(), class_ConexionODBC.CONN_STRING)
@@ -75,7 +63,7 @@ Public Class Productos_LIST_PRECIOS
 
     Private Sub menuImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuImprimir.Click
         Dim vTitulo As String = "Lista de Precios: " & clista.Text & " al " & Format(Today, "dd/MM/yyyy")
-        CrystalReport.AbroReporte_LISTADO_PRECIOS(ConValores(Consulta()), vTitulo)
+        CrystalReport.AbroReporte_LISTADO_PRECIOS(Consulta(), vTitulo, parametros.ToArray())
         CrystalReport.Show()
     End Sub
 

@@ -30,18 +30,6 @@ Public Class Productos_LIST_VALORIZADO
         Return sql & " ORDER BY dependencia, prod_descrip "
     End Function
 
-    ''' <summary>
-    ''' The report routines take finished SQL text, so for the report each "?" is replaced, in
-    ''' order, by its value as a quoted literal (quotes and backslashes escaped).
-    ''' </summary>
-    Private Function ConValores(ByVal unaConsulta As String) As String
-        For Each valor As String In parametros
-            Dim i As Integer = unaConsulta.IndexOf("?")
-            unaConsulta = unaConsulta.Substring(0, i) & "'" & valor.Replace("\", "\\").Replace("'", "''") & "'" & unaConsulta.Substring(i + 1)
-        Next
-        Return unaConsulta
-    End Function
-
     Private Sub EjecutoConsulta()
         Try
             Dim dataAdapter As New Odbc.OdbcDataAdapter(Consulta(), class_ConexionODBC.CONN_STRING)
@@ -67,7 +55,7 @@ Public Class Productos_LIST_VALORIZADO
 
     Private Sub menuImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuImprimir.Click
         Dim vTitulo As String = "Stock Valorizado al " & Format(Today, "dd/MM/yyyy") & " - Deposito: " & tdep.Text
-        CrystalReport.AbroReporte_INFORME_VALORIZADO(ConValores(Consulta()), vTitulo)
+        CrystalReport.AbroReporte_INFORME_VALORIZADO(Consulta(), vTitulo, parametros.ToArray())
         CrystalReport.Show()
     End Sub
 

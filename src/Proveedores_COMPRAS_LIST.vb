@@ -23,7 +23,7 @@ Public Class Proveedores_COMPRAS_LIST
     End Sub
 
     Protected Overrides Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_COMPRA_PROVEEDOR(unaConsulta, "Compras a Proveedores " & unPeriodo)
+        CrystalReport.AbroReporte_COMPRA_PROVEEDOR(unaConsulta, "Compras a Proveedores " & unPeriodo, vparametros.ToArray())
     End Sub
 
     Protected Overrides Sub VerDetalle(ByVal unNumero As Double)

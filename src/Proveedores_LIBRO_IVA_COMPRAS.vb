@@ -17,7 +17,7 @@ Public Class Proveedores_LIBRO_IVA_COMPRAS
     End Sub
 
     Protected Overrides Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_LIBRO_IVA_COMPRAS(unaConsulta, vtitulo & " " & unPeriodo)
+        CrystalReport.AbroReporte_LIBRO_IVA_COMPRAS(unaConsulta, vtitulo & " " & unPeriodo, vparametros.ToArray())
     End Sub
 
 End Class

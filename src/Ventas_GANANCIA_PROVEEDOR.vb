@@ -31,7 +31,7 @@ Public Class Ventas_GANANCIA_PROVEEDOR
     End Sub
 
     Protected Overrides Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_INFORME_GANANCIA_PROV_MAR_RUB(unaConsulta, vtitulo & " " & unPeriodo)
+        CrystalReport.AbroReporte_INFORME_GANANCIA_PROV_MAR_RUB(unaConsulta, vtitulo & " " & unPeriodo, vparametros.ToArray())
     End Sub
 
 End Class

@@ -33,15 +33,15 @@ Public Class Ventas_LIST
     End Sub
 
     Protected Overrides Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_INFORME_VENTAS(unaConsulta, vtitulo_rep & unPeriodo)
+        CrystalReport.AbroReporte_INFORME_VENTAS(unaConsulta, vtitulo_rep & unPeriodo, vparametros.ToArray())
     End Sub
 
     Protected Overrides Sub ImprimirGanancia(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_INFORME_VENTAS_GANANCIA(unaConsulta, vtitulo & " " & unPeriodo)
+        CrystalReport.AbroReporte_INFORME_VENTAS_GANANCIA(unaConsulta, vtitulo & " " & unPeriodo, vparametros.ToArray())
     End Sub
 
     Protected Overrides Sub VerDetalle(ByVal unNumero As Double)
-        CrystalReport.AbroReporte_VENTAS_DETALLE("SELECT * FROM view_ventas_detalle where numero = '" & unNumero & "' ")
+        CrystalReport.AbroReporte_VENTAS_DETALLE("SELECT * FROM view_ventas_detalle where numero = ? ", unNumero)
     End Sub
 
 End Class

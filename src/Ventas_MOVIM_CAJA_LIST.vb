@@ -27,7 +27,7 @@ Public Class Ventas_MOVIM_CAJA_LIST
     End Sub
 
     Protected Overrides Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_MOVIMIENTOS_CAJA(unaConsulta, vtitulo & " " & unPeriodo)
+        CrystalReport.AbroReporte_MOVIMIENTOS_CAJA(unaConsulta, vtitulo & " " & unPeriodo, vparametros.ToArray())
     End Sub
 
 End Class
