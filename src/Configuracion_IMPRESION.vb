@@ -234,7 +234,7 @@ Module Configuracion_IMPRESION
                 Next
             End If
         Else
-            Call Diagramo_Impresion_Factura_B(CInt(qImprimo))
+            Call Diagramo_Impresion_Factura_B(CInt(qImprimo) - 1)
             ImprimirFacturaB()
         End If
         '------------------------------------------------------------------------
@@ -902,8 +902,8 @@ Module Configuracion_IMPRESION
     End Sub
 
     ''' <summary>
-    ''' Same flow as the B version: all sheets or a single zero-based sheet, then an optional "NOTA
-    ''' CREDITO A" save using the sale's full totals.
+    ''' Same flow as the B version: all sheets or a single sheet numbered from 1 (as the page list
+    ''' shows it), then an optional "NOTA CREDITO A" save using the sale's full totals.
     ''' </summary>
     Public Sub Imprimir_Factura_SubDividida_A(ByVal qImprimo As String, ByVal unaGrilla As DataGridView, ByVal unaVenta As VENTAS_Class, ByVal esNCA As String)
         Dim cant_renglones, i As Double
@@ -929,7 +929,7 @@ Module Configuracion_IMPRESION
                 Next
             End If
         Else
-            Call Diagramo_Impresion_Factura_A(CInt(qImprimo))
+            Call Diagramo_Impresion_Factura_A(CInt(qImprimo) - 1)
             ImprimirFacturaA()
         End If
         '------------------------------------------------------------------------
@@ -1356,8 +1356,8 @@ Module Configuracion_IMPRESION
     ''' path, and printing goes to the delivery-note printer with sys_can_rem copies.
     ''' </summary>
     Public Sub ImpresionFacturaElectronicaB(ByVal unNumeroVenta As Double, ByVal unTipo As String, ByVal unPath As String, ByVal TipoFact As String)
-        Dim qVentaFactura As String = "SELECT view_ventas_detalle.fact_numero, conf_com.com_nombre, conf_com.com_direccion, conf_com.com_telefono, view_ventas_detalle.Numero, view_ventas_detalle.Fecha, view_ventas_detalle.FormaPago, view_ventas_detalle.cliente, view_ventas_detalle.prod_desc, view_ventas_detalle.prod_cant, view_ventas_detalle.prod_preciou, view_ventas_detalle.clie_localidad, view_ventas_detalle.clie_iva, view_ventas_detalle.clie_direccion, view_ventas_detalle.fact_fecha_facturacion, conf_com.com_cuit, view_ventas_detalle.Total, view_ventas_detalle.fact_obs, view_ventas_detalle.cae, view_ventas_detalle.fact_desc, view_ventas_detalle.fiscal_iva, conf_com.com_ib, conf_com.com_iniact , view_ventas_detalle.fiscal_numero, view_ventas_detalle.pto_venta, view_ventas_detalle.fiscal_total,fact_iva, cae_venc, codigo_afip, clie_cuit " & _
-                                   "                                 FROM   view_ventas_detalle view_ventas_detalle INNER JOIN conf_com conf_com ON view_ventas_detalle.com_id=conf_com.com_id  " & _
+        Dim qVentaFactura As String = "SELECT view_ventas_detalle.fact_numero, conf_com.com_nombre, conf_com.com_direccion, conf_com.com_telefono, view_ventas_detalle.Numero, view_ventas_detalle.Fecha, view_ventas_detalle.FormaPago, view_ventas_detalle.cliente, view_ventas_detalle.prod_desc, view_ventas_detalle.prod_cant, view_ventas_detalle.prod_preciou, view_ventas_detalle.clie_localidad, view_ventas_detalle.clie_iva, view_ventas_detalle.clie_direccion, view_ventas_detalle.fact_fecha_facturacion, conf_com.com_cuit, view_ventas_detalle.Total, view_ventas_detalle.fact_obs, view_ventas_detalle.cae, view_ventas_detalle.fact_desc, view_ventas_detalle.fiscal_iva, conf_com.com_ib, conf_com.com_iniact , view_ventas_detalle.fiscal_numero, fe.pto_venta, view_ventas_detalle.fiscal_total,fact_iva, cae_venc, codigo_afip, clie_cuit " & _
+                                   "                                 FROM   view_ventas_detalle view_ventas_detalle INNER JOIN conf_com conf_com ON view_ventas_detalle.com_id=conf_com.com_id INNER JOIN (SELECT f.fact_id, f.pto_venta, f.fact_iva, f.codigo_afip, fc.clie_cuit FROM factura f LEFT JOIN factura_cliente fc ON fc.fact_id=f.fact_id) fe ON fe.fact_id=view_ventas_detalle.Numero " & _
                                    " WHERE   numero= ? "
 
         Dim reporteFactura As New imp_factura_B_AFIP
@@ -1415,8 +1415,8 @@ Module Configuracion_IMPRESION
     ''' for the per-line IVA detail.
     ''' </summary>
     Public Sub ImpresionFacturaElectronicaA(ByVal unNumeroVenta As Double, ByVal unTipo As String, ByVal unPath As String, ByVal TipoFact As String)
-        Dim qVentaFactura As String = "SELECT view_ventas_detalle.fact_numero, conf_com.com_nombre, conf_com.com_direccion, conf_com.com_telefono, view_ventas_detalle.Numero, view_ventas_detalle.Fecha, view_ventas_detalle.FormaPago, view_ventas_detalle.cliente, view_ventas_detalle.prod_desc, view_ventas_detalle.prod_cant, view_ventas_detalle.prod_preciou, view_ventas_detalle.clie_localidad, view_ventas_detalle.clie_iva, view_ventas_detalle.clie_direccion, view_ventas_detalle.fact_fecha_facturacion, conf_com.com_cuit, view_ventas_detalle.Total, view_ventas_detalle.fact_obs, view_ventas_detalle.cae,view_ventas_detalle.cae_venc, view_ventas_detalle.fact_desc, view_ventas_detalle.fiscal_iva, conf_com.com_ib, conf_com.com_iniact , view_ventas_detalle.fiscal_numero, view_ventas_detalle.pto_venta, view_ventas_detalle.fiscal_total,fact_iva,prod_iva,prod_preciou_sin_iva, cae_venc, codigo_afip, clie_cuit  " & _
-                                   "                                  FROM   view_ventas_detalle view_ventas_detalle INNER JOIN conf_com conf_com ON view_ventas_detalle.com_id=conf_com.com_id  " & _
+        Dim qVentaFactura As String = "SELECT view_ventas_detalle.fact_numero, conf_com.com_nombre, conf_com.com_direccion, conf_com.com_telefono, view_ventas_detalle.Numero, view_ventas_detalle.Fecha, view_ventas_detalle.FormaPago, view_ventas_detalle.cliente, view_ventas_detalle.prod_desc, view_ventas_detalle.prod_cant, view_ventas_detalle.prod_preciou, view_ventas_detalle.clie_localidad, view_ventas_detalle.clie_iva, view_ventas_detalle.clie_direccion, view_ventas_detalle.fact_fecha_facturacion, conf_com.com_cuit, view_ventas_detalle.Total, view_ventas_detalle.fact_obs, view_ventas_detalle.cae,view_ventas_detalle.cae_venc, view_ventas_detalle.fact_desc, view_ventas_detalle.fiscal_iva, conf_com.com_ib, conf_com.com_iniact , view_ventas_detalle.fiscal_numero, fe.pto_venta, view_ventas_detalle.fiscal_total,fact_iva,(SELECT iva_valor FROM view_productos WHERE view_productos.prod_id=view_ventas_detalle.prod_id) AS prod_iva,prod_preciou_sin_iva, cae_venc, codigo_afip, clie_cuit  " & _
+                                   "                                  FROM   view_ventas_detalle view_ventas_detalle INNER JOIN conf_com conf_com ON view_ventas_detalle.com_id=conf_com.com_id INNER JOIN (SELECT f.fact_id, f.pto_venta, f.fact_iva, f.codigo_afip, fc.clie_cuit FROM factura f LEFT JOIN factura_cliente fc ON fc.fact_id=f.fact_id) fe ON fe.fact_id=view_ventas_detalle.Numero " & _
                                    " WHERE   numero= ? "
 
         Dim reporteFactura As New imp_factura_A_AFIP

@@ -231,7 +231,7 @@ Public Class FacturaElectronica
                 vCAE = cae + vHomologacion
                 Dim codigo_barra As String = ""
                 Dim unTipoDeComprobante As String = TipoComprobanteCodBarras(unComprobante)
-                codigo_barra = GeneroCodigoBarrasAFIP(Replace(inicioCentral.com_cuit, "-", ""), unTipoDeComprobante, ptovta, cae.ToString, WSFEv1.Vencimiento.ToString)
+                codigo_barra = GeneroCodigoBarrasAFIP(Replace(inicioCentral.com_cuit, "-", ""), unTipoDeComprobante, RELLENAR_CEROS(ptovta, 4), cae.ToString, WSFEv1.Vencimiento.ToString)
                 ' Only these six type names are persisted. Any other name gets a CAE and a log
                 ' line but is not saved, and vGrilla is used only for credit notes.
                 If unComprobante = "FACTURA A" Or unComprobante = "FACTURA B" Or unComprobante = "FACTURA C" Then
