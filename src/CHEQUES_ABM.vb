@@ -249,6 +249,17 @@ Public Class CHEQUES_ABM
 
     End Sub
 
+    Private Sub menuEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEliminar.Click
+        ' Only a saved or loaded cheque (vEdicion) can be deleted.
+        If Not vEdicion Then Exit Sub
+        If MessageBox.Show("Esta seguro que desea eliminar el cheque " & tnum.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
+        Dim micomando As New OdbcCommand("DELETE FROM cheques WHERE cheque_id = ? ", class_ConexionODBC.CONN)
+        micomando.Parameters.Add(New OdbcParameter("@cheque_id", CStr(unChequeID)))
+        micomando.ExecuteNonQuery()
+        class_ConexionODBC.CargoEventoLog("Eliminacion de Cheque", "Cheque Numero: " & tnum.Text & " | Banco: " & tbco.Text & " | Importe: " & timp.Text)
+        menuNuevo_Click(sender, e)
+    End Sub
+
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
         Me.Close()
         Me.Dispose()

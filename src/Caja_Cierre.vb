@@ -67,10 +67,10 @@ Public Class Caja_Cierre
         vmontoFinalEnCaja = vtotalPlata - vtotalEgresos
 
 
-        ' caja_monto_cierre stores the gross total (vtotalPlata), not the net after egresos. The
-        ' row is chosen by caja_estado and vCondicion, not by CAJA_ID. Without vCondicion, every
-        ' open register is closed.
-        sql = "UPDATE caja SET caja_estado='" & "CERRADA" & "', caja_fecha_cierre='" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', caja_monto_cierre='" & Convertir(vtotalPlata) & "', " & _
+        ' caja_monto_cierre stores the money left in the register (vmontoFinalEnCaja), the total the
+        ' screen shows. The row is chosen by caja_estado and vCondicion, not by CAJA_ID. Without
+        ' vCondicion, every open register is closed.
+        sql = "UPDATE caja SET caja_estado='" & "CERRADA" & "', caja_fecha_cierre='" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', caja_monto_cierre='" & Convertir(vmontoFinalEnCaja) & "', " & _
               "caja_resp_cierre='" & Replace(vclass_login.DatosUsuario, "'", "''") & "', caja_ingresos='" & Convertir(vMontoIngresoCaja) & "',caja_retiros='" & Convertir(vMontoRetiroCaja) & "',caja_gastos='" & Convertir(vMontoGastos) & "',caja_pago_prov='" & Convertir(vMontoPagoProv) & "',caja_cta_cte='" & Convertir(vMontoPagos_Cta_Cte) & "',caja_cant_consig='" & Convertir(vCantConsig) & "',caja_cant_tarjcred='" & Convertir(vCantTarCred) & "',caja_cant_ventas='" & Convertir(vCantVentas) & "',caja_tarjeta='" & Convertir(vMontoTcredito) & "',caja_efectivo='" & Convertir(vMontoEfectivo) & "',caja_cuenta_corriente='" & Convertir(vMontoCtaCte) & "' WHERE caja_estado='" & "ABIERTA" & "' " & vCondicion
 
         class_ConexionODBC.ExecuteSimple(sql)

@@ -202,6 +202,10 @@ Public Class Caja_LIST
     End Sub
 
 
+    Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
+        Me.Close()
+    End Sub
+
     Private Sub VerResumenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerResumenToolStripMenuItem.Click
 
         ' The grid has no current row when it is empty.

@@ -44,7 +44,6 @@ Public Class Cheques_Bus
     Private Sub TamanioColumnas()
         ' Column 0 is hidden but still readable by AbroCHEQUE and RetornoProducto. If the query
         ' returns fewer than eight columns, this throws into EjecutoConsulta's Catch.
-        grilla.Columns(0).Width = 0
         grilla.Columns(0).Visible = False
         grilla.Columns(1).Width = 80
         grilla.Columns(2).Width = 250

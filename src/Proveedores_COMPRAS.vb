@@ -343,8 +343,8 @@ Public Class Proveedores_COMPRAS
         vedicion = True
         ' 2, 3 and 5 are vprecio, vvar and vcant, so only edits to price, Imp or quantity
         ' recompute the row.
-        If grilla.CurrentCell.ColumnIndex = 2 Or grilla.CurrentCell.ColumnIndex = 3 Or grilla.CurrentCell.ColumnIndex = 5 Then
-            CalculoTotal(grilla.CurrentRow.Index)
+        If e.ColumnIndex = 2 Or e.ColumnIndex = 3 Or e.ColumnIndex = 5 Then
+            CalculoTotal(e.RowIndex)
         End If
     End Sub
 
@@ -429,8 +429,9 @@ Public Class Proveedores_COMPRAS
             Exit Sub
         End If
 
-        ' vctacte is refreshed only by CalculoDatosCuentaCorriente, when the total box loses focus
-        ' or the paid box changes. A negative value means more was paid than invoiced.
+        ' vctacte is refreshed here too: a total set by Proveedores_COMPRAS_IMP, or typed just before
+        ' saving, never leaves the total box. A negative value means more was paid than invoiced.
+        CalculoDatosCuentaCorriente()
         If vctacte < 0 Then
             MsgBox("El total pago no puede ser mayor que el total de factura", MsgBoxStyle.Critical, vsistema_nombre)
             Exit Sub

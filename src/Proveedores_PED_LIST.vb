@@ -60,7 +60,6 @@ Public Class Proveedores_PED_LIST
 
         grilla.Columns(6).Width = 130
 
-        grilla.Columns(7).Width = 0
         grilla.Columns(7).Visible = False
     End Sub
     Private Sub menuNuevo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles menuNuevo.Click
@@ -181,6 +180,22 @@ Public Class Proveedores_PED_LIST
         CrystalReport.AbroReporte_PEDIDO_PROVEEDOR(ped_id)
         CrystalReport.Show()
 
+    End Sub
+    Private Sub AgregarUnProductoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgregarUnProductoToolStripMenuItem.Click
+        ' Ver Entrega: the purchase that delivered the order, as Proveedores_COMPRAS stored it.
+        If grilla.CurrentRow Is Nothing Then Exit Sub
+        Dim cmd As New System.Data.Odbc.OdbcCommand("SELECT compra_id FROM pedidos WHERE ped_id = ? ", class_ConexionODBC.CONN)
+        cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("ped_id", CStr(grilla.Item(0, grilla.CurrentRow.Index).Value)))
+        Dim compra_id As Double = Val(Convert.ToString(cmd.ExecuteScalar()))
+        If compra_id = 0 Then
+            MsgBox("El pedido seleccionado aun no fue entregado", MsgBoxStyle.Information, vsistema_nombre)
+            Exit Sub
+        End If
+        CrystalReport.AbroReporte_COMPRA_PROVEEDOR(compra_id)
+        CrystalReport.Show()
+    End Sub
+    Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
+        Me.Close()
     End Sub
     Private Sub VerResumenDiarioToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
