@@ -9,6 +9,8 @@ here="$(cd "$(dirname "$0")" && pwd)"
 DB=scc_inventarios
 DB_USER=lantevia
 DB_PASS=lantevia
+REM_USER=remoto
+REM_PASS=remoto
 SUDO=""
 [ "$(id -u)" = 0 ] || SUDO=sudo
 
@@ -49,6 +51,21 @@ if [ -z "$($SUDO mysql -uroot -N -e "SHOW DATABASES LIKE '$DB'")" ]; then
 fi
 $SUDO mysql -uroot -e "CREATE USER IF NOT EXISTS '$DB_USER'@'localhost' IDENTIFIED BY '$DB_PASS';
     GRANT ALL PRIVILEGES ON $DB.* TO '$DB_USER'@'localhost';"
+
+# Stand-ins for the two outside databases of class_ConexionRemota, each loaded once from stubs/:
+# the exchange database of conf_remoto and the web shop of conf_com, with the user they share.
+for par in scc_intercambio:remoto.sql tienda_web:tienda.sql; do
+    base=${par%%:*}; sql="$here/../stubs/${par#*:}"
+    if [ -z "$($SUDO mysql -uroot -N -e "SHOW DATABASES LIKE '$base'")" ]; then
+        $SUDO mysql -uroot -e "CREATE DATABASE $base CHARACTER SET latin1 COLLATE latin1_swedish_ci"
+        if ! $SUDO mysql -uroot "$base" < "$sql"; then
+            $SUDO mysql -uroot -e "DROP DATABASE $base"
+            falla "no se pudo cargar $sql"
+        fi
+    fi
+    $SUDO mysql -uroot -e "CREATE USER IF NOT EXISTS '$REM_USER'@'localhost' IDENTIFIED BY '$REM_PASS';
+        GRANT ALL PRIVILEGES ON $base.* TO '$REM_USER'@'localhost';"
+done
 
 # ODBC data sources: scc_inventarios for the program, sccprof for the connection test and the
 # remote connection.

@@ -92,7 +92,7 @@ Public Class SUCESOS_REMOTO_LIST
 
     End Sub
 
-    Private Sub menuNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub menuNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuNuevo.Click
 
         Me.EjecutoConsulta()
     End Sub
