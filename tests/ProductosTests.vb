@@ -129,20 +129,21 @@ Public Class ProductosTests
         Dim filas As Integer
         Dim mensajes As New List(Of String)
         ' La pantalla se abre modal; la clave la pide otro dialogo mientras se atiende el primero.
-        ConDialogos(Sub() Central.SubMenuEliminacionMasiva.PerformClick(),
+        ' El mensaje final lo puede contestar cualquiera de los dos, asi que se juntan ambos.
+        mensajes.AddRange(ConDialogos(Sub() Central.SubMenuEliminacionMasiva.PerformClick(),
                     Sub(d)
                         Dim f = CType(d, Productos_ELIMINACION_MASIVA)
                         f.tbus.Text = desc
                         f.bquery.PerformClick()
                         filas = f.grilla.Rows.Count
-                        mensajes = ConDialogos(Sub() f.menuEliminar.PerformClick(),
+                        mensajes.AddRange(ConDialogos(Sub() f.menuEliminar.PerformClick(),
                                                Sub(clave)
                                                    If Not TypeOf clave Is Password_CONF Then Return
                                                    CType(clave, Password_CONF).tpas1.Text = Ayuda.Clave
                                                    Disparar(CType(clave, Password_CONF).tpas1, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
-                                               End Sub)
+                                               End Sub))
                         f.Close()
-                    End Sub)
+                    End Sub))
         Assert.Equal(1, filas)
         Assert.Contains("La eliminacion masiva concluyo correctamente", mensajes)
         Assert.Equal(0.0, Numero("SELECT count(*) FROM productos WHERE prod_id = ?", codigo))
