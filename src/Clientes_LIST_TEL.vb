@@ -1,4 +1,3 @@
-Imports System.IO
 Public Class Clientes_LIST_TEL
     Private vtitulo As String = "LISTADO DE CONTACTOS TELEFONICOS"
 
@@ -60,37 +59,7 @@ Public Class Clientes_LIST_TEL
     End Sub
 
     Private Sub Exportar()
-        Dim NroFilas As Integer = grilla.Rows.Count
-        Dim NroColumnas As Integer = grilla.Columns.Count
-        Dim archivoTemporal As String = Application.StartupPath & "\" & "contactos_list.csv"
-        Dim renglon As Object
-
-        If NroFilas = 0 Then Exit Sub
-        ' OpenWrite no trunca: se borra antes el archivo anterior.
-        File.Delete(archivoTemporal)
-        Dim Writer As New StreamWriter(File.OpenWrite(archivoTemporal), System.Text.Encoding.UTF8)
-
-        renglon = ""
-        For Columna As Integer = 0 To NroColumnas - 1
-            renglon = renglon & grilla.Columns.Item(Columna).Name & ";"
-        Next
-        renglon = Mid(renglon, 1, renglon.ToString.Length - 1)
-        Writer.WriteLine(renglon)
-
-        For Fila As Integer = 0 To NroFilas - 1
-            renglon = ""
-            For Columna As Integer = 0 To NroColumnas - 1
-                renglon = renglon & grilla.Item(Columna, Fila).Value & ";"
-            Next
-            renglon = Mid(renglon, 1, renglon.ToString.Length - 1)
-            Writer.WriteLine(renglon)
-        Next
-        Writer.Close()
-
-        Try
-            Process.Start(archivoTemporal)
-        Catch errores As Exception
-            MsgBox(errores.Message, MsgBoxStyle.Critical, errores.Source)
-        End Try
+        If grilla.Rows.Count = 0 Then Exit Sub
+        Informes_LIST.ExportarGrilla(grilla, "contactos_list")
     End Sub
 End Class
