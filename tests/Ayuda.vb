@@ -21,8 +21,9 @@ Public Module Ayuda
     End Function
 
     Public Sub IngresarAdministrador()
-        If vclass_login.Usuario_Conectado = True And vclass_login.NombreUsuario = Usuario Then Exit Sub
-        Ingresar(Usuario, Clave)
+        If Not (vclass_login.Usuario_Conectado = True And vclass_login.NombreUsuario = Usuario) Then Ingresar(Usuario, Clave)
+        ' Una base nueva no tiene depositos, y las pantallas de stock eligen el primero al abrir.
+        Valor("INSERT INTO negocios (descrip, prefijo, stock_env, stock_rec, stock_cont) SELECT 'Deposito de pruebas', 'NEG', 1, 1, 1 FROM dual WHERE NOT EXISTS (SELECT * FROM negocios WHERE stock_rec = 1)")
     End Sub
 
     ''' <summary>

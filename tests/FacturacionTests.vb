@@ -43,7 +43,8 @@ Public Class FacturacionTests
         Dim iva As Double = If(ivaInformado >= 0, ivaInformado, 21 * cantidades.Sum())
         Valor("INSERT INTO factura (fact_fecha, fact_total, fact_subtotal, fact_iva, fact_items, fact_tipo, fact_estado, fact_fpago, iva21) VALUES (NOW(), ?, ?, ?, ?, ?, 'Finalizado', 'EFECTIVO', ?)", total, total, iva, cantidades.Sum(), tipo, total)
         Dim id = CLng(Valor("SELECT LAST_INSERT_ID()"))
-        Valor("INSERT INTO factura_cliente (fact_id, clie_id, clie_nomyape, clie_direccion, clie_localidad, clie_iva, clie_cuit, clie_tipo_doc) VALUES (?, 1, ?, 'Calle 123', 'Ciudad', 'Resp. Inscripto', ?, 'CUIT')", id, "Cliente " & g, cuit)
+        Valor("INSERT INTO clientes (clie_nombres) VALUES (?)", "Cliente " & g)
+        Valor("INSERT INTO factura_cliente (fact_id, clie_id, clie_nomyape, clie_direccion, clie_localidad, clie_iva, clie_cuit, clie_tipo_doc) VALUES (?, LAST_INSERT_ID(), ?, 'Calle 123', 'Ciudad', 'Resp. Inscripto', ?, 'CUIT')", id, "Cliente " & g, cuit)
         For Each cant In cantidades
             Valor("INSERT INTO factura_detalle (fact_id, prod_id, prod_desc, prod_cant, prod_preciou, prod_preciou_sin_iva, prod_iva_xcant, prod_precos) VALUES (?, ?, ?, ?, 121, 100, ?, 50)", id, "P" & g, "Producto " & g, cant, 21 * cant)
         Next

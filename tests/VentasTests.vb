@@ -136,6 +136,8 @@ Public Class VentasTests
 
         Assert.Empty(FormaDePago(f, "PAGO COMBINADO", efectivo:="100"))
         Assert.Equal("PAGO COMBINADO", f.lformapago.Text)
+        ' El historial de una nota de credito lleva el numero fiscal, que puede coincidir con el de esta venta.
+        Dim historial = Numero("SELECT IFNULL(MAX(id), 0) FROM factura_hist")
         Dim mensajes = Responder(Sub() f.bcerrar.PerformClick())
         Assert.Empty(mensajes)
         Assert.Equal(0, f.grilla.RowCount)
@@ -148,7 +150,7 @@ Public Class VentasTests
         Assert.Equal(150.0, Numero("SELECT combinado_tar FROM factura WHERE fact_id = ?", venta))
         Assert.True(Numero("SELECT fact_numero FROM factura WHERE fact_id = ?", venta) > 0)
         Assert.Equal(1.0, Numero("SELECT COUNT(*) FROM factura_cliente WHERE fact_id = ?", venta))
-        Assert.Equal(2.0, Numero("SELECT COUNT(*) FROM factura_hist WHERE fact_id = ?", venta))
+        Assert.Equal(2.0, Numero("SELECT COUNT(*) FROM factura_hist WHERE fact_id = ? AND id > ?", venta, historial))
         Assert.Equal(8.0, Stock(p1))
         Assert.Equal(4.0, Stock(p2))
         Assert.Equal(1.0, Numero("SELECT COUNT(*) FROM productos_hist WHERE prod_id = ?", p2))
