@@ -67,12 +67,19 @@ for par in scc_intercambio:remoto.sql tienda_web:tienda.sql; do
         GRANT ALL PRIVILEGES ON $base.* TO '$REM_USER'@'localhost';"
 done
 
+# The MariaDB driver as Debian registers it (Threading=0) lets the driver manager pass calls from
+# several threads at once; Mono frees statements from its finalizer thread while the program uses
+# the same connection, which hangs or corrupts it. This entry has the driver manager serialise them.
+if ! grep -q '^\[MariaDB LanteVia\]' /etc/odbcinst.ini 2>/dev/null; then
+    printf '\n[MariaDB LanteVia]\nDescription=MariaDB Connector/ODBC, calls serialised\nDriver=libmaodbc.so\nThreading=3\n' | $SUDO tee -a /etc/odbcinst.ini >/dev/null
+fi
+
 # ODBC data sources: scc_inventarios for the program, sccprof for the connection test and the
 # remote connection.
 ini=/etc/odbc.ini
 nuevo="$( { [ -f "$ini" ] && awk '/^\[/{x=($0=="[scc_inventarios]"||$0=="[sccprof]")} !x' "$ini"; true; }
 for dsn in scc_inventarios sccprof; do
-    printf '[%s]\nDriver=MariaDB Unicode\nSERVER=localhost\nDATABASE=%s\n\n' "$dsn" "$DB"
+    printf '[%s]\nDriver=MariaDB LanteVia\nSERVER=localhost\nDATABASE=%s\n\n' "$dsn" "$DB"
 done )"
 if [ "$nuevo" != "$(cat "$ini" 2>/dev/null)" ]; then
     printf '%s\n' "$nuevo" | $SUDO tee "$ini" >/dev/null

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class Productos_EXPORT
 
     Private parametros As New List(Of String)
@@ -83,26 +81,7 @@ Public Class Productos_EXPORT
     End Sub
 
     Private Sub menuExportar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuExportar.Click
-        Exportar()
-    End Sub
-
-    ''' <summary>
-    ''' Writes the rows shown as ";" separated text to productos_export.csv in the program folder
-    ''' (overwritten on each export) and opens it with the program associated with .csv.
-    ''' </summary>
-    Private Sub Exportar()
-        Dim archivo As String = Application.StartupPath & "\productos_export.csv"
-        Using escritor As New StreamWriter(archivo, False, System.Text.Encoding.UTF8)
-            escritor.WriteLine(String.Join(";", grilla.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name)))
-            For Each fila As DataGridViewRow In grilla.Rows
-                escritor.WriteLine(String.Join(";", fila.Cells.Cast(Of DataGridViewCell).Select(Function(c) Convert.ToString(c.Value))))
-            Next
-        End Using
-        Try
-            Process.Start(archivo)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-        End Try
+        Informes_LIST.ExportarGrilla(grilla, "productos_export")
     End Sub
 
 End Class

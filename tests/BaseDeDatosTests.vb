@@ -13,7 +13,7 @@ Public Class BaseDeDatosTests
     <Fact>
     Public Sub ActualizacionLlevaElEsquemaNuevoALaVersionDelSistema()
         IngresarAdministrador()
-        Dim esquema = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src/Database/scc_inventarios.sql"))
+        Dim esquema = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(BaseDeDatosTests).Assembly.Location), "../../../../src/Database/scc_inventarios.sql"))
         Mysql("mysql -uroot -e 'DROP DATABASE IF EXISTS scc_fresca; CREATE DATABASE scc_fresca CHARACTER SET latin1; GRANT ALL ON scc_fresca.* TO lantevia@localhost' && mysql -uroot scc_fresca < " & esquema)
         Dim principal = class_ConexionODBC.CONN
         Dim base = class_ConexionODBC.vdb
