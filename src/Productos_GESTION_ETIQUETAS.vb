@@ -1,7 +1,7 @@
 Public Class Productos_GESTION_ETIQUETAS
 
     ''' <summary>What the label reports read: every product waiting in the queue.</summary>
-    Private Const vSQL_Etiquetas As String = "SELECT * FROM productos_temp ORDER BY prod_descrip"
+    Friend Const vSQL_Etiquetas As String = "SELECT * FROM productos_temp ORDER BY prod_descrip"
 
     Private Sub Productos_GESTION_ETIQUETAS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lformato.Text = "Formato: " & inicioCentral.ctic_def & "  |  Impresora: " & inicioCentral.ctic_imp_eti
@@ -13,14 +13,19 @@ Public Class Productos_GESTION_ETIQUETAS
     ''' instance after sending a product, so it also works before the form was ever shown.
     ''' </summary>
     Public Sub EjecutoConsulta()
+        MostrarCola(grilla, lcant)
+    End Sub
+
+    ''' <summary>The queue in a grid and its count; Productos_LIST_BARRAS shows the same queue.</summary>
+    Friend Shared Sub MostrarCola(ByVal unaGrilla As DataGridView, ByVal unaCantidad As Label)
         Try
             Dim dataAdapter As New Odbc.OdbcDataAdapter("SELECT prod_id as Codigo, prod_descrip as Descripcion, prod_precio as Precio FROM productos_temp ORDER BY prod_descrip", class_ConexionODBC.CONN_STRING)
             Dim tabla As New DataTable
             dataAdapter.Fill(tabla)
-            grilla.DataSource = tabla
-            grilla.Columns(0).Width = 150
-            grilla.Columns(1).Width = 450
-            lcant.Text = "Cantidad de Etiquetas: " & grilla.Rows.Count.ToString
+            unaGrilla.DataSource = tabla
+            unaGrilla.Columns(0).Width = 150
+            unaGrilla.Columns(1).Width = 450
+            unaCantidad.Text = "Cantidad de Etiquetas: " & unaGrilla.Rows.Count.ToString
         Catch ex As Exception
             MessageBox.Show("Error al abrir la base de datos" & vbNewLine & ex.Message)
         End Try
@@ -50,20 +55,31 @@ Public Class Productos_GESTION_ETIQUETAS
     End Sub
 
     Private Sub MenuContextualEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuContextualEliminar.Click
-        If grilla.RowCount = 0 Then Exit Sub
-        ' The queue has no key and may hold the same product several times: one copy is removed.
-        Dim cmd As New OdbcCommand("DELETE FROM productos_temp WHERE prod_id = ? LIMIT 1", class_ConexionODBC.CONN)
-        cmd.Parameters.Add(New OdbcParameter("", grilla.Item(0, grilla.CurrentRow.Index).Value.ToString))
-        cmd.ExecuteNonQuery()
+        QuitarEtiqueta(grilla)
         EjecutoConsulta()
     End Sub
 
     Private Sub menuVaciar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuVaciar.Click
-        If MessageBox.Show("¿Esta seguro que desea eliminar todas las etiquetas pendientes?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
-            class_ConexionODBC.ExecuteSimple("DELETE FROM productos_temp")
-            EjecutoConsulta()
-        End If
+        If VaciarCola() Then EjecutoConsulta()
     End Sub
+
+    ''' <summary>
+    ''' The queue has no key and may hold the same product several times: one copy of the product
+    ''' in the grid's current row is removed.
+    ''' </summary>
+    Friend Shared Sub QuitarEtiqueta(ByVal unaGrilla As DataGridView)
+        If unaGrilla.RowCount = 0 Then Exit Sub
+        Dim cmd As New OdbcCommand("DELETE FROM productos_temp WHERE prod_id = ? LIMIT 1", class_ConexionODBC.CONN)
+        cmd.Parameters.Add(New OdbcParameter("", unaGrilla.Item(0, unaGrilla.CurrentRow.Index).Value.ToString))
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>Empties the queue once the user confirms; tells whether it did.</summary>
+    Friend Shared Function VaciarCola() As Boolean
+        If MessageBox.Show("¿Esta seguro que desea eliminar todas las etiquetas pendientes?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Return False
+        class_ConexionODBC.ExecuteSimple("DELETE FROM productos_temp")
+        Return True
+    End Function
 
     ''' <summary>
     ''' Prints the queue in the label format of the configuration (config_tickets.ctic_def): the
