@@ -97,7 +97,7 @@ Partial Public MustInherit Class Informes_LIST
 
             If vcolumna_total <> "" Then
                 Dim suma As Object = tabla.Compute("Sum(" & vcolumna_total & ")", "")
-                ltotal.Text = vcolumna_total & ": " & Math.Round(IIf(IsDBNull(suma), 0, CDbl(suma)), inicioCentral.sys_cant_dec).ToString
+                ltotal.Text = vcolumna_total & ": " & Math.Round(If(IsDBNull(suma), 0, CDbl(suma)), inicioCentral.sys_cant_dec).ToString
             End If
         Catch ex As Exception
             MessageBox.Show("Error al abrir la base de datos" & vbCrLf & ex.Message)

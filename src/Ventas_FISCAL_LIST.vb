@@ -11,7 +11,7 @@ Public Class Ventas_FISCAL_LIST
     End Sub
 
     Protected Overrides Sub Imprimir(ByVal unaConsulta As String, ByVal unPeriodo As String)
-        CrystalReport.AbroReporte_INFORME_FISCAL(unaConsulta, vtitulo & " " & unPeriodo, vparametros.ToArray())
+        CrystalReport.AbroReporte_INFORME_FISCAL(unaConsulta, " " & unPeriodo, vparametros.ToArray())
     End Sub
 
 End Class

@@ -70,6 +70,7 @@ Partial Class inicioCentral
         Me.minforme_ventas = New System.Windows.Forms.ToolStripMenuItem
         Me.ListadoDeVentasDetalladoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ListadoDePresupuestosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripSeparator15 = New System.Windows.Forms.ToolStripSeparator
         Me.SubMenu_InfCierreCaja = New System.Windows.Forms.ToolStripMenuItem
         Me.SubMenu_InfMov_Caja = New System.Windows.Forms.ToolStripMenuItem
@@ -394,7 +395,7 @@ Partial Class inicioCentral
         '
         'InformesToolStripMenuItem
         '
-        Me.InformesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.minforme_ventas, Me.ListadoDeVentasDetalladoToolStripMenuItem, Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem, Me.ToolStripSeparator15, Me.SubMenu_InfCierreCaja, Me.SubMenu_InfMov_Caja, Me.ToolStripSeparator14, Me.InformeDeStockToolStripMenuItem, Me.InformeDeStockValorizadoToolStripMenuItem, Me.InformeDeProductosVendidosToolStripMenuItem, Me.InformeDeMovimientosDeStockToolStripMenuItem, Me.GananciaPorProveedorToolStripMenuItem, Me.InformeDeGananciaPorRubroToolStripMenuItem, Me.InformeDeGananciaPorMarcasToolStripMenuItem, Me.ToolStripSeparator16, Me.CierreZToolStripMenuItem, Me.ListadoDeVentasFiscalToolStripMenuItem, Me.ToolStripSeparator18, Me.MovimientosEconomicosToolStripMenuItem, Me.CargaDeGastosToolStripMenuItem})
+        Me.InformesToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.minforme_ventas, Me.ListadoDeVentasDetalladoToolStripMenuItem, Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem, Me.ListadoDePresupuestosToolStripMenuItem, Me.ToolStripSeparator15, Me.SubMenu_InfCierreCaja, Me.SubMenu_InfMov_Caja, Me.ToolStripSeparator14, Me.InformeDeStockToolStripMenuItem, Me.InformeDeStockValorizadoToolStripMenuItem, Me.InformeDeProductosVendidosToolStripMenuItem, Me.InformeDeMovimientosDeStockToolStripMenuItem, Me.GananciaPorProveedorToolStripMenuItem, Me.InformeDeGananciaPorRubroToolStripMenuItem, Me.InformeDeGananciaPorMarcasToolStripMenuItem, Me.ToolStripSeparator16, Me.CierreZToolStripMenuItem, Me.ListadoDeVentasFiscalToolStripMenuItem, Me.ToolStripSeparator18, Me.MovimientosEconomicosToolStripMenuItem, Me.CargaDeGastosToolStripMenuItem})
         Me.InformesToolStripMenuItem.Name = "InformesToolStripMenuItem"
         resources.ApplyResources(Me.InformesToolStripMenuItem, "InformesToolStripMenuItem")
         '
@@ -414,6 +415,11 @@ Partial Class inicioCentral
         '
         Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem.Name = "InformeDeVentasPorFechaDeCaducidadToolStripMenuItem"
         resources.ApplyResources(Me.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem, "InformeDeVentasPorFechaDeCaducidadToolStripMenuItem")
+        '
+        'ListadoDePresupuestosToolStripMenuItem
+        '
+        Me.ListadoDePresupuestosToolStripMenuItem.Name = "ListadoDePresupuestosToolStripMenuItem"
+        resources.ApplyResources(Me.ListadoDePresupuestosToolStripMenuItem, "ListadoDePresupuestosToolStripMenuItem")
         '
         'ToolStripSeparator15
         '
@@ -970,6 +976,7 @@ Partial Class inicioCentral
     Friend WithEvents mimp_pagofacil_CONF As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mListPagosImportadosPAGOFACIL As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InformeDeVentasPorFechaDeCaducidadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadoDePresupuestosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents NotifyCentral As System.Windows.Forms.NotifyIcon
     Friend WithEvents NegociosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -552,7 +552,7 @@ Public Class inicioCentral
         Ventas_GANANCIA_MARCAS.Show()
     End Sub
 
-    Private Sub ListadoDePresupuestosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ListadoDePresupuestosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListadoDePresupuestosToolStripMenuItem.Click
         Ventas_PRESUP.MdiParent = Me
         Ventas_PRESUP.Show()
     End Sub

@@ -50,11 +50,12 @@ Public Class InformesTests
     End Function
 
     ''' <summary>
-    ''' Abre el informe con su item de menu (sin item, lo muestra), pide el dia con el filtro dado, lo exporta e imprime.
+    ''' Abre el informe con su item de menu, pide el dia con el filtro dado, lo exporta e imprime.
     ''' Devuelve las filas de la prueba en la grilla (por la columna dada) y el reporte impreso.
     ''' </summary>
     Private Function Informe(ByVal item As ToolStripMenuItem, ByVal f As Informes_LIST, ByVal columna As String, Optional ByVal filtro As String = "Todos") As (filas As List(Of DataRow), reporte As DataTable)
-        If item Is Nothing Then f.Show() Else item.PerformClick()
+        item.PerformClick()
+        Assert.True(f.Visible)
         f.fecha1.Value = dia
         f.fecha2.Value = dia
         f.cfiltro.Text = filtro
@@ -105,14 +106,26 @@ Public Class InformesTests
         Dim caducidad = Informe(central.InformeDeVentasPorFechaDeCaducidadToolStripMenuItem, LanteVia.My.MyProject.Forms.Ventas_LIST_CADUCIDAD, "Cliente")
         Assert.Equal(2, caducidad.filas.Count)
 
-        ' Ningun item del menu abre los presupuestos (su manejador no tiene Handles).
-        Dim presup = Informe(Nothing, LanteVia.My.MyProject.Forms.Ventas_PRESUP, "Cliente")
+        Assert.Contains(central.ListadoDePresupuestosToolStripMenuItem, central.InformesToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem)())
+        Dim presup = Informe(central.ListadoDePresupuestosToolStripMenuItem, LanteVia.My.MyProject.Forms.Ventas_PRESUP, "Cliente")
         Assert.Equal(presupuesto, CLng(presup.filas.Single()("Nro")))
         Assert.Single(Filas(presup.reporte, "cliente"))
 
         Dim fiscal = Informe(central.ListadoDeVentasFiscalToolStripMenuItem, LanteVia.My.MyProject.Forms.Ventas_FISCAL_LIST, "Cliente")
         Assert.Equal(100.0, CDbl(fiscal.filas.Single()("Neto")))
         Assert.Single(Filas(fiscal.reporte, "cliente"))
+        Assert.StartsWith("Listado de Ventas Fiscal del ", Reporte().titulo)
+
+        ' Un periodo sin ventas deja la grilla vacia y el total en 0, sin error.
+        central.minforme_ventas.PerformClick()
+        lista = LanteVia.My.MyProject.Forms.Ventas_LIST
+        lista.fecha1.Value = dia : lista.fecha2.Value = dia : lista.menuNuevo.PerformClick()
+        Assert.Equal("Total: 171", lista.ltotal.Text)
+        lista.fecha1.Value = New Date(1980, 1, 1) : lista.fecha2.Value = New Date(1980, 1, 1)
+        Assert.Empty(Responder(Sub() lista.menuNuevo.PerformClick()))
+        Assert.Equal(0, lista.grilla.RowCount)
+        Assert.Equal("Total: 0", lista.ltotal.Text)
+        lista.Close()
     End Sub
 
     <Fact>
