@@ -71,8 +71,7 @@ Module LIBRERIAS_NOTA_CREDITO
             oCmd.Parameters.Clear()
             oCmd.CommandText = "INSERT INTO factura_hist (fact_id, hst_user, hst_accion) " & _
                                " VALUES(?, ?, ?)"
-            ' The history row is keyed by the fiscal number, not by vFactID.
-            oCmd.Parameters.Add(New OdbcParameter("@fact_id", CStr(vNumeroFiscal)))
+            oCmd.Parameters.Add(New OdbcParameter("@fact_id", CStr(vFactID)))
             oCmd.Parameters.Add(New OdbcParameter("@hst_user", vclass_login.NombreUsuario))
             oCmd.Parameters.Add(New OdbcParameter("@hst_accion", vDetalleLogAccion))
             oCmd.ExecuteNonQuery()
@@ -177,7 +176,7 @@ Module LIBRERIAS_NOTA_CREDITO
             ' transaction, so a failure there does not undo the update.
             miTransac.Commit()
 
-            class_ConexionODBC.CargoLogFacturaHIST(vNumeroFiscal, vDetalleLogAccion)
+            class_ConexionODBC.CargoLogFacturaHIST(vFactID, vDetalleLogAccion)
 
             class_ConexionODBC.CargoEventoLogQuery("Impresion de " & vNCTipo, vDetalleLogAccion, SQL_insert)
 

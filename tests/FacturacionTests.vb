@@ -177,6 +177,7 @@ Public Class FacturacionTests
         Dim numero = CLng(tique.Substring(tique.IndexOf(" Nro ") + 5, 8))
         Assert.Equal(1L, CLng(Valor("SELECT count(*) FROM factura_notas_credito WHERE fact_id = ? AND fact_tipo = 'NOTA CREDITO B' AND fiscal_numero = ? AND fiscal_total = -363", id, numero)))
         Assert.Equal(1L, CLng(Valor("SELECT count(*) FROM factura_notas_credito_det WHERE fact_id = ? AND prod_cant = 3", id)))
+        Assert.Equal(1L, CLng(Valor("SELECT count(*) FROM factura_hist WHERE fact_id = ? AND hst_accion LIKE 'Impresion de NOTA CREDITO B |%'", id)))
         Assert.Equal(13.0, CDbl(Valor("SELECT prod_stock_act FROM productos WHERE prod_id = ?", "P" & g)))
     End Sub
 
