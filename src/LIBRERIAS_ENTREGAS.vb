@@ -454,12 +454,12 @@ Module LIBRERIAS_ENTREGAS
 
         '-------------------------------------
         Dim unStockAntOri As Double = Stock_Producto_En_Lugar(unProdID, unOrigenID, tran) 'RECUPERO EL STOCK antes
-        Dim unStockNueOri As Double = unStockAntOri + unaCant
+        Dim unStockNueOri As Double = unStockAntOri - unaCant
         Dim unStockAntDes As Double = Stock_Producto_En_Lugar(unProdID, unDestinoID, tran)
 
         '-------------------------------------------------------------------
         If Controla_Stock_Dependencia(unOrigenID, tran) = 1 Then 'salgo de holanda entonces chequeo si controla
-            SUMO_STOCK_DE_UN_PRODUCTO_A_UN_LUGAR(unOrigenID, unProdID, unaCant, tran)
+            RESTO_STOCK_DE_UN_PRODUCTO_A_UN_LUGAR(unOrigenID, unProdID, unaCant, tran)
             unaForm = "Envio de Stock a " & unDestino & " |  Cantidad: " & unaCant.ToString
             CargoLogProductoHistorico(unProdID, unaForm, unStockAntOri, unStockNueOri, vclass_login.NombreUsuario, tran)
         End If
@@ -530,7 +530,7 @@ Module LIBRERIAS_ENTREGAS
     ''' <summary>
     ''' The place argument is "cod - descrip" text. When the row exists, the stored stock is
     ''' replaced by the imported quantity; otherwise the quantity becomes the first stock. History
-    ''' records the stock read before plus the quantity.
+    ''' records the stock read before and the imported quantity.
     ''' </summary>
     Public Sub AGREGO_STOCK_DE_UN_PRODUCTO_A_UN_ORIGEN(ByVal unOrigen As String, ByVal unProdID As String, ByVal unaCant As Double, ByVal tran As OdbcTransaction)
 
@@ -549,7 +549,7 @@ Module LIBRERIAS_ENTREGAS
 
         '-------------------------------------
         Dim unStockAnt As Double = Stock_Producto_En_Lugar(unProdID, unOrigenID, tran) 'RECUPERO EL STOCK antes
-        Dim unStockNue As Double = unStockAnt + unaCant
+        Dim unStockNue As Double = unaCant
 
         '-------------------------------agrego stock a ORIGEN ( segun existencia o NO del producto)
         If Existe_Producto_En_Lugar(unProdID, unOrigenID, tran) = True Then

@@ -68,8 +68,10 @@ Public Class Productos_RES
         ' Gives one row per day and movement type over the last 45 days. Several moves on the same
         ' day are summed, and the absolute value makes both purchases and sales plot as positive
         ' quantities.
-        sqlstring = "SELECT sum(abs((stock_ant-stock_nue)*-1)) as cant,fecha,forma_act FROM productos_hist where forma_act in ('Compra a Proveedor','Venta de Producto') " & _
-        " and prod_id= ? AND fecha >= DATE_SUB(CURRENT_DATE(), INTERVAL 45 DAY) group by DATE_FORMAT(fecha,'%Y-%m-%d'),forma_act order by fecha asc "
+        ' A purchase is its screen's own 'Compra a Proveedor' row (its depot row, which names the
+        ' supplier, would count it twice); a sale's row starts with 'Venta de Producto' and its number.
+        sqlstring = "SELECT sum(abs((stock_ant-stock_nue)*-1)) as cant,fecha,forma_act FROM productos_hist where (forma_act = 'Compra a Proveedor' or forma_act like 'Venta de Producto%') " & _
+        " and prod_id= ? AND fecha >= DATE_SUB(CURRENT_DATE(), INTERVAL 45 DAY) group by DATE_FORMAT(fecha,'%Y-%m-%d'),forma_act like 'Venta de Producto%' order by fecha asc "
         SqlComm = New OdbcCommand(sqlstring, class_ConexionODBC.CONN)
         ' ODBC binds ? markers by position, so parameters must be added in marker order.
         SqlComm.Parameters.Add("prod_id", unCodigo)
@@ -84,7 +86,7 @@ Public Class Productos_RES
                 cantMax = cantVal
             End If
             nota = DReader.GetString(2)
-            If nota = "Venta de Producto" Then
+            If nota.StartsWith("Venta de Producto") Then
                 LineaAventas.Add(x, cantVal) ' agrego en funcion del valor primer parametro de funcion eje de coordenadas "x"
             Else
                 LineaAcompras.Add(x, cantVal) ' agrego en funcion del valor primer parametro de funcion eje de coordenadas "x"

@@ -59,6 +59,17 @@ Public Class ProductosTests
         LanteVia.My.MyProject.Forms.CrystalReport.Close()
     End Sub
 
+    ''' <summary>Los codigos que Productos › Buscar Producto muestra para la descripcion tipeada.</summary>
+    Private Shared Function Buscados(ByVal desc As String) As List(Of String)
+        Assert.Empty(Responder(Sub() Central.SubProductoBuscar.PerformClick()))
+        Dim f = LanteVia.My.MyProject.Forms.Productos_BUS
+        Assert.Empty(Responder(Sub() f.brefresh.PerformClick()))
+        f.tbus.Text = desc
+        Dim codigos = f.grilla.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToList()
+        f.Close()
+        Return codigos
+    End Function
+
     <Fact>
     Public Sub AltaDeProductoLoGuarda()
         Dim codigo As String = "A" & Unico()
@@ -73,6 +84,8 @@ Public Class ProductosTests
         Assert.Contains("La operación fue realizada correctamente", mensajes)
         Assert.Equal(150.0, Numero("SELECT prod_pre1 FROM productos WHERE prod_id = ?", codigo))
         Assert.Equal("ALTA " & codigo, Valor("SELECT prod_descrip FROM productos WHERE prod_id = ?", codigo))
+        ' Aun sin stock en ningun deposito, la busqueda lo muestra una vez.
+        Assert.Equal({codigo}, Buscados("ALTA " & codigo))
     End Sub
 
     <Fact>
@@ -172,21 +185,42 @@ Public Class ProductosTests
         Assert.Equal(codigo, filas.Rows(0)("prod_id"))
     End Sub
 
+    ''' <summary>
+    ''' Cinco comprados por Compras y dos vendidos por la pantalla de venta; el resumen, abierto
+    ''' desde la grilla de Compras, grafica las dos cantidades.
+    ''' </summary>
     <Fact>
     Public Sub ResumenDelProductoGraficaSusComprasYVentas()
         Dim codigo As String = Producto("RESUMEN " & Unico())
-        Valor("INSERT INTO productos_hist (prod_id, forma_act, stock_ant, stock_nue) VALUES (?, 'Compra a Proveedor', 0, 5), (?, 'Venta de Producto', 5, 3)", codigo, codigo)
-        Dim f = LanteVia.My.MyProject.Forms.Productos_RES
-        f.unCodigo = codigo
+        VentanaPrincipal()
+        Central.ComprasToolStripMenuItem.PerformClick()
+        Dim c = LanteVia.My.MyProject.Forms.Proveedores_COMPRAS
+        c.cprov.Text = "Sin Especificar"
+        c.Agrego_Un_Producto_A_Grilla_EXTERNO(codigo)
+        c.grilla.CurrentCell = c.grilla.Item(5, 0)
+        c.grilla.Item(5, 0).Value = "5"
+        c.ttot.Text = "500"
+        Responder(Sub() c.menuGuardar.PerformClick())
+
+        Dim v As New VENTAS_ABM
+        v.Show()
+        v.tcan.Text = "2"
+        v.tcod.Text = codigo
+        Responder(Sub() Disparar(v, "OnKeyPress", New KeyPressEventArgs(ChrW(13))))
+        Assert.Empty(Responder(Sub() v.bcerrar.PerformClick()))
+        v.Close()
+
+        c.Agrego_Un_Producto_A_Grilla_EXTERNO(codigo)
+        c.grilla.CurrentCell = c.grilla.Item(0, 0)
         Dim ventas As Double = 0, compras As Double = 0
-        ConDialogos(Sub() f.ShowDialog(),
+        ConDialogos(Sub() c.VerResumenToolStripMenuItem.PerformClick(),
                     Sub(d)
                         Dim curvas = CType(d, Productos_RES).grafico_ventas.GraphPane.CurveList
                         ventas = curvas("Linea de Ventas").Points(0).Y
                         compras = curvas("Linea de Compras").Points(0).Y
                         d.Close()
                     End Sub)
-        f.Dispose()
+        Responder(Sub() c.Close())
         Assert.Equal(2.0, ventas)
         Assert.Equal(5.0, compras)
     End Sub
@@ -196,13 +230,7 @@ Public Class ProductosTests
         Dim desc As String = "BUSCADO " & Unico()
         Dim codigo As String = Producto(desc)
         Stock(codigo, Deposito(), 3)
-        Assert.Empty(Responder(Sub() Central.SubProductoBuscar.PerformClick()))
-        Dim f = LanteVia.My.MyProject.Forms.Productos_BUS
-        Assert.Empty(Responder(Sub() f.brefresh.PerformClick()))
-        f.tbus.Text = desc
-        Assert.Equal(1, f.grilla.Rows.Count)
-        Assert.Equal(codigo, f.grilla(0, 0).Value)
-        f.Close()
+        Assert.Equal({codigo}, Buscados(desc))
     End Sub
 
     <Fact>
@@ -252,6 +280,7 @@ Public Class ProductosTests
         Dim dep As String = Deposito()
         Dim codigo As String = Producto("CONTADO " & Unico())
         Dim otro As String = Producto("MAL CONTADO " & Unico())
+        Stock(codigo, dep, 30)
         Dim archivo As String = Path.Combine(Path.GetTempPath(), "inventario_" & Unico() & ".csv")
         File.WriteAllLines(archivo, {"Codigo;Descripcion;Cantidad", codigo & ";CONTADO;7,5", "NOEXISTE" & Unico() & ";X;3", otro & ";MAL CONTADO;muchos"})
         Assert.Empty(Responder(Sub() Central.SubProductoImportar.PerformClick()))
@@ -260,7 +289,7 @@ Public Class ProductosTests
         f.Cargar(archivo)
         Assert.Equal(3, f.grilla.Rows.Count)
         Assert.Contains("Antes de guardar la importacion debe presionar el boton Comprobar", Responder(Sub() f.MenuImportar.PerformClick()))
-        Assert.Equal(0.0, Numero("SELECT count(*) FROM productos_dep WHERE prod_id = ?", codigo))
+        Assert.Equal(30.0, Numero("SELECT prod_stock_act FROM productos_dep WHERE prod_id = ? AND dep_id = ?", codigo, dep.Split(" "c)(0)))
         f.MenuControl.PerformClick()
         Assert.Equal("Registros con Error: 2", f.lcanerr.Text)
         Dim mensajes = Responder(Sub() f.MenuImportar.PerformClick())
@@ -268,6 +297,7 @@ Public Class ProductosTests
         File.Delete(archivo)
         Assert.Contains("La importacion fue efectuada correctamente; se importaron 1 items.", mensajes)
         Assert.Equal(7.5, Numero("SELECT prod_stock_act FROM productos_dep WHERE prod_id = ? AND dep_id = ?", codigo, dep.Split(" "c)(0)))
+        Assert.Equal(1.0, Numero("SELECT count(*) FROM productos_hist WHERE prod_id = ? AND forma_act LIKE 'Importacion de Producto%' AND stock_ant = 30 AND stock_nue = 7.5", codigo))
         Assert.Equal(0.0, Numero("SELECT count(*) FROM productos_dep WHERE prod_id = ?", otro))
     End Sub
 

@@ -381,12 +381,8 @@ Public Class VentasTests
         g.Close()
     End Sub
 
-    <Fact>
-    Public Sub RecepcionSumaAlDestino()
-        Dim ori = Deposito(0)
-        Dim des = Deposito(1)
-        Dim p = Producto(100, 0)
-        Valor("INSERT INTO productos_dep (prod_id, dep_id, prod_stock_act) VALUES (?,?,4)", p, des.Split(" "c)(0))
+    ''' <summary>Una recepcion del producto desde el origen al destino, cerrada con F12.</summary>
+    Private Shared Sub Recepcion(ByVal ori As String, ByVal des As String, ByVal p As String, ByVal cantidad As Integer)
         Dim tipo = Central.ven_tipo
         Central.ven_tipo = "RECEPCION (R)"
         Try
@@ -395,13 +391,28 @@ Public Class VentasTests
             f.Show()
             f.cori.Text = ori
             f.cdes.Text = des
-            Ingreso(f, p, 5)
+            Ingreso(f, p, cantidad)
             Assert.Empty(Tecla(f, Keys.F12))
             f.Close()
         Finally
             Central.ven_tipo = tipo
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecepcionSumaAlDestinoYRestaDelOrigenQueControlaStock()
+        Dim des = Deposito(1)
+        Dim p = Producto(100, 0)
+        Valor("INSERT INTO productos_dep (prod_id, dep_id, prod_stock_act) VALUES (?,?,4)", p, des.Split(" "c)(0))
+        Recepcion(Deposito(0), des, p, 5)
         Assert.Equal(9.0, StockEn(p, des))
+
+        Dim sucursal = Deposito(1)
+        Valor("INSERT INTO productos_dep (prod_id, dep_id, prod_stock_act) VALUES (?,?,10)", p, sucursal.Split(" "c)(0))
+        Recepcion(sucursal, des, p, 2)
+        Assert.Equal(11.0, StockEn(p, des))
+        Assert.Equal(8.0, StockEn(p, sucursal))
+        Assert.Equal(1.0, Numero("SELECT COUNT(*) FROM productos_hist WHERE prod_id = ? AND forma_act LIKE 'Envio de Stock a %' AND stock_ant = 10 AND stock_nue = 8", p))
     End Sub
 
     <Fact>

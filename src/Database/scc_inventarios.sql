@@ -790,14 +790,14 @@ FROM compras c
   INNER JOIN compras_det d ON d.compra_id = c.compra_id
   INNER JOIN proveedores pr ON pr.prov_id = c.prov_id;
 
--- One row per product and place; dependencia is the name of the place whose code is dep_id.
+-- One row per product and place (one with no place for a product not yet in any); dependencia is the name of the place whose code is dep_id.
 CREATE VIEW view_productos_dep AS
 SELECT p.prod_id, p.prod_descrip, p.prod_cod_alternativo, p.prod_precos, p.prod_pre1, p.prod_pre2,
        p.prod_pre3, p.prod_habilitado, p.prov_id, pr.prov_razsoc, d.dep_id,
        COALESCE(n.descrip, dp.prov_razsoc, dc.clie_nombres, d.dep_id) AS dependencia,
        d.prod_stock_act
 FROM productos p
-  INNER JOIN productos_dep d ON d.prod_id = p.prod_id
+  LEFT JOIN productos_dep d ON d.prod_id = p.prod_id
   LEFT JOIN proveedores pr ON pr.prov_id = p.prov_id
   LEFT JOIN negocios n ON CONCAT(n.prefijo, n.id) = d.dep_id
   LEFT JOIN proveedores dp ON CONCAT(dp.prefijo, dp.prov_id) = d.dep_id
