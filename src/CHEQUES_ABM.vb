@@ -21,7 +21,7 @@ Public Class CHEQUES_ABM
 
     End Sub
 
-    Private Sub timp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub timp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles timp.KeyPress
         If e.KeyChar = "." Then e.KeyChar = ","
     End Sub
 

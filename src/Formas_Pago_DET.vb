@@ -80,9 +80,9 @@ Public Class Formas_Pago_DET
         ' The INSERT omits id, so the database assigns it; the UPDATE targets the id loaded into
         ' tcod.
         If Not vedicion Then
-            sql = "INSERT INTO " & vtabla & "(" & vcampo_desc & ",valor, fpago_id) VALUES ('" & tdes.Text.Replace("'", "''") & "', '" & tinr.Text & "','" & vfpago_id & "' )"
+            sql = "INSERT INTO " & vtabla & "(" & vcampo_desc & ",valor, fpago_id) VALUES ('" & tdes.Text.Replace("'", "''") & "', '" & Convertir(tinr.Text) & "','" & vfpago_id & "' )"
         Else
-            sql = "UPDATE " & vtabla & " SET " & vcampo_desc & "='" & tdes.Text.Replace("'", "''") & "', valor=" & tinr.Text & " WHERE " & vcampo_id & "= '" & tcod.Text.Replace("'", "''") & "'"
+            sql = "UPDATE " & vtabla & " SET " & vcampo_desc & "='" & tdes.Text.Replace("'", "''") & "', valor=" & Convertir(tinr.Text) & " WHERE " & vcampo_id & "= '" & tcod.Text.Replace("'", "''") & "'"
         End If
         ' On failure the typed values stay on screen.
         If class_ConexionODBC.ExecuteTransaction(sql) Then

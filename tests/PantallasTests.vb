@@ -213,12 +213,13 @@ Public Class PantallasTests
             EnDialogo(Sub() fp.AgregarCuotasToolStripMenuItem.PerformClick(), GetType(Formas_Pago_DET), Sub(d)
                 Dim det = CType(d, Formas_Pago_DET)
                 Assert.Equal("Pago " & g, det.ltitulo.Text)
-                det.tdes.Text = "3 cuotas" : det.tinr.Text = "10"
+                det.tdes.Text = "3 cuotas" : det.tinr.Text = "5,5"
                 Responder(Sub() det.menuGuardar.PerformClick())
+                Assert.Equal("3 cuotas 5.5", Texto(Valor("SELECT concat(descrip, ' ', valor) FROM formas_pago_det WHERE fpago_id = ?", fpago)))
                 ElijoFila(det.grilla, 0)
-                det.tinr.Text = "15"
+                det.tinr.Text = "7,5"
                 Responder(Sub() det.menuGuardar.PerformClick())
-                Assert.Equal("3 cuotas 15", Texto(Valor("SELECT concat(descrip, ' ', valor) FROM formas_pago_det WHERE fpago_id = ?", fpago)))
+                Assert.Equal("3 cuotas 7.5", Texto(Valor("SELECT concat(descrip, ' ', valor) FROM formas_pago_det WHERE fpago_id = ?", fpago)))
                 ElijoFila(det.grilla, 0)
                 Responder(Sub() det.menuEliminar.PerformClick())
                 Assert.Equal(0, CInt(Valor("SELECT count(*) FROM formas_pago_det WHERE fpago_id = ?", fpago)))
@@ -302,6 +303,10 @@ Public Class PantallasTests
         Dim banco = "Banco " & g, nro = "CH" & g
         Valor("INSERT INTO bancos (descrip) VALUES (?)", banco)
         EnPantalla(Of CHEQUES_ABM)(m.SubMenuCheques, Sub(c)
+            ' En el importe, el punto se escribe como la coma decimal.
+            Dim punto As New KeyPressEventArgs("."c)
+            Disparar(c.timp, "OnKeyPress", punto)
+            Assert.Equal(","c, punto.KeyChar)
             c.tnum.Text = nro : c.tbco.Text = banco : c.timp.Text = "1500" : c.tdes.Text = "Destino " & g : c.tobs.Text = "obs"
             c.tfecemi.Value = New Date(2024, 3, 5)
             Responder(Sub() c.botonGUARDAR.PerformClick())
