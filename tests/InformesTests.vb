@@ -14,6 +14,8 @@ Public Class InformesTests
 
     Public Sub New()
         IngresarAdministrador()
+        ' La ventana principal a la vista, para que muestre los informes que abre como hijos (MDI).
+        If Not central.Visible Then ConDialogos(Sub() central.Show(), Sub(login) login.Close())
     End Sub
 
     Private Function Fecha(ByVal unDia As Date) As String
