@@ -56,6 +56,7 @@ Public Class CHEQUES_ABM
         fc = New OdbcCommand(sqlc, class_ConexionODBC.CONN)
 
         fr = fc.ExecuteReader()
+        Try
 
 
         ' When no row matches, the fields and vEdicion keep their previous values.
@@ -77,12 +78,15 @@ Public Class CHEQUES_ABM
 
 
             vEdicion = True
+            micarga = True
 
 
         End If
 
 
-        fr.Close()
+        Finally
+            fr.Close()
+        End Try
 
         Return micarga
 
@@ -223,6 +227,7 @@ Public Class CHEQUES_ABM
             ' The string is converted implicitly to a date. Values outside the picker's 2010 to
             ' 2050 range throw.
             tfeccob.Value = unValor
+            tfeccob.Format = DateTimePickerFormat.Short
 
         End If
 
@@ -234,6 +239,7 @@ Public Class CHEQUES_ABM
             tfecemi.CustomFormat = " "
         Else
             tfecemi.Value = unValor
+            tfecemi.Format = DateTimePickerFormat.Short
 
         End If
 
