@@ -103,8 +103,14 @@ Public Class Caja_LIST
         End If
 
         'Creo el archivo que contendra los datos
-        File.Delete(pathArchivo)
-        Dim fs As Stream = File.OpenWrite(pathArchivo)
+        Dim fs As Stream = Nothing
+        Try
+            File.Delete(pathArchivo)
+            fs = File.OpenWrite(pathArchivo)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         ' Encoding.UTF8 writes a byte-order mark at the start of the file.
         Dim st As New StreamWriter(fs, Encoding.UTF8)
 
