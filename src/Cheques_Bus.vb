@@ -20,9 +20,10 @@ Public Class Cheques_Bus
             sqle7 = "SELECT cheque_id, cheque_nro as ChequeNro, descrip as Banco, cheque_dest as Destino, cheque_imp as Importe, fecha_emi as FechaEmi, fecha_cob as FechaCob, Estado FROM cheques c INNER JOIN bancos b ON c.banco_id=b.id " & Condiciones() & " ORDER BY fecha_emi "
             Dim da As Odbc.OdbcDataAdapter = New Odbc.OdbcDataAdapter(sqle7, class_ConexionODBC.CONN_STRING)
             ' The two parameters bind by position to the two "?" placeholders that Condiciones
-            ' adds, so their number and order must match. At load tbus is empty, so both are "%%".
-            da.SelectCommand.Parameters.AddWithValue("?", "%" & tbus.Text & "%")
-            da.SelectCommand.Parameters.AddWithValue("?", "%" & tbus.Text & "%")
+            ' adds, so their number and order must match. Both are "%%", so every row loads and
+            ' Aplicar_Filtro narrows them.
+            da.SelectCommand.Parameters.AddWithValue("?", "%%")
+            da.SelectCommand.Parameters.AddWithValue("?", "%%")
 
             Dim dt As DataTable = New DataTable
             da.Fill(dt)
@@ -73,9 +74,14 @@ Public Class Cheques_Bus
         rutacc = Application.StartupPath + "\cheques_list.csv"
         ' OpenWrite doesn't truncate, so deleting first keeps a longer earlier file from leaving
         ' its tail behind.
-        IO.File.Delete(rutacc)
         Dim textoo As Object, fsLogsDet As IO.Stream
-        fsLogsDet = IO.File.OpenWrite(rutacc)
+        Try
+            IO.File.Delete(rutacc)
+            fsLogsDet = IO.File.OpenWrite(rutacc)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim swLogsDet As New IO.StreamWriter(fsLogsDet, System.Text.Encoding.UTF8)
         textoo = ""
         For i = 0 To vcolumns - 1
@@ -160,7 +166,8 @@ Public Class Cheques_Bus
             Dim Condicion As String = String.Empty
             ' A row matches if Banco, ChequeNro or Destino holds the whole text, or if Banco holds
             ' every space-separated word. "Nacion Banco" matches a Banco of "Banco de la Nacion".
-            Condicion = " (([Banco] like '%" & tbus.Text.Trim & "%' ) OR ([ChequeNro] like '%" & tbus.Text.Trim & "%' ) OR ([Destino] like '%" & tbus.Text.Trim & "%' )) OR ( " & Filtro_Desc() & " )"
+            Dim vtexto As String = EscapaLike(tbus.Text.Trim)
+            Condicion = " (([Banco] like '%" & vtexto & "%' ) OR ([ChequeNro] like '%" & vtexto & "%' ) OR ([Destino] like '%" & vtexto & "%' )) OR ( " & Filtro_Desc() & " )"
             bindingSource1.Filter = Condicion
             lcant.Text = "Cantidad en Seleccion: " + grilla.Rows.Count.ToString
         Catch ex As Exception
@@ -177,12 +184,26 @@ Public Class Cheques_Bus
         For Each Palabra In Palabras
             ' Consecutive spaces give empty words, and '%%' matches any non-null Banco.
             If cadena = "" Then
-                cadena = "  ([Banco] LIKE '%" & Palabra & "%') "
+                cadena = "  ([Banco] LIKE '%" & EscapaLike(Palabra) & "%') "
             Else
-                cadena = cadena & " AND ([Banco] LIKE '%" & Palabra & "%') "
+                cadena = cadena & " AND ([Banco] LIKE '%" & EscapaLike(Palabra) & "%') "
             End If
         Next
         Filtro_Desc = cadena
+    End Function
+    Private Function EscapaLike(ByVal texto As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In texto
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
     End Function
     Private Sub AbrirProductoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbrirProductoToolStripMenuItem.Click
         If Me.grilla.RowCount = 0 Then
