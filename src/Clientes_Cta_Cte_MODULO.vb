@@ -36,7 +36,7 @@ Module Clientes_Cta_Cte_MODULO
             id = sql
             COMANDO.CommandText = sql
             COMANDO.ExecuteNonQuery()
-        ElseIf unMonto > deuda_siguiente Then
+        ElseIf unMonto > deuda_siguiente AndAlso deuda_siguiente > 0 Then
             sql = " INSERT INTO cuenta_corriente (operacion,monto,cliente_id,fact_id,fecha,caja, autoriza,comision_vendedor, negocio) VALUES ('PAGO','" & Convertir(CStr(deuda_siguiente)) & "','" & unCliente & "','" & fact_id_siguiente & "','" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "',?,?,'SI',?) "
             id = sql
             COMANDO.CommandText = sql
