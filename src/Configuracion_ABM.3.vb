@@ -323,7 +323,7 @@ Partial Public Class Configuracion_ABM
             Me.pImagenTipo.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
 
 
-            comando.Parameters.Add("", OdbcType.VarBinary).Value = ms.GetBuffer()
+            comando.Parameters.Add("", OdbcType.VarBinary).Value = ms.ToArray()
             comando.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
@@ -342,8 +342,12 @@ Partial Public Class Configuracion_ABM
 
         If openfile.ShowDialog() = DialogResult.OK Then
             strFilename = openfile.FileName
-            ' Image.FromFile keeps the file open for as long as the image is in use.
-            Me.pImagenTipo.Image = Image.FromFile(strFilename)
+            ' The file is copied into a new bitmap so it is not kept open, and the previous image is released.
+            Dim anterior As Image = Me.pImagenTipo.Image
+            Using img As Image = Image.FromFile(strFilename)
+                Me.pImagenTipo.Image = New Bitmap(img)
+            End Using
+            If anterior IsNot Nothing Then anterior.Dispose()
         End If
     End Sub
 
@@ -370,7 +374,7 @@ Partial Public Class Configuracion_ABM
         End If
         dr.Close()
         Exit Sub
-L0:     dr.Close()
+L0:     If dr IsNot Nothing Then dr.Close()
 
     End Sub
 
