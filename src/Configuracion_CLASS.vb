@@ -48,7 +48,7 @@ Public Class Configuracion_CLASS
 
         Dim sSql As String = "SELECT * from conf_facturas WHERE factura=? "
         Dim cmd As New OdbcCommand(sSql, class_ConexionODBC.CONN)
-        Dim rec As OdbcDataReader
+        Dim rec As OdbcDataReader = Nothing
 
         ' A Nothing form type becomes an empty string. It then matches only rows whose factura is
         ' empty, not every row.
@@ -58,6 +58,7 @@ Public Class Configuracion_CLASS
         ' keeps them. Rows read later overwrite them.
         InicializoValores()
         'Aquí llena la configuración
+        Try
         rec = cmd.ExecuteReader()
         While rec.Read
             ' Campo names not listed here are skipped without error. If two rows carry the same
@@ -155,7 +156,10 @@ Public Class Configuracion_CLASS
                     vcodigo.negrita = Convert.ToBoolean(rec.Item("negrita"))
             End Select
         End While
-        rec.Close()
+        Finally
+            If rec IsNot Nothing Then rec.Close()
+            cmd.Dispose()
+        End Try
 
     End Sub
 
