@@ -22,6 +22,10 @@ Public Class Configuracion_Conexion
         tbd.Text = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\ODBC\ODBC.INI\" & vsistema_DSN, "DATABASE", Nothing)
     End Sub
 
+    Private Sub Datos_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tusu.TextChanged, tpas.TextChanged, tser.TextChanged, tbd.TextChanged
+        vConexion_Test = False
+    End Sub
+
     Private Sub menuProbarCon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuProbarCon.Click
         Dim v1 As String = "sccprof"
         Dim v2, v3, v4 As String
@@ -30,8 +34,9 @@ Public Class Configuracion_Conexion
         class_ConexionODBC.vsrv = tser.Text
         v4 = tbd.Text
 
+        If class_ConexionODBC.CONN IsNot Nothing Then class_ConexionODBC.CONN.Dispose()
         class_ConexionODBC.CONN = New OdbcConnection("dsn=" + v1 + ";uid=" + v2 + ";pwd=" + v3 + ";SERVER=" + class_ConexionODBC.vsrv + ";DATABASE=" + v4 + ";OPTION=74481848")
-        class_ConexionODBC.CONN_STRING = class_ConexionODBC.CONN.ConnectionString + "pwd=" + v3
+        class_ConexionODBC.CONN_STRING = class_ConexionODBC.CONN.ConnectionString + ";pwd=" + v3
 
         Try
             ' The shared connection in class_ConexionODBC is replaced and left open; only an
