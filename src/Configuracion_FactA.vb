@@ -140,9 +140,10 @@ Public Class Configuracion_FactA
 
     Private Sub menuGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGuardar.Click
 
-        ' The check runs before any transaction is opened, so non-numeric text never reaches the
-        ' database.
-        If Not IsNumeric(tcan.Text) Then
+        ' The check runs before any transaction is opened, so text that is not a whole number never
+        ' reaches the database.
+        Dim vcan As Integer
+        If Not Integer.TryParse(tcan.Text, vcan) Then
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & "La cantidad de items por factura debe ser un numero", 16 + 0, vsistema_nombre)
             Exit Sub
         End If
