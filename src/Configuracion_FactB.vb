@@ -120,9 +120,10 @@ Public Class Configuracion_FactB
 
     Private Sub menuGuardar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuGuardar.Click
 
-        ' Non-numeric text is rejected before any transaction is opened, so the database is not
-        ' touched.
-        If IsNumeric(tcan.Text) = False Then
+        ' Text that is not a whole number is rejected before any transaction is opened, so the
+        ' database is not touched.
+        Dim vcan As Integer
+        If Integer.TryParse(tcan.Text, vcan) = False Then
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & _
                    "La cantidad de items por factura debe ser un numero", MsgBoxStyle.Critical, vsistema_nombre)
             Exit Sub
@@ -142,13 +143,13 @@ Public Class Configuracion_FactB
             ' There is no WHERE clause, so every row of conf_sistema gets this value; the setting
             ' is meant to live in a single row.
             cmd.CommandText = "UPDATE conf_sistema SET sys_can_item_fb = ?  "
-            cmd.Parameters.Add(New OdbcParameter("@can", tcan.Text))
+            cmd.Parameters.Add(New OdbcParameter("@can", CObj(vcan)))
             cmd.ExecuteNonQuery()
             miTransaction.Commit()
 
             ' The in-memory copy changes only after the commit succeeds, so a failed update leaves
             ' the value used by the rest of the program unchanged.
-            inicioCentral.sys_can_item_fb = CInt(tcan.Text)
+            inicioCentral.sys_can_item_fb = vcan
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
