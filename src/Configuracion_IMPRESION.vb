@@ -385,6 +385,11 @@ Module Configuracion_IMPRESION
             m = e.Graphics
             m.DrawString(str, unaFuente, Brushes.Black, ConversionCM_to_Pixel(x, 0), ConversionCM_to_Pixel(yj, unaFuente.Height))
 
+            If Not IsNumeric(vGrilla.Item(4, i).Value) Then
+                e.Cancel = True
+                MsgBox("El importe de la fila " & (i + 1).ToString & " no es numerico. No se imprimio la hoja.", MsgBoxStyle.Critical, "ATENCION")
+                Exit Sub
+            End If
             ' The sheet total is the plain sum of column 4 for this sheet's rows. It is printed
             ' with Double.ToString, which follows the current culture's decimal separator.
             total = total + vGrilla.Item(4, i).Value
@@ -491,6 +496,8 @@ Module Configuracion_IMPRESION
                 ' all pages.
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
 
     Public Sub ImpresionRemito_sin_precio(ByVal unNumeroVenta As Double, ByVal unTipo As String, ByVal unNombre As String, ByVal unPath As String)
@@ -559,11 +566,12 @@ Module Configuracion_IMPRESION
                     .FormatOptions = objPagina
                 End With
                 reporteFactura.Export()
-            ' This print path does not set parameter 0, unlike the two export paths above.
+            ' This print path sets parameter 0, like the two export paths above.
             Case Else
                 reporteFactura.PrintOptions.PrinterName = IIf(inicioCentral.sys_imp_Remito = "Impresora por defecto", ImpresoraPorDefecto(), inicioCentral.sys_imp_Remito)
                 reporteFactura.SetDataSource(tablaFactura)
                 reporteFactura.Refresh()
+                reporteFactura.SetParameterValue(0, inicioCentral.ctic_enc_rem)
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
     End Sub
@@ -1070,6 +1078,11 @@ Module Configuracion_IMPRESION
             m = e.Graphics
             m.DrawString(str, unaFuente, Brushes.Black, ConversionCM_to_Pixel(x, 0), ConversionCM_to_Pixel(yd, unaFuente.Height))
 
+            If Not IsNumeric(vGrilla.Item(6, i).Value) OrElse Not IsNumeric(vGrilla.Item(4, i).Value) Then
+                e.Cancel = True
+                MsgBox("El precio o importe de la fila " & (i + 1).ToString & " no es numerico. No se imprimio la hoja.", MsgBoxStyle.Critical, "ATENCION")
+                Exit Sub
+            End If
             '-Precio Unitario (SIN IVA) - LO TOMA YA CALCULADO DE LA GRILLA
             imp = vGrilla.Item(6, i).Value
             ' The net unit price is rounded first, then multiplied by the quantity and rounded

@@ -132,6 +132,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End With
         End Sub
 
+        ''' <summary>Suelta los datos del reporte.</summary>
+        Public Sub Close()
+            vTabla = Nothing
+        End Sub
+
         Public Sub SetDatabaseLogon(ByVal unUsuario As String, ByVal unaClave As String)
             ' Los datos llegan por SetDataSource; el reporte no se conecta a la base.
         End Sub
