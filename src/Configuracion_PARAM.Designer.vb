@@ -81,7 +81,7 @@ Partial Class Configuracion_PARAM
         Me.MenuEliminar.Name = "MenuEliminar"
         Me.MenuEliminar.Size = New System.Drawing.Size(70, 22)
         Me.MenuEliminar.Text = "Eliminar"
-        Me.MenuEliminar.ToolTipText = "Guardar Datos"
+        Me.MenuEliminar.ToolTipText = "Eliminar Datos"
         '
         'ToolStripSeparator1
         '
