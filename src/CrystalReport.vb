@@ -405,6 +405,8 @@ Public Class CrystalReport
 
         rptlibIVA.Refresh()
         rptlibIVA.PrintToPrinter(1, False, 0, 0)
+        rptlibIVA.Close()
+        rptlibIVA.Dispose()
     End Sub
 #End Region
 
@@ -879,6 +881,7 @@ Public Class CrystalReport
         Dim miAdaptador As Odbc.OdbcDataAdapter
         Dim miDataTable As DataTable
         Dim consulta As String = unaQuery
+        Try
 
         miAdaptador = New Odbc.OdbcDataAdapter(consulta, class_ConexionODBC.CONN_STRING)
         miDataTable = New DataTable
@@ -897,6 +900,10 @@ Public Class CrystalReport
             .FormatOptions = PDFOpts
         End With
         rptlibIVA.Export()
+        Finally
+            rptlibIVA.Close()
+            rptlibIVA.Dispose()
+        End Try
     End Sub
 
 #End Region
