@@ -93,9 +93,14 @@ Public Class Destinatarios_BUS
 
         ' OpenWrite does not truncate, so without this delete, a shorter export would keep bytes
         ' left over from the previous file.
-        System.IO.File.Delete(strArchivo)
-
-        Dim stream As System.IO.Stream = System.IO.File.OpenWrite(strArchivo)
+        Dim stream As System.IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(strArchivo)
+            stream = System.IO.File.OpenWrite(strArchivo)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, ex.Source)
+            Exit Sub
+        End Try
         Dim wr As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
         strFila = ""
@@ -154,7 +159,7 @@ Public Class Destinatarios_BUS
             Dim filtro As String = String.Empty
             ' Single quotes are doubled for the filter expression, and pasted text can still
             ' contain them. The % on both sides matches the typed text anywhere in Descripcion.
-            filtro = "([Descripcion] like '%" & Me.tbus.Text.Replace("'", "''") & "%' )  "
+            filtro = "([Descripcion] like '%" & EscaparLike(Me.tbus.Text).Replace("'", "''") & "%' )  "
 
             bindingSource1.Filter = filtro
 
@@ -164,6 +169,18 @@ Public Class Destinatarios_BUS
             MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
         End Try
     End Sub
+
+    Private Function EscaparLike(ByVal texto As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In texto
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     Public Function Recupero_Seleccion() As String
         ' Needs a current row. Returns "code - description".
