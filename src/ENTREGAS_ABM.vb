@@ -187,6 +187,7 @@ Public Class ENTREGAS_ABM
 
             unProd = New Productos_CLASS(tcod.Text)
             VerificoPrecioManual(unProd)
+            VerificoCodigoBultos(unProd)
             VerificoALERTA_STOCK_CRITICO(unProd)
             If VerificoALERTA_STOCK(unProd) Then AgregoProductoEnGrilla(unProd)
             tcod.Text = ""
@@ -861,7 +862,11 @@ Public Class ENTREGAS_ABM
             unFrmEntregas_Cant_Man.Dispose()
 
             vControlaSTockDep = Controla_Stock_Dependencia(Me.cori.Text)
-            If Not VALIDO_ANTES(grilla(vcol_codigo, grilla.CurrentRow.Index).Value, cori.Text, vControlaSTockDep) Then Exit Sub
+            Dim vcanTecleada As String = tcan.Text
+            tcan.Text = CStr(cantidad_new - cantidad_anterior)
+            Dim vValidoEdicion As Boolean = VALIDO_ANTES(grilla(vcol_codigo, grilla.CurrentRow.Index).Value, cori.Text, vControlaSTockDep)
+            tcan.Text = vcanTecleada
+            If Not vValidoEdicion Then Exit Sub
 
             ' The grid changes only when the quantity or the description actually changed.
             If cantidad_anterior <> cantidad_new Or descrip_anterior <> descrip_new Then
@@ -963,6 +968,7 @@ Public Class ENTREGAS_ABM
             oData.Close()
             ActualizoDatosEnPantalla()
         Catch ex As System.Exception
+            oData.Close()
             MessageBox.Show("Se produjo el siguiente error:" & vbNewLine & ex.Message, vsistema_nombre)
         End Try
     End Sub
