@@ -110,11 +110,11 @@ Public Class ENTREGA_Class
             venta_descuentos = Convert.ToDouble(unDR("fact_desc"))
             ' The stored discount is an amount and is turned into a percentage of the subtotal, so
             ' descuentos_porc and intereses_porc hold percentages after this load. For example, a
-            ' subtotal of 200 with fact_desc 10 gives 5. A zero subtotal does not throw, because
-            ' Double division yields NaN or infinity instead.
-            venta_descuentos = Math.Round((venta_descuentos * 100) / venta_subtotal, 2)
+            ' subtotal of 200 with fact_desc 10 gives 5. A zero subtotal gives 0 for both
+            ' percentages.
+            venta_descuentos = If(venta_subtotal = 0, 0.0, Math.Round((venta_descuentos * 100) / venta_subtotal, 2))
             venta_intereses = Convert.ToDouble(unDR("fact_recargo"))
-            venta_intereses = Math.Round((venta_intereses * 100) / venta_subtotal, 2)
+            venta_intereses = If(venta_subtotal = 0, 0.0, Math.Round((venta_intereses * 100) / venta_subtotal, 2))
             venta_cliente_desc = Convert.ToString(unDR("clie_nomyape"))
             venta_cliente_id = Convert.ToDouble(unDR("clie_id"))
             venta_entrega_forma = Convert.ToString(unDR("fact_envio"))
@@ -141,13 +141,16 @@ Public Class ENTREGA_Class
             venta_combinado_tar = Convert.ToDouble(unDR("combinado_tar"))
             venta_devol_stock = Convert.ToString(unDR("devol_stock"))
 
-            ' The fiscal fields are only overwritten when present, so a sale without fiscal data
-            ' keeps 0 and Date.MinValue from a fresh instance, or the values from an earlier load.
+            ' A sale without fiscal data gets 0 and Date.MinValue for the fiscal fields.
             If Not IsDBNull(unDR("fiscal_numero")) Then
                 venta_numero_fis = Convert.ToDouble(unDR("fiscal_numero"))
+            Else
+                venta_numero_fis = 0
             End If
             If Not IsDBNull(unDR("fact_fecha_facturacion")) Then
                 venta_fecha_fis = Convert.ToDateTime(unDR("fact_fecha_facturacion"))
+            Else
+                venta_fecha_fis = Date.MinValue
             End If
 
         End If
@@ -234,6 +237,9 @@ Public Class ENTREGA_Class
         Try
             Comando.Transaction = tran
             For Each row As System.Data.DataRow In dt.Rows
+                unStockActual = LIBRERIAS.Stock_Producto(row("prod_id"), tran)
+                Stock_Nvo = unStockActual + row("prod_cant")
+
                 ' The quantity marker comes before the product marker, which is why prod_cant is
                 ' added before prod_id.
                 SqlC = "UPDATE productos set prod_stock_act= prod_stock_act + ? where prod_id= ? "
@@ -242,9 +248,6 @@ Public Class ENTREGA_Class
                 AgregarParametro(Comando, "@prod_cant", row("prod_cant"))
                 AgregarParametro(Comando, "@prod_id", row("prod_id"))
                 Comando.ExecuteNonQuery()
-
-                unStockActual = LIBRERIAS.Stock_Producto(row("prod_id"), tran)
-                Stock_Nvo = unStockActual + row("prod_cant")
 
                 SqlC = " INSERT INTO productos_hist (prod_id, forma_act,stock_ant, stock_nue, usuario, host) " & _
                 " VALUES (?, 'Devolucion de Stock', ?, ?   ,?, ?) "
