@@ -80,12 +80,16 @@ Public Class FacturaElectronica
 
             End If
         Catch ex As Exception
-            ' Exceptions for which the component recorded no Excepcion are neither logged nor
-            ' shown to the user.
+            ' Exceptions for which the component recorded no Excepcion are logged and shown
+            ' with the exception message.
             If WSAA.Excepcion <> "" Then
                 vLogWSAA = vLogWSAA + vbCrLf + "ERROR: " + WSAA.Traceback
                 CargoEventoLogQuery("Error WSAA Connect", Err.Description, vLogWSAA)
                 MsgBox("WSAA ERROR: " + WSAA.Traceback + vbCrLf + "Detalle de Excepcion" + WSAA.Excepcion, MsgBoxStyle.Exclamation, vsistema_nombre)
+            Else
+                vLogWSAA = vLogWSAA + vbCrLf + "ERROR: " + ex.Message
+                CargoEventoLogQuery("Error WSAA Connect", ex.Message, vLogWSAA)
+                MsgBox("WSAA ERROR: " + ex.Message, MsgBoxStyle.Exclamation, vsistema_nombre)
             End If
         End Try
     End Sub
@@ -189,7 +193,7 @@ Public Class FacturaElectronica
             If vVenta.venta_IVA0 <> 0 Then
                 iva_id = 3
                 ' A zero-rate line sends the whole amount as the base and 0 as the tax.
-                iva_base_imp = vVenta.venta_IVA0.ToString
+                iva_base_imp = Convertir(CStr(vVenta.venta_IVA0)).ToString
                 iva_importe = 0.ToString
                 ok = WSFEv1.AgregarIva(iva_id, iva_base_imp, iva_importe)
             End If
