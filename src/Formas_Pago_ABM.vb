@@ -112,13 +112,13 @@ Public Class Formas_Pago_ABM
 
         If Not vedicion Then
 
-            sql = "INSERT INTO " & vtabla & "(" & vcampo_desc & ",orden) VALUES ('" & Me.tdes.Text.Replace("'", "''") & "', " & Me.tord.Text & " )"
+            sql = "INSERT INTO " & vtabla & "(" & vcampo_desc & ",orden) VALUES ('" & Me.tdes.Text.Replace("'", "''") & "', " & CDbl(Me.tord.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " )"
 
         Else
 
             sql = "UPDATE " & vtabla & " SET " & vcampo_desc & _
                 "='" & Me.tdes.Text.Replace("'", "''") & "', " & _
-                "orden=" & Me.tord.Text & _
+                "orden=" & CDbl(Me.tord.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                 " WHERE " & vcampo_id & "= '" & Me.tcod.Text.Replace("'", "''") & "'"
         End If
 
