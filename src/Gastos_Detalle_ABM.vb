@@ -127,10 +127,11 @@ Public Class Gastos_Detalle_ABM
             Dim rta As MsgBoxResult
             rta = MessageBox.Show("Esta seguro que desea eliminar el gasto " & Me.tdes.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             If rta = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(comando)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(comando) Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -153,8 +154,14 @@ Public Class Gastos_Detalle_ABM
         Dim fileName As String = Application.StartupPath & "\" & vtitulo & ".csv"
         ' OpenWrite does not truncate an existing file, so the old export is deleted first to
         ' avoid leftover bytes from a longer previous file.
-        File.Delete(fileName)
-        Dim oStream As Stream = System.IO.File.OpenWrite(fileName)
+        Dim oStream As Stream
+        Try
+            File.Delete(fileName)
+            oStream = System.IO.File.OpenWrite(fileName)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim writer As New StreamWriter(oStream, Encoding.UTF8)
         Dim strLine As Object = ""
         For i As Object = 0 To (lcolumnas - 1)
@@ -168,7 +175,7 @@ Public Class Gastos_Detalle_ABM
 
         For ifila As Object = 0 To (lfilas - 1)
             For i As Object = 0 To (lcolumnas - 1)
-                strLine = strLine & grilla.Item(i, ifila).Value & ";"
+                strLine = strLine & CampoCsv(grilla.Item(i, ifila).Value) & ";"
             Next
             strLine = Mid(strLine, 1, strLine.ToString.Length - 1)
             writer.WriteLine(strLine)
@@ -181,5 +188,13 @@ Public Class Gastos_Detalle_ABM
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
+
+    Private Function CampoCsv(ByVal valor As Object) As String
+        Dim texto As String = Convert.ToString(valor)
+        If texto.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & texto.Replace("""", """""") & """"
+        End If
+        Return texto
+    End Function
 
 End Class
