@@ -144,10 +144,11 @@ Public Class IVA_Tipos
             ' Button2 (No) is the default, so pressing Enter does not delete.
             resp = MessageBox.Show("Esta seguro que desea eliminar el item " & tdes.Text & "?", mod_declaraciones.vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If resp = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(consulta)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(consulta) Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
 
