@@ -31,7 +31,7 @@ Public Class Informe_Stock_MOV
             ' as prod_desc.
             sql = "SELECT prod_id as Codigo, prod_desc as Producto, sum(cantvend) as CantVend, sum(cantcomp) as CantComp, (sum(cantcomp)-sum(cantvend)) as Diferencia from " & _
             " (SELECT prod_id, prod_desc, prod_cant as CantVend ,0 as CantComp, fact_fecha as fecha FROM factura_detalle fd INNER JOIN factura f ON (f.fact_id=fd.fact_id) " & _
-            "   UNION  SELECT prod_id, prod_descrip, 0, prod_cant, compra_fecha  FROM compras_det cd INNER JOIN compras c ON (c.compra_id=cd.compra_id)  )  as foo " & _
+            "   UNION ALL  SELECT prod_id, prod_descrip, 0, prod_cant, compra_fecha  FROM compras_det cd INNER JOIN compras c ON (c.compra_id=cd.compra_id)  )  as foo " & _
             Condiciones() & _
             "  GROUP by prod_id"
 
@@ -100,6 +100,7 @@ Public Class Informe_Stock_MOV
     Private Sub Exportar()
         Dim fila As Integer = grilla.Rows.Count
         Dim columna As Integer = grilla.Columns.Count
+        If columna = 0 Then Exit Sub
 
 
         Dim path As String = Application.StartupPath + "\productos_dif" + ".csv"
@@ -111,6 +112,7 @@ Public Class Informe_Stock_MOV
         Dim os As Stream = File.OpenWrite(path)
         Dim wr As StreamWriter = New StreamWriter(os, System.Text.Encoding.UTF8)
         Dim texto = ""
+        Try
 
         For i = 0 To columna - 1
             texto = texto & grilla.Columns.Item(i).Name & ";"
@@ -132,7 +134,9 @@ Public Class Informe_Stock_MOV
             texto = Nothing
         Next
 
-        wr.Close()
+        Finally
+            wr.Close()
+        End Try
 
         Try
             ' Opens the file with the program associated with .csv.
