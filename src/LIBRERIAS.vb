@@ -1595,6 +1595,7 @@ Module LIBRERIAS
             Configuracion_ABM.Cursor = Cursors.Default
             MsgBox("La importacion fue efectuada correctamente", MsgBoxStyle.Information, vsistema_nombre)
             tran.Commit()
+            mrv = True
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & sql, MsgBoxStyle.Critical, vsistema_nombre)
             Try : tran.Rollback() : Catch : End Try
@@ -1685,6 +1686,7 @@ Module LIBRERIAS
             Configuracion_ABM.Cursor = Cursors.Default
             MsgBox("La importacion fue efectuada correctamente", MsgBoxStyle.Information, vsistema_nombre)
             tran.Commit()
+            mrv = True
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & sql, MsgBoxStyle.Critical, vsistema_nombre)
             Try : tran.Rollback() : Catch : End Try
@@ -1806,7 +1808,7 @@ Module LIBRERIAS
     End Function
     ''' <summary>
     ''' The increment runs on CONN under tran, so tran has to belong to CONN. A failure is shown in
-    ''' a message box and not rethrown, so NumeracionTalonario still returns the number it read.
+    ''' a message box and rethrown, so NumeracionTalonario returns no number.
     ''' </summary>
     Sub SiguienteNumeracionTalonario(ByVal unTalonario As String, ByVal tran As OdbcTransaction)
         'esta funcion realiza la actualizacion del numero de talonario
@@ -1819,6 +1821,7 @@ Module LIBRERIAS
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
+            Throw
         End Try
     End Sub
     Sub LlenoCombo_Estados_Factura2(ByRef unCombo As ComboBox, ByVal unEstadoActual As String)
@@ -2035,7 +2038,7 @@ Module LIBRERIAS
         Exit Function
 mal:
         Recupero_ULTIMA_VENTA = 0
-        reg.Close()
+        If reg IsNot Nothing Then reg.Close()
     End Function
     Sub AgregoMarca(ByVal unaMarca As String, ByVal tran As OdbcTransaction)
         Dim cmd As New OdbcCommand()
@@ -2430,7 +2433,7 @@ mal:
             ' This adds prod_cant relative to the stored value, not by writing vStockNuevo. The
             ' stored stock therefore ends at vstockAnt + vCant only while nothing else changes the
             ' row within tran.
-            AUX = "UPDATE productos set prod_stock_act= prod_stock_act + '" & vCant & "' where prod_id= ? "
+            AUX = "UPDATE productos set prod_stock_act= prod_stock_act + '" & Convertir(vCant) & "' where prod_id= ? "
             cmd.CommandText = AUX
             cmd.Parameters.Clear()
             cmd.Parameters.Add(Parametro(VProdID))
