@@ -95,6 +95,7 @@ Module LIBRERIA_FACTURACION_ELEC
             End If
 
         Catch ex As Exception
+            MessageBox.Show("Error al solicitar el CAE: " & ex.Message)
         End Try
 
     End Sub
