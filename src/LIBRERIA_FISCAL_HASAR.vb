@@ -303,7 +303,7 @@ Module LIBRERIA_FISCAL_HASAR
             ' PASANDO LOS DATOS DEL CLIENTE
 
             ImpresoraHasar.DatosCliente(Left(unaVenta.cliente_desc_venta, 40), unaVenta.cliente_cuit, TipoDocumento_Cliente(unaVenta.cliente_tipo_doc), CategoriaIVA_Cliente(unaVenta.cliente_iva_venta), Left(unaVenta.cliente_dir_venta, 40))
-            ImpresoraHasar.DocumentoDeReferencia(1) = "0001-00000001"
+            ImpresoraHasar.DocumentoDeReferencia(1) = unNroFacturaOriginal
             ImpresoraHasar.AbrirDNFH(NOTA_CREDITO_B)
             ' INGRESANDO LOS PRODUCTOS
             For i = 0 To unaGrilla.Rows.Count - 1
@@ -318,7 +318,7 @@ Module LIBRERIA_FISCAL_HASAR
             unTotal = unaVenta.total_venta
 
             ImpresoraHasar.ImprimirPago(unaVenta.forma_de_pago, unTotal)
-            UltimaNotaCredito = ImpresoraHasar.UltimoDocumentoFiscalBC
+            UltimaNotaCredito = ImpresoraHasar.UltimaNotaCreditoBC
 
             ImpresoraHasar.CerrarDNFH()
             ImpresoraHasar.Finalizar()

@@ -14,7 +14,7 @@ Namespace FiscalPrinterLib
         Private Shared ReadOnly ArchivoTickets As String = AppDomain.CurrentDomain.BaseDirectory & "hasar_fiscal.txt"
         Private Shared ReadOnly ArchivoContadores As String = AppDomain.CurrentDomain.BaseDirectory & "hasar_contadores.txt"
 
-        ' Contadores A, BC, NCA y Z, y los acumulados desde el ultimo cierre Z.
+        ' Contadores A, BC, NCA, NCBC y Z, y los acumulados desde el ultimo cierre Z.
         Private vContadores As New Dictionary(Of String, Double)
         Private vRespuesta As New Dictionary(Of Integer, String)
         Private vReferencia As New Dictionary(Of Integer, String)
@@ -122,6 +122,12 @@ Namespace FiscalPrinterLib
             End Get
         End Property
 
+        Public ReadOnly Property UltimaNotaCreditoBC() As Long
+            Get
+                Return Ultimo("NCBC")
+            End Get
+        End Property
+
         Public Sub CerrarComprobanteFiscal()
             CierroDocumento(False)
         End Sub
@@ -156,6 +162,8 @@ Namespace FiscalPrinterLib
             Select Case unTipo
                 Case 82
                     vClase = "NCA"
+                Case 83
+                    vClase = "NCBC"
                 Case 65, 48, 97, 68
                     vClase = "A"
                 Case Else
