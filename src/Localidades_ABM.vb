@@ -185,7 +185,7 @@ Public Class Localidades_ABM
 
         For r = 0 To canReg - 1
             For i = 0 To canCol - 1
-                Detalle = Detalle & grilla.Item(i, r).Value & ";"
+                Detalle = Detalle & CampoCsv(grilla.Item(i, r).Value) & ";"
             Next
             Detalle = Mid(Detalle, 1, Detalle.ToString.Length - 1)
             wr.WriteLine(Detalle)
@@ -201,5 +201,13 @@ Public Class Localidades_ABM
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
+
+    Private Function CampoCsv(ByVal valor As Object) As String
+        Dim texto As String = Convert.ToString(valor)
+        If texto.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & texto.Replace("""", """""") & """"
+        End If
+        Return texto
+    End Function
 
 End Class
