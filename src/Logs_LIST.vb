@@ -82,33 +82,43 @@ Public Class Logs_LIST
         Dim fs As Stream = File.OpenWrite(ficheroCSV)
         Dim ficheroEsc As New StreamWriter(fs, System.Text.Encoding.UTF8)
         Dim str As Object = ""
+        Try
 
         'escribo los nombres de las columnas
         For i As Integer = 0 To columnas - 1 Step 1
             str = str & grilla.Columns.Item(i).Name & ";"
         Next
         ' Mid removes the trailing separator.
-        str = Mid(str, 1, str.ToString.Length - 1)
+        str = Mid(str, 1, Math.Max(0, str.ToString.Length - 1))
         ficheroEsc.WriteLine(str)
         str = Nothing
 
         'escribo los datos
         For f As Integer = 0 To filas - 1 Step 1
             For c As Integer = 0 To columnas - 1 Step 1
-                str = str & grilla.Item(c, f).Value & ";"
+                str = str & CampoCSV("" & grilla.Item(c, f).Value) & ";"
             Next
             str = Mid(str, 1, str.ToString.Length - 1)
             ficheroEsc.WriteLine(str)
             str = Nothing
         Next
 
-        ficheroEsc.Close()
+        Finally
+            ficheroEsc.Close()
+        End Try
         Try
             Process.Start(ficheroCSV)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
+
+    Private Function CampoCSV(texto As String) As String
+        If texto.Contains(";") OrElse texto.Contains("""") OrElse texto.Contains(vbCr) OrElse texto.Contains(vbLf) Then
+            Return """" & texto.Replace("""", """""") & """"
+        End If
+        Return texto
+    End Function
 
     Private Sub menuSalir_Click(sender As Object, e As EventArgs) Handles menuSalir.Click
         Me.Close()
