@@ -143,8 +143,14 @@ Public Class Marcas_ABM
         Dim columnatotal As Integer = grilla.Columns.Count
         ' OpenWrite does not truncate, so deleting first stops leftover bytes from a longer
         ' earlier export.
-        System.IO.File.Delete(ruta) ' Elimina el archivo si existe.
-        Dim fstream As IO.Stream = System.IO.File.OpenWrite(ruta) ' Abre un Stream para escribir el archivo CSV.
+        Dim fstream As IO.Stream
+        Try
+            System.IO.File.Delete(ruta) ' Elimina el archivo si existe.
+            fstream = System.IO.File.OpenWrite(ruta) ' Abre un Stream para escribir el archivo CSV.
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ATENCION")
+            Exit Sub
+        End Try
         Dim sw As New System.IO.StreamWriter(fstream, System.Text.Encoding.UTF8) ' Abre un UTF8 StreamWriter para el fichero resultado
         Dim cadena
         'Nombre de columnas
@@ -159,7 +165,7 @@ Public Class Marcas_ABM
         cadena = Nothing
         For i = 0 To filatotal - 1
             For j = 0 To columnatotal - 1
-                cadena = cadena & grilla.Item(j, i).Value & ";"
+                cadena = cadena & CampoCsv(grilla.Item(j, i).Value) & ";"
             Next
             cadena = Mid(cadena, 1, cadena.ToString.Length - 1)
             sw.WriteLine(cadena)
@@ -174,4 +180,11 @@ Public Class Marcas_ABM
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
+    Private Function CampoCsv(ByVal valor As Object) As String
+        Dim texto As String = If(valor Is Nothing, "", valor.ToString())
+        If texto.Contains(";") OrElse texto.Contains("""") OrElse texto.Contains(vbCr) OrElse texto.Contains(vbLf) Then
+            texto = """" & texto.Replace("""", """""") & """"
+        End If
+        Return texto
+    End Function
 End Class
