@@ -10,6 +10,10 @@ Public Class Movimientos_ECONOMICOS
     ''' authorizing user for customer and supplier account payments.
     ''' </summary>
     Private vautoriza As String
+    ''' <summary>
+    ''' True when the last statement run by GuardoMovimientoCaja_SQL was committed.
+    ''' </summary>
+    Private vguardado_ok As Boolean
     Private Sub Ventas_MOVIM_CAJA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so Escape closes the form from any control.
         If e.KeyChar = Chr(Keys.Escape) Then e.Handled = True : Me.Close()
@@ -157,6 +161,7 @@ Public Class Movimientos_ECONOMICOS
             ' Values bind to the ? markers by position, so this order must match the column list:
             ' description, amount, user, detail id, business.
             GuardoMovimientoCaja_SQL(vsql, tgas_det.Text, Convertir(tgas_monto.Text), vclass_login.NombreUsuario, CStr(xgasto_det_id), inicioCentral.sys_negocio)
+            If Not vguardado_ok Then Exit Sub
             xdet_evento = "Nuevo Gasto $ " & tgas_monto.Text & "  |  Descipcion: " & tgas_det.Text & "  |  Tipo Gasto: " & cgas.Text
             class_ConexionODBC.CargoEventoLog("Alta de Gasto", xdet_evento)
         End If
@@ -169,6 +174,7 @@ Public Class Movimientos_ECONOMICOS
             vsql = "INSERT INTO caja_retiros (ret_descrip, ret_monto,caja,usuario, negocio) " & _
                    "VALUES ( ?,?,'NO',?,? ) "
             GuardoMovimientoCaja_SQL(vsql, tretiro_det.Text, Convertir(tretiro_monto.Text), vclass_login.NombreUsuario, inicioCentral.sys_negocio)
+            If Not vguardado_ok Then Exit Sub
             xdet_evento = "Nuevo Retiro de Caja $ " & tretiro_monto.Text & "  |  Descipcion: " & tretiro_det.Text
             class_ConexionODBC.CargoEventoLog("Alta de Retiro de Caja", xdet_evento)
         End If
@@ -181,6 +187,7 @@ Public Class Movimientos_ECONOMICOS
             vsql = "INSERT INTO caja_ingresos (ing_descrip, ing_monto,caja,usuario, negocio) " & _
                    "VALUES ( ?,?,'NO',?,? ) "
             GuardoMovimientoCaja_SQL(vsql, ting_det.Text, Convertir(ting_mon.Text), vclass_login.NombreUsuario, inicioCentral.sys_negocio)
+            If Not vguardado_ok Then Exit Sub
             xdet_evento = "Nuevo Ingreso de Caja $ " & ting_mon.Text & "  |  Descipcion: " & ting_det.Text
             class_ConexionODBC.CargoEventoLog("Alta de Ingreso de Caja", xdet_evento)
         End If
@@ -223,7 +230,7 @@ Public Class Movimientos_ECONOMICOS
     End Sub
     ''' <summary>
     ''' Runs one parameterized statement in its own transaction. Errors are shown and rolled back,
-    ''' not rethrown, so the caller still writes the event log and closes the form.
+    ''' not rethrown; vguardado_ok tells the caller whether the statement was saved.
     ''' </summary>
     Private Sub GuardoMovimientoCaja_SQL(ByVal unSQL As String, ByVal ParamArray valores() As Object)
         Dim comm1 As New OdbcCommand
@@ -243,7 +250,9 @@ Public Class Movimientos_ECONOMICOS
             Next
             comm1.ExecuteNonQuery()
             tran.Commit()
+            vguardado_ok = True
         Catch ex As Exception
+            vguardado_ok = False
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, vsistema_nombre)
             Try
                 ' Wrapped in its own Try so that a failed rollback does not replace the error
@@ -280,7 +289,7 @@ Public Class Movimientos_ECONOMICOS
     Private Sub COMBO_CLIENTE_IndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cclie.SelectedIndexChanged
         Dim vbalance_clie As Double
         Dim vcliente_id As Double
-        If cclie.Text <> "Seleccione" Then vcliente_id = LIBRERIAS.Recupero_CLIENTE_ID(cclie.Text) Else lprov_deuda.Text = "Deuda $ 0"
+        If cclie.Text <> "Seleccione" Then vcliente_id = LIBRERIAS.Recupero_CLIENTE_ID(cclie.Text) Else lclie_deuda.Text = "Deuda $ 0"
         If cclie.Text <> "Seleccione" Then
             ' Same rule as for suppliers. Example: paid 1000, owed 1200, gives -200 and "Deuda
             ' $200".
