@@ -37,12 +37,16 @@ Public Class Negocios_HABILITA_REMOTO
         sSQL = "SELECT act_remoto, act_remoto_negocio FROM negocios WHERE id ='" & vNegocioID & "' "
         cm = New System.Data.Odbc.OdbcCommand(sSQL, class_ConexionODBC.CONN)
         dr = cm.ExecuteReader()
-        If dr.Read Then
-            ' Checked is set before Text, so the CheckedChanged handler runs before the name loads
-            ' and cannot clear it. A nonzero act_remoto checks the box.
-            tsinc.Checked = dr.GetInt16(0)
-            tneg.Text = dr.GetString(1)
-        End If
-        dr.Close()
+        Try
+            If dr.Read Then
+                ' Checked is set before Text, so the CheckedChanged handler runs before the name loads
+                ' and cannot clear it. A nonzero act_remoto checks the box.
+                tsinc.Checked = dr.GetInt16(0)
+                tneg.Text = dr.GetString(1)
+            End If
+        Finally
+            dr.Close()
+            cm.Dispose()
+        End Try
     End Sub
 End Class
