@@ -103,9 +103,14 @@ Public Class PAGOS_IMORT_LIST_RAPIPAGO
         End If
         ' The file is deleted first because OpenWrite does not truncate; a shorter export would
         ' otherwise keep the old file's trailing bytes.
-        File.Delete(archivoTemporal)
-
-        Dim Stream As Stream = File.OpenWrite(archivoTemporal)
+        Dim Stream As Stream = Nothing
+        Try
+            File.Delete(archivoTemporal)
+            Stream = File.OpenWrite(archivoTemporal)
+        Catch errores As IOException
+            MsgBox(errores.Message, MsgBoxStyle.Critical, errores.Source)
+            Exit Sub
+        End Try
         Dim Writer As New StreamWriter(Stream, System.Text.Encoding.UTF8)
 
         renglon = ""
