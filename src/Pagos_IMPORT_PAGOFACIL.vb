@@ -164,6 +164,10 @@ Public Class Pagos_IMPORT_PAGOFACIL
             ' The whole file is read into varrText first. Nuevo then clears the grid before the
             ' header, trailer and records are processed.
             Nuevo()
+            If varrText.Count = 0 Then
+                MsgBox("Error, el archivo seleccionado es incorrecto. " & vbCrLf & vbCrLf & "Verifique el archivo seleccionado.", MsgBoxStyle.Critical, vsistema_nombre)
+                Exit Sub
+            End If
             PROCESO_CABECERA()
             PROCESO_COLA()
             PROCESO_REGISTROS()
@@ -211,17 +215,17 @@ Public Class Pagos_IMPORT_PAGOFACIL
 
         Next unaLinea
 
-        If VALIDO_LINEA(una_Cola) = False Then
-            Exit Sub
-        End If
-
         If una_Cola = "" Then
             MsgBox("Error, No se encontro la cola del archivo. " & vbCrLf & vbCrLf & "Verifique el archivo seleccionado.", MsgBoxStyle.Critical, vsistema_nombre)
             Exit Sub
         End If
 
+        If VALIDO_LINEA(una_Cola) = False Then
+            Exit Sub
+        End If
+
         ' The record count is characters 16 to 22 of the trailer: "0000042" shows as 42.
-        If IsNumeric(Int(Mid(una_Cola, 16, 7))) Then
+        If IsNumeric(Mid(una_Cola, 16, 7)) Then
             lcanimp.Text = "Registros a Importar: " & Int(Mid(una_Cola, 16, 7)).ToString
         Else
             lcanimp.Text = "Registros a Importar: " & "ERROR"
@@ -316,7 +320,7 @@ Public Class Pagos_IMPORT_PAGOFACIL
                 grilla.Item(vCol_Cod, i).Value = reemplazarTexto(grilla.Item(vCol_Cod, i).Value, "'", "´")
             End If
 
-            If (IsDBNull(grilla.Item(vCol_Importe, i).Value)) Or grilla.Item(vCol_Importe, i).Value.ToString = "" Then
+            If (IsDBNull(grilla.Item(vCol_Importe, i).Value)) OrElse grilla.Item(vCol_Importe, i).Value Is Nothing OrElse grilla.Item(vCol_Importe, i).Value.ToString = "" Then
                 grilla.Item(vCol_Error, i).Value += "EL IMPORTE ES INCORRECTO; "
                 marker = True
             End If
@@ -370,7 +374,7 @@ Public Class Pagos_IMPORT_PAGOFACIL
         vcant_reg_err = 0
         Call CorreccionGrilla()
         ' Importar refuses to save until this is set. Nuevo clears it again whenever a new file is
-        ' loaded.
+        ' loaded, and a successful import clears it too.
         vcomprob = True
     End Sub
 
@@ -504,6 +508,7 @@ Public Class Pagos_IMPORT_PAGOFACIL
             ' The reported count is vcant_reg_ok from the last check, not the number of rows
             ' inserted here.
             R.Commit()
+            vcomprob = False
             Me.Cursor = Cursors.Default
             MsgBox("La importacion fue efectuada correctamente; se importaron " & vcant_reg_ok.ToString & " items.", MsgBoxStyle.Information, vsistema_nombre)
         Catch ex As Exception
