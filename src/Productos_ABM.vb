@@ -14,6 +14,7 @@ Public Class Productos_ABM
     Private vtitulo As String = "Gestion de Productos"
     Private vlog As String = "Gestion de Productos"
     Private vstock_orig As Double = 0
+    Private vcod_orig As String = ""
     Private unProducto As Productos_CLASS
     Private Sub Productos_ABM_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If vedicion_data = True Then
@@ -106,7 +107,7 @@ Public Class Productos_ABM
     End Sub
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
         Me.Close()
-        Me.Dispose()
+        If Not Me.Visible Then Me.Dispose()
     End Sub
     Private Sub menuNuevo_Click(sender As System.Object, e As System.EventArgs) Handles menuNuevo.Click
         If vedicion_data = True Then
@@ -160,6 +161,7 @@ Public Class Productos_ABM
         tbus_prod_aso.Enabled = False
         Call CargarImagen()
         vstock_orig = 0
+        vcod_orig = ""
         Call MuestroActualizacionWeb()
         Call VerBotonRemoto()
 
@@ -337,7 +339,7 @@ Public Class Productos_ABM
                     Convertir(Me.tstoped.Text), crub_id, cmar_id, Me.tcodalt.Text, _
                     Me.tubi.Text, Me.tcodbul.Text, Convertir(Me.tcanbul.Text), cprov_id, _
                     prod_habilitado, Me.tobs.Text, prod_alerta, prod_cspmanual, prod_crent, _
-                    civa_talle, civa_color, cweb_activado, crub2_id, crub3_id, Me.tcod.Text)
+                    civa_talle, civa_color, cweb_activado, crub2_id, crub3_id, vcod_orig)
 
                 TYPELOG = "Modificacion de Producto" 'registro en el log
                 INFOLOG = "Modificacion de Stock"
@@ -370,21 +372,23 @@ Public Class Productos_ABM
             End If
 
             vstock_orig = Me.tstoact.Text
+            vcod_orig = Me.tcod.Text
             vedicion = True
             Me.Text = tdes.Text
             vedicion_data = False
             TRANSACCION.Commit()
 
             'REGISTRO LOG DE LO QUE HE HECHO CON 
+            Dim vlog_evento As String = vlog
             If Not pstoact = Me.tstoact.Text And Not INFOLOG = "Alta de Producto" Then 'SI EXISTIERA UNA MODIFICACION EN EL STOCK
                 DETALLELOG &= " | Modificacion de Stock, Anterior: " & pstoact.ToString & "  Stock Nuevo: " & Me.tstoact.Text
-                vlog &= " - Modifica Stock"
+                vlog_evento &= " - Modifica Stock"
             End If
             If Not pprecio_det = Me.tpre1.Text And Not INFOLOG = "Alta de Producto" Then 'SI EXISTIERA UNA MODIFICACION EN EL PRECIO
                 DETALLELOG &= " | Modificacion de Precio, Anterior: " & pprecio_det.ToString & "  Precio Nuevo: " & Me.tpre1.Text
-                vlog &= " - Modifica Precio"
+                vlog_evento &= " - Modifica Precio"
             End If
-            Call CargoEventoLogQuery(vlog, DETALLELOG, query)
+            Call CargoEventoLogQuery(vlog_evento, DETALLELOG, query)
             Call VerBotonRemoto()
             MsgBox("La operación fue realizada correctamente", MsgBoxStyle.Information, vsistema_nombre)
 
@@ -504,6 +508,7 @@ Public Class Productos_ABM
         Call VerBotonRemoto()
         Me.Text = tdes.Text
         vstock_orig = unProducto.stock_actual_producto
+        vcod_orig = unProducto.codigo_producto
         vedicion = True
 
         vedicion_data = False
@@ -527,7 +532,9 @@ Public Class Productos_ABM
     Private Sub tmail_TextChanged(sender As System.Object, e As System.EventArgs)
         vedicion_data = True
     End Sub
-    Private Sub tobs_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub tobs_TextChanged(sender As System.Object, e As System.EventArgs) Handles tobs.TextChanged, tdes.TextChanged, tprecos.TextChanged, _
+            tpre1.TextChanged, tpre2.TextChanged, tpre3.TextChanged, tpre4.TextChanged, tstoact.TextChanged, tstocri.TextChanged, _
+            tstoped.TextChanged, tcodalt.TextChanged, tubi.TextChanged, tcodbul.TextChanged, tcanbul.TextChanged
         vedicion_data = True
     End Sub
 
