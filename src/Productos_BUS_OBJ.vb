@@ -63,7 +63,7 @@ Public Class Productos_BUS_OBJ
         Dim vcondiciones As String = " WHERE 1= 1 and prod_habilitado='SI' "
         ' The two ? marks here are filled by the two parameters added in EjecutoConsulta, in this
         ' order.
-        vcondiciones += " and (prod_descrip like ? ) or (prod_id like ? )  "
+        vcondiciones += " and ((prod_descrip like ? ) or (prod_id like ? ))  "
         Return vcondiciones
     End Function
     Private Sub TamanioColumnas()
@@ -96,10 +96,16 @@ Public Class Productos_BUS_OBJ
         Dim dir As String = Application.StartupPath & "\productos_list.csv"
         ' OpenWrite does not truncate an existing file, so the old export is deleted first to
         ' avoid leftover bytes from a longer earlier file.
-        IO.File.Delete(dir)
+        Dim stream As IO.Stream = Nothing
+        Try
+            IO.File.Delete(dir)
 
-        'Creamos el archivo
-        Dim stream As IO.Stream = IO.File.OpenWrite(dir)
+            'Creamos el archivo
+            stream = IO.File.OpenWrite(dir)
+        Catch ex As IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         ' Encoding.UTF8 writes a byte order mark at the start of the file.
         Dim escritor As New IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
@@ -124,7 +130,7 @@ Public Class Productos_BUS_OBJ
 
         For r = 0 To cantidadFilas - 1
             For x = 0 To cantidadColumnas - 1
-                fila = fila & grilla.Item(x, r).Value & ";"
+                fila = fila & CampoCsv(grilla.Item(x, r).Value) & ";"
             Next
 
             'Limpiamos el valor de la columna
@@ -144,6 +150,14 @@ Public Class Productos_BUS_OBJ
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
+
+    Private Function CampoCsv(valor As Object) As String
+        Dim texto As String = Convert.ToString(valor)
+        If texto.Contains(";") Then
+            Return """" & texto.Replace("""", """""") & """"
+        End If
+        Return texto
+    End Function
 
     Private Sub tbus_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbus.KeyPress
         ' The apostrophe becomes an acute accent so typed text cannot end the quoted literals that
@@ -207,7 +221,7 @@ Public Class Productos_BUS_OBJ
             Dim textoFiltrado As String = String.Empty
             ' Codigo and CodAlt match the whole trimmed text, while Descripcion must contain every
             ' space-separated word.
-            textoFiltrado = " (([Codigo] like '%" & tbus.Text.Trim & "%' ) OR ([CodAlt] like '%" & tbus.Text.Trim & "%' )) OR ( " & Filtro_Desc() & " )"
+            textoFiltrado = " (([Codigo] like '%" & EscaparFiltro(tbus.Text.Trim) & "%' ) OR ([CodAlt] like '%" & EscaparFiltro(tbus.Text.Trim) & "%' )) OR ( " & Filtro_Desc() & " )"
             bindingSource1.Filter = textoFiltrado
             ' Counted after the filter, so it shows only the rows that still match.
             lcant.Text = "Cantidad en Seleccion: " + grilla.Rows.Count.ToString
@@ -224,12 +238,26 @@ Public Class Productos_BUS_OBJ
         Dim palabras() As String = Split(tbus.Text, " ")
         For Each Han In palabras
             If regreso = "" Then
-                regreso = "  ([Descripcion] LIKE '%" & Han & "%') "
+                regreso = "  ([Descripcion] LIKE '%" & EscaparFiltro(Han) & "%') "
             Else
-                regreso = regreso + " AND ([Descripcion] LIKE '%" & Han & "%') "
+                regreso = regreso + " AND ([Descripcion] LIKE '%" & EscaparFiltro(Han) & "%') "
             End If
         Next
         Return regreso
+    End Function
+    Private Function EscaparFiltro(texto As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In texto
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
     End Function
     '---------FIN
     Private Sub AbrirProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirProductoToolStripMenuItem.Click
@@ -258,6 +286,7 @@ Public Class Productos_BUS_OBJ
         Productos_GESTION_ETIQUETAS.EjecutoConsulta()
     End Sub
     Private Sub SeleccionarProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SeleccionarProductoToolStripMenuItem.Click
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Select Case vLlamado_por
             Case "Compras"
                 Proveedores_COMPRAS.Agrego_Un_Producto_A_Grilla_EXTERNO(Me.grilla.Item(0, Me.grilla.CurrentRow.Index).Value)
