@@ -167,8 +167,14 @@ Public Class Productos_BUS_OBJ_DEP
 
         ' The old file is deleted first because OpenWrite does not truncate. A shorter export
         ' would otherwise keep the old trailing bytes.
-        System.IO.File.Delete(arc)
-        Dim fi As System.IO.Stream = System.IO.File.OpenWrite(arc)
+        Dim fi As System.IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(arc)
+            fi = System.IO.File.OpenWrite(arc)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
 
         Dim sw As System.IO.StreamWriter
         sw = New System.IO.StreamWriter(fi, System.Text.Encoding.UTF8)
