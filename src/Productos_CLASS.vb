@@ -10,8 +10,8 @@ Public Class Productos_CLASS
 
 #Region "Declaraciones de Variables"
     ''' <summary>
-    ''' The code exactly as passed to the constructor. Every later query filters prod_id by this
-    ''' value, not by the prod_id read into tcod.
+    ''' The prod_id read into tcod when a row is found, else the code exactly as passed to the
+    ''' constructor. Every later query filters prod_id by this value.
     ''' </summary>
     Dim CODIGO As String
 
@@ -94,11 +94,13 @@ Public Class Productos_CLASS
         DR = CMD.ExecuteReader
 
 
+        Try
         If DR.Read Then
-            ' Numeric fields are read as text and converted back implicitly. A NULL in any numeric
-            ' column becomes an empty string, and converting that to Double or Integer throws
+            ' Numeric fields are read as text and converted back implicitly. A NULL in most numeric
+            ' columns becomes an empty string, and converting that to Double or Integer throws
             ' InvalidCastException.
             tcod = Convert.ToString(DR!prod_id)
+            Me.CODIGO = tcod
             tdes = Convert.ToString(DR!prod_descrip)
             tprecos = (Convert.ToString(DR!prod_precos))
             tpre1 = (Convert.ToString(DR!prod_pre1))
@@ -128,7 +130,7 @@ Public Class Productos_CLASS
             tcodalt = Convert.ToString(DR!prod_cod_alternativo)
             tubi = Convert.ToString(DR!prod_ubicacion)
             tcodbul = Convert.ToString(DR!prod_cod_bulto)
-            ' This is the only numeric column with a NULL check: NULL becomes 0.
+            ' This column and the two subcategory ids have a NULL check: NULL becomes 0.
             tcanbul = IIf(DR!prod_cant_bulto Is DBNull.Value, 0, DR!prod_cant_bulto)
             tobs = Convert.ToString(DR!prod_observaciones)
             ctalle = Convert.ToString(DR!talle)
@@ -143,14 +145,16 @@ Public Class Productos_CLASS
             usa_rent = IIf(Convert.ToString(DR!usar_rentabilidad) = "SI", True, False)
             tweb = Convert.ToString(DR!envio_web)
 
-            sub_id = Convert.ToString(DR!subrubro_id)
+            sub_id = IIf(DR!subrubro_id Is DBNull.Value, 0, DR!subrubro_id)
             sub_desc = Convert.ToString(DR!subrubro_desc)
 
-            sub3_id = Convert.ToString(DR!subrubro3_id)
+            sub3_id = IIf(DR!subrubro3_id Is DBNull.Value, 0, DR!subrubro3_id)
             sub3_desc = Convert.ToString(DR!subrubro3_desc)
 
         End If
+        Finally
         DR.Close()
+        End Try
 
 
     End Sub
@@ -190,7 +194,7 @@ Public Class Productos_CLASS
         Dim CMD As System.Data.Odbc.OdbcCommand
         Dim DR As System.Data.Odbc.OdbcDataReader
 
-        ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by costo asc, fecha desc limit 1 "
+        ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by costo asc, compra_fecha desc limit 1 "
         CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
         CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
         ' Returned as is when the product has no purchase lines.
@@ -212,7 +216,7 @@ Public Class Productos_CLASS
         Dim CMD As System.Data.Odbc.OdbcCommand
         Dim DR As System.Data.Odbc.OdbcDataReader
 
-        ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by costo desc, fecha desc limit 1 "
+        ssql = "SELECT  c.prod_precio as Costo, prov_razsoc as Proveedor, DATE_FORMAT(compra_fecha,'%d/%m/%Y') as fecha FROM compras_det c INNER JOIN productos p ON c.prod_id = p.prod_id INNER JOIN compras cc ON cc.compra_id = c.compra_id INNER JOIN proveedores pp ON cc.prov_id = pp.prov_id where c.prod_id = ? order by costo desc, compra_fecha desc limit 1 "
         CMD = New System.Data.Odbc.OdbcCommand(ssql, CONN)
         CMD.Parameters.Add(New System.Data.Odbc.OdbcParameter("prod_id", If(Me.CODIGO, "")))
         Dim r As String = "No hay datos disponibles"
