@@ -70,7 +70,7 @@ Public Class Productos_IMPORT
         ' Errors are ignored so that RemoveAt on a grid with no columns does not stop the reset.
         ' Clearing vcomprob forces a new check before importing.
         On Error Resume Next
-        grilla.DataSource = ""
+        grilla.DataSource = Nothing
         grilla.Columns.RemoveAt(0)
         vcant_reg_ok = 0
         vcant_reg_err = 0
@@ -295,8 +295,8 @@ Public Class Productos_IMPORT
         vcant_reg_ok = 0
         vcant_reg_err = 0
         CorreccionGrilla()
-        ' This flag gates MenuImportar. Changing crub clears it, since the category check depends
-        ' on that box.
+        ' This flag gates MenuImportar. Changing crub, cprov or cmar clears it, since the checks
+        ' depend on those boxes.
         vcomprob = True
     End Sub
 
@@ -535,8 +535,8 @@ Public Class Productos_IMPORT
 
     End Sub
 
-    Private Sub crub_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles crub.CheckedChanged
-        ' Changing crub changes which rows count as errors, so the earlier check no longer holds.
+    Private Sub crub_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles crub.CheckedChanged, cprov.CheckedChanged, cmar.CheckedChanged
+        ' Changing any add box changes which rows count as errors, so the earlier check no longer holds.
         vcomprob = False
     End Sub
 
