@@ -85,10 +85,16 @@ Public Class Productos_MULTISELECT
         Dim j As Object
 
         Dim archivo As String = Application.StartupPath & "\productos_multi.csv"
-        ' Borra el archivo
-        File.Delete(archivo)
-        ' Crea el archivo
-        Dim flujo As System.IO.Stream = File.OpenWrite(archivo)
+        Dim flujo As System.IO.Stream
+        Try
+            ' Borra el archivo
+            File.Delete(archivo)
+            ' Crea el archivo
+            flujo = File.OpenWrite(archivo)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, vtitulo)
+            Exit Sub
+        End Try
         Dim sw As New StreamWriter(flujo, System.Text.Encoding.UTF8)
 
         Dim texto As Object = ""
@@ -173,7 +179,8 @@ Public Class Productos_MULTISELECT
         'Cantidad en Seleccion: 0
         Try
             Dim filtro As String = String.Empty
-            filtro = "([Descripcion] like '%" & tbus.Text & "%' ) OR ([Codigo] like '" & tbus.Text & "%' ) "
+            Dim vtexto As String = EscaparFiltro(tbus.Text)
+            filtro = "([Descripcion] like '%" & vtexto & "%' ) OR ([Codigo] like '" & vtexto & "%' ) "
 
             bindingSource1.Filter = filtro
 
@@ -183,6 +190,21 @@ Public Class Productos_MULTISELECT
             MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
         End Try
     End Sub
+
+    Private Function EscaparFiltro(ByVal texto As String) As String
+        Dim sb As New StringBuilder()
+        For Each c As Char In texto
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub bAPLICAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAplicar.Click
         vseleccion = True
