@@ -54,7 +54,9 @@ Public Class Proveedores_ABM
 
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
         Me.Close()
-        Me.Dispose()
+        If Me.IsDisposed OrElse Me.DialogResult <> Windows.Forms.DialogResult.None Then
+            Me.Dispose()
+        End If
     End Sub
 
     Private Sub menuNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuNuevo.Click
@@ -81,6 +83,7 @@ Public Class Proveedores_ABM
         tdir.Text = ""
         tcon.Text = ""
         tdia.Text = ""
+        tdia2.Text = ""
         civa.SelectedIndex = 0
         tcuit.Text = ""
         tobs.Text = ""
@@ -207,10 +210,10 @@ Public Class Proveedores_ABM
             End If
             CargoEventoLogQuery(vlog, ingreso, sql)
             vedicion = True
+            vedicion_data = False
 
         End If
         Me.Text = traz.Text
-        vedicion_data = False
     End Sub
 
     Private Sub EliminoProveedor()
@@ -382,8 +385,8 @@ Public Class Proveedores_ABM
                 End If
             Case 3
                 Call ACTUALIZO_GRILLA_HISTORICO_COMPRAS()
-                If grilla_ctacte.RowCount > 0 Then
-                    grilla_ctacte.Enabled = True
+                If grilla_compras.RowCount > 0 Then
+                    grilla_compras.Enabled = True
                 End If
 
             Case 4
