@@ -176,10 +176,12 @@ Public Class Proveedores_COMPRAS
             Exit Sub
         End If
 
+        Dim strwriter As System.IO.StreamWriter = Nothing
+        Try
         System.IO.File.Delete(p_archivo)
         Dim stream As System.IO.Stream
         stream = System.IO.File.OpenWrite(p_archivo)
-        Dim strwriter As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
+        strwriter = New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
 
         vrenglon = ""
@@ -203,7 +205,12 @@ Public Class Proveedores_COMPRAS
             vrenglon = Nothing
         Next
 
-        strwriter.Close()
+        Catch ex As System.Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        Finally
+            If strwriter IsNot Nothing Then strwriter.Close()
+        End Try
 
         Try
             System.Diagnostics.Process.Start(p_archivo)
@@ -268,10 +275,11 @@ Public Class Proveedores_COMPRAS
 
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
         Me.Close()
-        Me.Dispose()
+        If Not Me.Visible Then Me.Dispose()
     End Sub
 
     Private Sub DGLineas_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles grilla.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf ValidarPunto
         AddHandler e.Control.KeyPress, AddressOf ValidarPunto
     End Sub
 
@@ -288,7 +296,7 @@ Public Class Proveedores_COMPRAS
             End If
         End If
         ' Matches on header text, not column index.
-        If grilla.Columns(grilla.CurrentCellAddress.X).HeaderText = "Precio Prov." Or grilla.Columns(grilla.CurrentCellAddress.X).HeaderText = "Var" Then
+        If grilla.Columns(grilla.CurrentCellAddress.X).HeaderText = "Precio Prov." Or grilla.Columns(grilla.CurrentCellAddress.X).HeaderText = "Imp" Then
             If e.KeyChar = "."c Or e.KeyChar = ","c Then
                 e.KeyChar = ","
             ElseIf Not Char.IsNumber(e.KeyChar) And e.KeyChar <> ChrW(Keys.Back) And e.KeyChar <> ChrW(45) Then
@@ -625,8 +633,7 @@ Public Class Proveedores_COMPRAS
     End Sub
 
     ''' <summary>
-    ''' Returns 0 for an empty grid. Each cell goes through Val, so text that does not start with a
-    ''' number adds 0.
+    ''' Returns 0 for an empty grid. A cell that is not numeric adds 0.
     ''' </summary>
     Private Function SumoColumna(ByVal unaCol As Integer) As Double
         Dim Elemento As DataGridViewRow
@@ -637,7 +644,7 @@ Public Class Proveedores_COMPRAS
         End If
         vlCtaCol = grilla.CurrentCell.ColumnIndex
         For Each Elemento In grilla.Rows
-            vtot = vtot + Val(Elemento.Cells(unaCol).Value)
+            If IsNumeric(Elemento.Cells(unaCol).Value) Then vtot = vtot + CDbl(Elemento.Cells(unaCol).Value)
         Next
         Return Math.Round(vtot, inicioCentral.sys_cant_dec)
     End Function
@@ -697,7 +704,7 @@ Public Class Proveedores_COMPRAS
             grilla.Item(vbulto, grilla.RowCount - 1).ReadOnly = True
         End If
 
-        grilla.Item(vtotal, grilla.RowCount - 1).Value = oProd.precosto_producto
+        grilla.Item(vtotal, grilla.RowCount - 1).Value = Porcentaje(oProd.precosto_producto, grilla.Item(vvar, grilla.RowCount - 1).Value)
         ' Stock and cost are snapshots taken now. The save builds the stock history from this
         ' stock value.
         grilla.Item(vstock, grilla.RowCount - 1).Value = oProd.stock_actual_producto
@@ -774,7 +781,7 @@ Public Class Proveedores_COMPRAS
             grilla.Columns.Clear()
             grilla.Columns.Add("Codigo", "Codigo")
             grilla.Columns.Add("Producto", "Producto")
-            grilla.Columns.Add("Precio", "Precio")
+            grilla.Columns.Add("Precio", "Precio Prov.")
             grilla.Columns.Add("Var", "Imp")
             grilla.Columns.Add("PrecioCo", "P.Costo")
             grilla.Columns.Add("Cant", "Cant")
@@ -1067,7 +1074,7 @@ Public Class Proveedores_COMPRAS
             grilla.Item(vbulto, grilla.RowCount - 1).ReadOnly = True
         End If
 
-        grilla.Item(vtotal, grilla.RowCount - 1).Value = oProd.precosto_producto
+        grilla.Item(vtotal, grilla.RowCount - 1).Value = Porcentaje(oProd.precosto_producto, grilla.Item(vvar, grilla.RowCount - 1).Value)
         grilla.Item(vstock, grilla.RowCount - 1).Value = oProd.stock_actual_producto
         grilla.Item(vpreant, grilla.RowCount - 1).Value = oProd.precosto_producto
         grilla.Item(vPreco, grilla.RowCount - 1).Value = Porcentaje(oProd.precosto_producto, grilla.Item(vvar, grilla.RowCount - 1).Value)
