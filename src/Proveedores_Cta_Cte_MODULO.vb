@@ -24,7 +24,7 @@ Module Proveedores_Cta_Cte_MODULO
             AgregarParametros(comando, unaCaja, autoriza, vFormaPago)
             comando.ExecuteNonQuery()
 
-        ElseIf unMonto > siguienteDeuda Then 'MAYOR A 1 DEUDA
+        ElseIf unMonto > siguienteDeuda AndAlso siguienteDeuda > 0 Then 'MAYOR A 1 DEUDA
             dbSQL = " INSERT INTO cuenta_corriente_prov (operacion,monto,prov_id,compra_id,fecha,caja,autoriza, forma, negocio) " & _
                    "VALUES ('PAGO','" & Convertir(siguienteDeuda) & "','" & unProv & "','" & SiguienteCompraNro & "','" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', ?, ?, ?, ?) "
             comando.CommandText = dbSQL
@@ -74,7 +74,7 @@ Module Proveedores_Cta_Cte_MODULO
             " FROM compras c" & _
             " INNER JOIN cuenta_corriente_prov cc ON c.compra_id=cc.compra_id" & _
             " WHERE c.prov_id = '" & unProv & "' " & _
-            " and (c.compra_monto_fact - f_pagos_proveedor(c.prov_id,c.compra_id)) >0 order by c.compra_id asc limit 1"
+            " and (c.compra_monto_fact - f_pagos_proveedor(c.prov_id,c.compra_id)) >0 and operacion ='DEUDA' order by c.compra_id asc limit 1"
         Dim comando As New OdbcCommand(sSQL, CONN)
         Dim dr As OdbcDataReader = comando.ExecuteReader()
         If dr.Read() Then
