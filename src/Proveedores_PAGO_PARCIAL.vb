@@ -20,9 +20,9 @@ Public Class Proveedores_PAGO_PARCIAL
     End Sub
 
     Private Sub tcant_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tcant.KeyPress
-        ' Dots become commas, so decimals always reach CDbl written with a comma.
+        ' Dots become the regional decimal separator, so decimals always reach CDbl written with it.
         If e.KeyChar = "." Then
-            e.KeyChar = ","
+            e.KeyChar = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator(0)
         End If
         If e.KeyChar = ChrW(Keys.Enter) Then
             RetornoCantidad()
