@@ -48,13 +48,15 @@ Public Class SUB_Rubros_3_ABM
         command.Parameters.Add(New System.Data.Odbc.OdbcParameter("@bus1", "%" & Me.tbus.Text & "%"))
         command.Parameters.Add(New System.Data.Odbc.OdbcParameter("@bus2", "%" & Me.tbus.Text & "%"))
         rs = command.ExecuteReader()
-        grilla.Rows.Clear()
-        While rs.Read()
-            grilla.Rows.Add(rs.GetString(0), rs.GetString(1), rs.GetString(2))
-        End While
-        Me.litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
-
-        rs.Close()
+        Try
+            grilla.Rows.Clear()
+            While rs.Read()
+                grilla.Rows.Add(rs.GetString(0), rs.GetString(1), rs.GetString(2))
+            End While
+            Me.litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
+        Finally
+            rs.Close()
+        End Try
 
     End Sub
 
@@ -65,6 +67,7 @@ Public Class SUB_Rubros_3_ABM
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
         Dim i As Integer
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         i = grilla.CurrentRow.Index
         Me.tcod.Text = grilla.Item(0, i).Value
         Me.tdes.Text = grilla.Item(1, i).Value
@@ -150,10 +153,11 @@ Public Class SUB_Rubros_3_ABM
         If vedicion = True Then
             resp = MessageBox.Show("Esta seguro que desea eliminar el Subrubro 3" & Me.tdes.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If resp = MsgBoxResult.Yes Then
-                Call class_ConexionODBC.ExecuteTransaction(consulta)
-                Call class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & Me.tdes.Text)
-                Call ActualizoGrilla()
-                Call inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(consulta) = True Then
+                    Call class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & Me.tdes.Text)
+                    Call ActualizoGrilla()
+                    Call inicializoCampos()
+                End If
             End If
         End If
 
@@ -178,8 +182,14 @@ Public Class SUB_Rubros_3_ABM
 
         Dim x As Object
         Dim z As Object
+        Dim celda As String
         'Si ya existia el archivo de excel lo borro
-        Call System.IO.File.Delete(archivo)
+        Try
+            Call System.IO.File.Delete(archivo)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ATENCION")
+            Exit Sub
+        End Try
 
         Dim stream As System.IO.Stream = System.IO.File.OpenWrite(archivo)
         Dim str As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
@@ -198,7 +208,10 @@ Public Class SUB_Rubros_3_ABM
         'cargo los datos en el excel
         For z = 0 To fila - 1
             For x = 0 To columna - 1
-                texto = texto & grilla.Item(x, z).Value & ";"
+                ' A value holding the separator is quoted, with its own quotes doubled.
+                celda = grilla.Item(x, z).Value & ""
+                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
+                texto = texto & celda & ";"
             Next
             texto = Mid(texto, 1, texto.ToString.Length - 1)
             str.WriteLine(texto)
