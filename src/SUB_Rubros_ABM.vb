@@ -63,14 +63,17 @@ Public Class SUB_Rubros_ABM
         cmd.Parameters.Add(New OdbcParameter("@bus_id", "%" & tbus.Text & "%"))
         cmd.Parameters.Add(New OdbcParameter("@bus_desc", "%" & tbus.Text & "%"))
         reader = cmd.ExecuteReader()
-        grilla.Rows.Clear()
-        Do While reader.Read()
-            grilla.Rows.Add(reader.GetString(0), reader.GetString(1), reader.GetString(2))
+        Try
+            grilla.Rows.Clear()
+            Do While reader.Read()
+                grilla.Rows.Add(reader.GetString(0), reader.GetString(1), reader.GetString(2))
 
-        Loop
+            Loop
 
-        litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
-        reader.Close()
+            litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
+        Finally
+            reader.Close()
+        End Try
     End Sub
 
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
@@ -83,6 +86,7 @@ Public Class SUB_Rubros_ABM
 
         ' The id box stays disabled. The id always comes from the selected row, and new rows get
         ' theirs from the database.
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         fila = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, fila).Value
         tdes.Text = grilla.Item(1, fila).Value
@@ -195,12 +199,13 @@ Public Class SUB_Rubros_ABM
             If respuesta = MsgBoxResult.Yes Then
                 Dim cmd As New OdbcCommand(cad, class_ConexionODBC.CONN)
                 cmd.Parameters.Add(New OdbcParameter("@id", tcod.Text))
-                EjecutoComando(cmd)
-                log = "Eliminacion de " & vlog & ": " & tdes.Text
+                If EjecutoComando(cmd) Then
+                    log = "Eliminacion de " & vlog & ": " & tdes.Text
 
-                class_ConexionODBC.CargoEventoLog(vlog, log)
-                ActualizoGrilla()
-                inicializoCampos()
+                    class_ConexionODBC.CargoEventoLog(vlog, log)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
 
             End If
         End If
@@ -233,9 +238,15 @@ Public Class SUB_Rubros_ABM
         ' export.
         depurador = Application.StartupPath & "\" & vtitulo & ".csv"
         'se borra el archivo si ya existe
-        File.Delete(depurador)
+        Try
+            File.Delete(depurador)
+        Catch myException As Exception
+            MsgBox(myException.Message, MsgBoxStyle.Critical, myException.Source)
+            Exit Sub
+        End Try
 
         Dim variable As Object
+        Dim celda As String
         Dim stream As Stream
         Dim streamWriter As StreamWriter
         stream = File.OpenWrite(depurador)
@@ -256,7 +267,10 @@ Public Class SUB_Rubros_ABM
 
         For fila = 0 To filas - 1
             For Columna = 0 To Columnas - 1
-                variable = variable & grilla.Item(Columna, fila).Value & ";"
+                ' A value holding the separator is quoted, with its own quotes doubled.
+                celda = grilla.Item(Columna, fila).Value & ""
+                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
+                variable = variable & celda & ";"
             Next
 
             variable = Mid(variable, 1, variable.ToString.Length - 1)
