@@ -38,18 +38,21 @@ Public Class Tarjetas_ABM
         cmd.Parameters.Add(New OdbcParameter("@p2", "%" & tbus.Text & "%"))
 
         dr = cmd.ExecuteReader
-        grilla.Rows.Clear()
+        Try
+            grilla.Rows.Clear()
 
-        While dr.Read
-            ' Only Codigo and Descripcion are filled here, so the hidden CodRemoto column stays
-            ' empty.
-            grilla.Rows.Add(dr.GetString(0), dr.GetString(1))
-        End While
+            While dr.Read
+                ' Only Codigo and Descripcion are filled here, so the hidden CodRemoto column stays
+                ' empty.
+                grilla.Rows.Add(dr.GetString(0), dr.GetString(1))
+            End While
 
-        ' RowCount has no blank new row to skip, because AllowUserToAddRows is off.
-        litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
+            ' RowCount has no blank new row to skip, because AllowUserToAddRows is off.
+            litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
 
-        dr.Close()
+        Finally
+            dr.Close()
+        End Try
     End Sub
 
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
@@ -136,10 +139,11 @@ Public Class Tarjetas_ABM
         If vedicion = True Then
             opcion = MessageBox.Show("Esta seguro que desea eliminar la tarjeta " & tdes.Text & "?", mod_declaraciones.vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             If opcion = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(cmdtext)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " + vlog + ": " + tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(cmdtext) = True Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " + vlog + ": " + tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         Else
             Exit Sub
@@ -162,12 +166,18 @@ Public Class Tarjetas_ABM
         Dim filas, columnas As Integer
         Dim i, j
         Dim texto
+        Dim celda As String
         filas = grilla.Rows.Count
         columnas = grilla.Columns.Count
         Dim a As String = Application.StartupPath & "\" & vtitulo & ".csv"
         ' The file is deleted first because OpenWrite does not truncate, so a shorter export would
         ' keep old bytes at the end.
-        System.IO.File.Delete(a)
+        Try
+            System.IO.File.Delete(a)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim str As System.IO.Stream = System.IO.File.OpenWrite(a)
         Dim sw As New System.IO.StreamWriter(str, System.Text.Encoding.UTF8)
         texto = ""
@@ -183,7 +193,10 @@ Public Class Tarjetas_ABM
             For i = 0 To columnas - 1
                 ' Each row gets three fields, including the empty CodRemoto. For example,
                 ' "5;ABC;;" is trimmed to "5;ABC;".
-                texto = texto & grilla.Item(i, j).Value & ";"
+                celda = grilla.Item(i, j).Value & ""
+                ' A value holding the separator is quoted, with its own quotes doubled.
+                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
+                texto = texto & celda & ";"
             Next
             texto = Mid(texto, 1, texto.ToString.Length - 1)
             sw.WriteLine(texto)
