@@ -51,13 +51,15 @@ Public Class Transportistas_ABM
         comm.Parameters.Add(New OdbcParameter("@bus1", "%" + tbus.Text + "%"))
         comm.Parameters.Add(New OdbcParameter("@bus2", "%" + tbus.Text + "%"))
         reader = comm.ExecuteReader()
-
-        grilla.Rows.Clear()
-        While reader.Read
-            grilla.Rows.Add(reader.GetString(0), reader.GetString(1), reader.GetString(2))
-        End While
-        litems.Text = "Cantidad de Transportistas: " & grilla.RowCount
-        reader.Close()
+        Try
+            grilla.Rows.Clear()
+            While reader.Read
+                grilla.Rows.Add(reader.GetString(0), reader.GetString(1), reader.GetString(2))
+            End While
+            litems.Text = "Cantidad de Transportistas: " & grilla.RowCount
+        Finally
+            reader.Close()
+        End Try
 
     End Sub
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
@@ -154,10 +156,11 @@ Public Class Transportistas_ABM
         If vedicion = True Then
             Rta = MessageBox.Show("Esta seguro que desea eliminar el Transportista " + tdes.Text + "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             If Rta = MsgBoxResult.Yes Then
-                EjecutarComando(strsql, tcod.Text)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " + vlog + ": " + tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If EjecutarComando(strsql, tcod.Text) Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " + vlog + ": " + tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -199,6 +202,7 @@ Public Class Transportistas_ABM
         Dim cotxfila As Object
         Dim cantcolumnas As Integer
         Dim cantfilas As Integer
+        Dim celda As String
         cantfilas = Me.grilla.Rows.Count
         cantcolumnas = Me.grilla.Columns.Count
 
@@ -207,7 +211,12 @@ Public Class Transportistas_ABM
 
         ' File.OpenWrite does not truncate, so without the delete a shorter export would keep the
         ' tail of the old file.
-        File.Delete(archivo)
+        Try
+            File.Delete(archivo)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim myStream As Stream = File.OpenWrite(archivo)
 
         Dim sw As New StreamWriter(myStream, System.Text.Encoding.UTF8)
@@ -228,7 +237,10 @@ Public Class Transportistas_ABM
         Dim y As Object
         For y = 0 To cantfilas - 1
             For i = 0 To cantcolumnas - 1
-                cotxfila = cotxfila & Me.grilla.Item(i, y).Value & ";"
+                ' A value holding the separator is quoted, with its own quotes doubled.
+                celda = Me.grilla.Item(i, y).Value & ""
+                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
+                cotxfila = cotxfila & celda & ";"
             Next
             cotxfila = Mid(cotxfila, 1, cotxfila.ToString.Length - 1)
             sw.WriteLine(cotxfila)
