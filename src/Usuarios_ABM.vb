@@ -28,12 +28,15 @@ Public Class Usuarios_ABM
         cmd.Parameters.Add(New OdbcParameter("@usu_nomyap", "%" & tbus.Text & "%"))
         Dim dr As OdbcDataReader = cmd.ExecuteReader
         'Actualizo la grilla 
-        grilla.Rows.Clear()
-        While dr.Read
-            grilla.Rows.Add(dr.GetString(0), dr.GetString(1), dr.GetString(2), dr.GetString(3), dr.GetString(4), dr.GetString(5), dr.GetString(6), dr.GetString(7))
-        End While
-        litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
-        dr.Close()
+        Try
+            grilla.Rows.Clear()
+            While dr.Read
+                grilla.Rows.Add(dr.GetString(0), dr.GetString(1), dr.GetString(2), dr.GetString(3), dr.GetString(4), dr.GetString(5), dr.GetString(6), dr.GetString(7))
+            End While
+            litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
+        Finally
+            dr.Close()
+        End Try
     End Sub
     Private Function EscapoComillas(ByVal texto As String) As String
         Return Replace(texto, "'", "''")
@@ -150,11 +153,17 @@ Public Class Usuarios_ABM
         Dim ii, jj As Object
         Dim cantfilas, cantcolum As Integer
         Dim encabezado As Object
+        Dim celda As String
         cantfilas = grilla.Rows.Count
         cantcolum = grilla.Columns.Count
         Dim fic As String
         fic = System.Windows.Forms.Application.StartupPath & "\" & vtitulo & ".csv"
-        System.IO.File.Delete(fic)
+        Try
+            System.IO.File.Delete(fic)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim ss As System.IO.Stream
         ss = System.IO.File.OpenWrite(fic)
         Dim ficherosalida As New System.IO.StreamWriter(ss, System.Text.Encoding.UTF8)
@@ -167,7 +176,10 @@ Public Class Usuarios_ABM
         encabezado = Nothing
         For ii = 0 To cantfilas - 1
             For jj = 0 To cantcolum - 1
-                encabezado = encabezado & grilla.Item(jj, ii).Value & ";"
+                ' A value holding the separator is quoted, with its own quotes doubled.
+                celda = grilla.Item(jj, ii).Value & ""
+                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
+                encabezado = encabezado & celda & ";"
             Next
             encabezado = Mid(encabezado, 1, encabezado.ToString.Length - 1)
             ficherosalida.WriteLine(encabezado)
