@@ -137,6 +137,7 @@ Partial Public Class VENTAS_ABM
             M_DBLECTOR_venta_detalle.Close()
             ActualizoDatosEnPantalla()
         Catch ex As Exception
+            M_DBLECTOR_venta_detalle.Close()
             MessageBox.Show("Se produjo el siguiente error:" & vbCrLf & ex.Message, vsistema_nombre)
         End Try
     End Sub
