@@ -301,6 +301,8 @@ Public Class VENTAS_Class
             'recorro el cursor
             For Each Rows As DataRow In table.Rows
                 'sumo al stock
+                Dim vStockAnt As Double = LIBRERIAS.Stock_Producto(Rows("prod_id"), miTran)
+                Dim vStockAct As Double = vStockAnt + Rows("prod_cant")
                 mSql = "UPDATE productos set prod_stock_act= prod_stock_act + ? where prod_id= ? "
 
                 cmd.CommandText = mSql
@@ -308,8 +310,6 @@ Public Class VENTAS_Class
                 cmd.ExecuteNonQuery()
 
                 'inserto movimientos de stock
-                Dim vStockAnt As Double = LIBRERIAS.Stock_Producto(Rows("prod_id"), miTran)
-                Dim vStockAct As Double = vStockAnt + Rows("prod_cant")
 
                 mSql = " INSERT INTO productos_hist (prod_id, forma_act,stock_ant, stock_nue, usuario, host) " _
                     & " VALUES (?, 'Devolucion de Stock', ?, ?" _
