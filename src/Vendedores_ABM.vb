@@ -36,12 +36,15 @@ Public Class Vendedores_ABM
         vcom.Parameters.Add(New OdbcParameter("@p2", "%" & tbus.Text & "%"))
         Dim dr As OdbcDataReader = vcom.ExecuteReader()
 
-        grilla.Rows.Clear()
-        While (dr.Read())
-            grilla.Rows.Add(dr.GetString(0), dr.GetString(1), dr.GetString(2))
-        End While
-        litems.Text = "Cantidad de Vendedores: " & grilla.RowCount
-        dr.Close()
+        Try
+            grilla.Rows.Clear()
+            While (dr.Read())
+                grilla.Rows.Add(dr.GetString(0), dr.GetString(1), dr.GetString(2))
+            End While
+            litems.Text = "Cantidad de Vendedores: " & grilla.RowCount
+        Finally
+            dr.Close()
+        End Try
 
     End Sub
 
@@ -51,7 +54,8 @@ Public Class Vendedores_ABM
     End Sub
 
     Private Sub grilla_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
-        Dim indice As Integer = grilla.CurrentRow.Index
+        If e.RowIndex < 0 Then Exit Sub
+        Dim indice As Integer = e.RowIndex
 
         tcod.Text = grilla.Item(0, indice).Value
         tdes.Text = grilla.Item(1, indice).Value
@@ -132,11 +136,12 @@ Public Class Vendedores_ABM
             rta = MessageBox.Show("Esta seguro que desea eliminar el item " & tdes.Text & "?", vsistema_nombre, _
                     MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If rta = vbYes Then
-                class_ConexionODBC.ExecuteTransaction(vsql)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                If class_ConexionODBC.ExecuteTransaction(vsql) Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
 
-                ActualizoGrilla()
-                inicializoCampos()
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
 
@@ -159,11 +164,17 @@ Public Class Vendedores_ABM
         Dim filas, i As Integer
         Dim j, x As Object
         Dim linea As Object
+        Dim celda As String
         filas = Me.grilla.Rows.Count
         i = Me.grilla.Columns.Count
         Dim vNombre As String = Application.StartupPath & "\" & vtitulo & ".csv"
         Dim objWriter As System.IO.StreamWriter
-        IO.File.Delete(vNombre)
+        Try
+            IO.File.Delete(vNombre)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim OBJstream As System.IO.Stream
         OBJstream = System.IO.File.OpenWrite(vNombre)
         objWriter = New System.IO.StreamWriter(OBJstream, System.Text.Encoding.UTF8)
@@ -178,7 +189,10 @@ Public Class Vendedores_ABM
 
         For x = 0 To filas - 1
             For j = 0 To i - 1
-                linea = linea & grilla(j, x).Value & ";"
+                ' A value holding the separator is quoted, with its own quotes doubled.
+                celda = grilla(j, x).Value & ""
+                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
+                linea = linea & celda & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             objWriter.WriteLine(linea)
