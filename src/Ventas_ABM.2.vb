@@ -165,6 +165,7 @@ Partial Public Class VENTAS_ABM
             ' The list price is set first so that a manual price entered in the popup replaces it.
             VerificoListaPrecios(vunProd)
             VerificoPrecioManual(vunProd)
+            VerificoCodigoBultos(vunProd)
 
             ' The critical-stock balloon is shown before the stock check, so it can appear even
             ' when the line is then rejected.
@@ -265,16 +266,16 @@ Partial Public Class VENTAS_ABM
     End Function
 
     ''' <summary>
-    ''' A critical level of 0 turns this warning off. The balloon fires while the grid quantity plus
-    ''' tcan is at or below the critical level; for example critical 5, grid 2 and tcan 3 gives 5
-    ''' &gt;= 5, so it warns.
+    ''' A critical level of 0 turns this warning off. The balloon fires while the stock left after
+    ''' the grid quantity plus tcan is at or below the critical level; for example stock 10,
+    ''' critical 5, grid 2 and tcan 3 leaves 5, which is not above 5, so it warns.
     ''' </summary>
     Private Sub VerificoALERTA_STOCK_CRITICO(ByVal unProd As Productos_CLASS)
         Dim vcant_en_grilla As Double = 0
 
         If unProd.stock_critico_producto = 0 Then Exit Sub
 
-        vcant_en_grilla = Me.SumoColumna_Producto(2, unProd.codigo_producto) + tcan.Text
+        vcant_en_grilla = unProd.stock_actual_producto - (Me.SumoColumna_Producto(2, unProd.codigo_producto) + tcan.Text)
 
         If unProd.stock_critico_producto >= vcant_en_grilla Then
             NotStockCrit.Icon = System.Drawing.SystemIcons.Exclamation
