@@ -15,7 +15,7 @@ Public Class Ventas_Cant_Man
         ' Called here only to show the warning. The caller reads the value after the dialog
         ' closes.
         RetornoCantidad()
-        Me.Close()
+        If IsNumeric(tcant.Text) Then Me.Close()
     End Sub
 
     Private Sub tcant_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tcant.KeyPress
