@@ -9,6 +9,10 @@ Public Class Ventas_Carga_Gastos
     ''' Set only when the password is confirmed; holds the user returned by the confirmation dialog.
     ''' </summary>
     Dim vautoriza As String
+    ''' <summary>
+    ''' Set by GuardoMovimientoCaja_SQL: True only when the statement was committed.
+    ''' </summary>
+    Dim vGuardadoOK As Boolean
 
     ''' <summary>
     ''' KeyPreview is on, so Escape closes the form from any field.
@@ -137,9 +141,10 @@ Public Class Ventas_Carga_Gastos
 
         End If
 
-        ' Errors are shown and rolled back inside, so the log entry and close below run even when
-        ' the save did not commit.
+        ' Errors are shown and rolled back inside; the log entry and close below run only when
+        ' the save committed.
         Call GuardoMovimientoCaja_SQL(sSQL_Movi, vParametros)
+        If Not vGuardadoOK Then Exit Sub
 
         ' *******************************************************************************************************
         ' GRABO EL EVENTO PARA IMPACTAR LA AUDIOTRIA DEL SISTEMA
@@ -161,6 +166,7 @@ Public Class Ventas_Carga_Gastos
         Dim oTrans As OdbcTransaction
         oCommand.Connection = class_ConexionODBC.CONN
         oTrans = class_ConexionODBC.CONN.BeginTransaction()
+        vGuardadoOK = False
 
         Try
 
@@ -175,6 +181,7 @@ Public Class Ventas_Carga_Gastos
             End With
 
             oTrans.Commit()
+            vGuardadoOK = True
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, vsistema_nombre)
             ' A failed rollback is ignored so the original error stays the one reported.
@@ -184,6 +191,9 @@ Public Class Ventas_Carga_Gastos
 
             End Try
 
+        Finally
+            oTrans.Dispose()
+            oCommand.Dispose()
         End Try
 
     End Sub
