@@ -30,7 +30,7 @@ Public Class Ventas_GESTION_CADUC
         Me.Close()
     End Sub
 
-    Private Sub cest_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cest_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tcad.KeyPress
         If e.KeyChar = Chr(Keys.Escape) Then
             e.Handled = True
             Me.Close()
