@@ -26,7 +26,7 @@ Public Class Ventas_GESTION_FECHA_REMITO
         Me.Close()
     End Sub
 
-    Private Sub cest_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub cest_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tcad.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Escape) Then
             e.Handled = True
             Me.Close()
