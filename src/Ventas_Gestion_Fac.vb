@@ -16,7 +16,7 @@ Public Class Ventas_GESTION_FAC
 
         ' Add any initialization after the InitializeComponent() call.
         vTipoFact = unEstado
-        tfec.Value = Convert.ToDateTime(unaFecha)
+        If unaFecha <> "" Then tfec.Value = Convert.ToDateTime(unaFecha)
 
         vCantItemGrilla = cantItemsGrilla
         Dim cantHojas As Double = 0
@@ -101,7 +101,7 @@ Public Class Ventas_GESTION_FAC
             Return cpag.Text
         End Get
         Set(ByVal Value As String)
-            vCantPaginas = Value
+            cpag.Text = Value
         End Set
     End Property
 
@@ -110,14 +110,14 @@ Public Class Ventas_GESTION_FAC
 
 
         ' Pages are items divided by items per page, plus one for a partial page: 23 items at 10
-        ' per page give 2.3 + 1 = 3.3, which CInt turns into 3. The zero check keeps a zero
+        ' per page give 2 + 1 = 3. The zero check keeps a zero
         ' setting out of the division and Mod.
         If (cfac.Text = "FACTURA B" And inicioCentral.sys_can_item_fb <> 0) Then
-            cantHojas = vCantItemGrilla / inicioCentral.sys_can_item_fb
+            cantHojas = vCantItemGrilla \ inicioCentral.sys_can_item_fb
             cantHojas += IIf(vCantItemGrilla Mod inicioCentral.sys_can_item_fb > 0, 1, 0)
         End If
         If (cfac.Text = "FACTURA A" And inicioCentral.sys_can_item_fa <> 0) Then
-            cantHojas = vCantItemGrilla / inicioCentral.sys_can_item_fa
+            cantHojas = vCantItemGrilla \ inicioCentral.sys_can_item_fa
             cantHojas += IIf(vCantItemGrilla Mod inicioCentral.sys_can_item_fa > 0, 1, 0)
         End If
 
