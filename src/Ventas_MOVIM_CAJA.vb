@@ -123,6 +123,7 @@ Public Class Ventas_MOVIM_CAJA
     End Sub
 
     Private vautoriza As String
+    Private vguardo_ok As Boolean
     ''' <summary>
     ''' Shows the supervisor password dialog. vautoriza is only set when the password is accepted.
     ''' The dialog is disposed on both paths.
@@ -145,9 +146,9 @@ Public Class Ventas_MOVIM_CAJA
 
 
     ''' <summary>
-    ''' Saves the movement chosen in cmov. A failed validation or a refused password exits and
-    ''' leaves the form open with its input. Otherwise the form closes, including when "SELECCIONE"
-    ''' matches no branch and nothing is saved.
+    ''' Saves the movement chosen in cmov. A failed validation, a refused password or a failed
+    ''' insert exits and leaves the form open with its input. Otherwise the form closes, including
+    ''' when "SELECCIONE" matches no branch and nothing is saved.
     ''' </summary>
     Private Sub GuardoMovimientoCaja()
         Dim sSQL_M As String = "", sSQL_E As String = "", vid_gasto As Integer = 0, vevento As String = ""
@@ -178,6 +179,7 @@ Public Class Ventas_MOVIM_CAJA
             ' parameter.
             GuardoMovimientoCaja_SQL(sSQL_M, tgas_det.Text, Convertir(tgas_monto.Text), vclass_login.NombreUsuario, vid_gasto, _
                     inicioCentral.sys_negocio)
+            If Not vguardo_ok Then Exit Sub
             vevento = "Nuevo Gasto $ " & tgas_monto.Text & "  |  Descipcion: " & tgas_det.Text & "  |  Tipo Gasto: " & cgas.Text
             class_ConexionODBC.CargoEventoLog("Alta de Gasto", vevento)
 
@@ -195,6 +197,7 @@ Public Class Ventas_MOVIM_CAJA
 
             sSQL_M = "INSERT INTO caja_retiros (ret_descrip, ret_monto,caja,usuario,negocio) VALUES ( ?, ?, 'SI', ?, ? ) "
             GuardoMovimientoCaja_SQL(sSQL_M, tretiro_det.Text, Convertir(tretiro_monto.Text), vclass_login.NombreUsuario, inicioCentral.sys_negocio)
+            If Not vguardo_ok Then Exit Sub
             vevento = "Nuevo Retiro de Caja $ " & tretiro_monto.Text & "  |  Descipcion: " & tretiro_det.Text
             class_ConexionODBC.CargoEventoLog("Alta de Retiro de Caja", vevento)
 
@@ -212,6 +215,7 @@ Public Class Ventas_MOVIM_CAJA
             sSQL_M = "INSERT INTO caja_ingresos (ing_descrip, ing_monto,caja,usuario,negocio) VALUES ( ?, ?, 'SI', ?, ? ) "
             GuardoMovimientoCaja_SQL(sSQL_M, ting_det.Text, Convertir(ting_mon.Text), vclass_login.NombreUsuario, _
                     inicioCentral.sys_negocio)
+            If Not vguardo_ok Then Exit Sub
             vevento = "Nuevo Ingreso de Caja $ " & ting_mon.Text & "  |  Descipcion: " & ting_det.Text
             class_ConexionODBC.CargoEventoLog("Alta de Ingreso de Caja", vevento)
 
@@ -275,6 +279,7 @@ Public Class Ventas_MOVIM_CAJA
     ''' transaction is rolled back. The exception is not rethrown.
     ''' </summary>
     Private Sub GuardoMovimientoCaja_SQL(ByVal unSQL As String, ByVal ParamArray valores() As Object)
+        vguardo_ok = False
         Dim xcmd As New OdbcCommand
         xcmd.Connection = class_ConexionODBC.CONN
         Dim transa As OdbcTransaction = class_ConexionODBC.CONN.BeginTransaction
@@ -290,6 +295,7 @@ Public Class Ventas_MOVIM_CAJA
             Next
             xcmd.ExecuteNonQuery()
             transa.Commit()
+            vguardo_ok = True
 
         Catch ex As Exception
 
@@ -301,6 +307,9 @@ Public Class Ventas_MOVIM_CAJA
             Catch
 
             End Try
+        Finally
+            xcmd.Dispose()
+            transa.Dispose()
         End Try
     End Sub
 
@@ -345,7 +354,7 @@ Public Class Ventas_MOVIM_CAJA
         Dim VIDPROV As Double
         If cclie.Text <> "Seleccione" Then VIDPROV = LIBRERIAS.Recupero_CLIENTE_ID(cclie.Text)
 
-        If cclie.Text = "Seleccione" Then lprov_deuda.Text = "Deuda $ 0"
+        If cclie.Text = "Seleccione" Then lclie_deuda.Text = "Deuda $ 0"
         If cclie.Text <> "Seleccione" Then
             ' Same rule as for suppliers: payments minus debt, and a negative result is shown as
             ' the amount owed.
