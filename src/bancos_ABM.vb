@@ -48,6 +48,7 @@ Public Class bancos_ABM
     End Sub
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim idx As Integer = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, idx).Value
         tdes.Text = grilla.Item(1, idx).Value
@@ -126,10 +127,11 @@ Public Class bancos_ABM
         If vedicion = True Then
             lrta = MessageBox.Show("Esta seguro que desea eliminar el Banco " & tdes.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             If lrta = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sq)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
-                Call ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sq) Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                    Call ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
