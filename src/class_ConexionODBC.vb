@@ -45,7 +45,7 @@ Public Sub CrearConexion()
                                 ";pwd=" & vpwd & ";SERVER=" & vsrv & ";DATABASE=" & vdb & _
                                 ";OPTION=" & 74481848)
 
-      CONN_STRING = CONN.ConnectionString & "pwd=" & vpwd
+      CONN_STRING = CONN.ConnectionString & ";pwd=" & vpwd
 
       Try
          CONN.Open()
@@ -231,13 +231,17 @@ Public Sub CargoEventoLogQuery(ByVal unTipo As String, ByVal unDetalle As String
       unaQuery = Replace(unaQuery, "\\", "/")
       unaQuery = Replace(unaQuery, "\", "/")
 
-      COMM.Transaction = tran
+      Dim vComm As New OdbcCommand
+      vComm.Connection = CONN
+      vComm.Transaction = tran
 
       Dim vQuery As String
       vQuery = "INSERT INTO logs " & _
                "(log_usu, log_tipo, log_detalle, log_query, log_host) " & _
                " VALUES (?, ?, ?, ?, ? ) "
-      ExecuteConParametros(vQuery, vclass_login.NombreUsuario, unTipo, unDetalle, unaQuery, vclass_login.HostUsuario)
+      vComm.CommandText = vQuery
+      AgregoParametros(vComm, vclass_login.NombreUsuario, unTipo, unDetalle, unaQuery, vclass_login.HostUsuario)
+      vComm.ExecuteNonQuery()
 End Sub
 
 ''' <summary>
