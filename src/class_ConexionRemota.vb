@@ -71,6 +71,8 @@ Module class_ConexionRemota
         ' Uses a different DSN from AbrirConexion_Remota, so a passing test does not exercise
         ' "sccprof".
         Dim varDSN As String = "scc_inventarios"
+        Dim vConnAnterior As OdbcConnection = CONN_REMOTA
+        Dim vStringAnterior As String = CONN_STRING_REMOTA
 
         CONN_REMOTA = New OdbcConnection("dsn=" & varDSN & ";uid=" & varUser & ";pwd=" & varPass & ";SERVER=" & varHost & ";DATABASE=" & varDB & ";")
 
@@ -94,6 +96,11 @@ Module class_ConexionRemota
         Catch odbcEX As OdbcException
             MsgBox("Error en la Conexion " & vbNewLine & vbNewLine & odbcEX.Message, vbCritical, "ATENCION")
         Finally
+            ' An open remote connection from AbrirConexion_Remota stays in use after the test.
+            If vConected Then
+                CONN_REMOTA = vConnAnterior
+                CONN_STRING_REMOTA = vStringAnterior
+            End If
 
         End Try
 
@@ -176,6 +183,7 @@ Module class_ConexionRemota
         ' CONN_REMOTA.
         SQLadp = New Odbc.OdbcDataAdapter(unSQL, CONN_STRING_REMOTA)
         SQLadp.SelectCommand.Parameters.AddWithValue("?", If(vCod, ""))
+        vDataTable.Reset()
         SQLadp.Fill(vDataTable)
 
         Dim vDescripcion As String = ""
@@ -352,12 +360,19 @@ Module class_ConexionRemota
 
             Next
 
-            vDataTable.Clear()
-            ' This delete runs on CONN, outside Conexion_Remota, so the pending rows are already
-            ' gone before the remote commit and the rollback below does not bring them back.
-            Elimino_Productos_Tabla_Actualizacion()
             CargoEventoLog("Actualizacion osCommerce", "Se conecto y transfirieron los datos exitosamente " & vCantItemsPublicados.ToString & " items | " & inicioCentral.com_host & " - " & inicioCentral.com_host_db)
             Conexion_Remota.Commit()
+
+            ' Only the rows just sent are removed from CONN, after the remote commit; with a
+            ' product selected nothing is deleted.
+            If vProductoID = "" Then
+                Dim vBorrar As New OdbcCommand(" DELETE FROM actualizacion_remota WHERE prod_id = ?  ", CONN)
+                For Each DTrow As DataRow In vDataTable.Rows
+                    AsignarParametros(vBorrar, DTrow("prod_id").ToString)
+                    vBorrar.ExecuteNonQuery()
+                Next
+            End If
+            vDataTable.Clear()
 
         Catch ex As Exception
 
