@@ -142,10 +142,11 @@ Public Class colores_ABM
         If vedicion = True Then
             z = MessageBox.Show("Esta seguro que desea eliminar el color " & tdes.Text & "?", mod_declaraciones.vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If z = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sSql)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sSql) = True Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -203,7 +204,9 @@ Public Class colores_ABM
 
         For Linea2 = 0 To registrosTotales - 1
             For Columna = 0 To columnasTotales - 1
-                linea = linea & grilla.Item(Columna, Linea2).Value & ";"
+                Dim valor As String = grilla.Item(Columna, Linea2).Value & ""
+                If InStr(valor, ";") > 0 Then valor = """" & Replace(valor, """", """""") & """"
+                linea = linea & valor & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             escritor.WriteLine(linea)
