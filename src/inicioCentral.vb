@@ -666,7 +666,9 @@ Public Class inicioCentral
         ' The closing balloon asks for 30000 ms (30 s), against 10000 ms (10 s) for the start
         ' notice.
         NotifyCentral.ShowBalloonTip(30000)
-        NotifyCentral.Visible = False
+    End Sub
+    Private Sub NotifyCentral_BalloonTipClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyCentral.BalloonTipClosed, NotifyCentral.BalloonTipClicked
+        If NotifyCentral.BalloonTipTitle = "Finalizacion de Proceso Automatizado" Then NotifyCentral.Visible = False
     End Sub
 #End Region
 
