@@ -405,11 +405,11 @@ Module mod_declaraciones
             scc_cmd.CommandText = "DROP VIEW IF EXISTS view_stock_mov; "
             scc_cmd.ExecuteNonQuery()
 
-            ' UNION drops rows that are equal in all five columns. For example, two sale lines
-            ' with the same product, description, quantity and timestamp count once. Column names
+            ' UNION ALL keeps rows that are equal in all five columns. For example, two sale lines
+            ' with the same product, description, quantity and timestamp both count. Column names
             ' come from the first SELECT, and the purchase query fills CantComp by position, so
             ' the column order must match.
-            scc_cmd.CommandText = "CREATE OR REPLACE ALGORITHM=UNDEFINED  SQL SECURITY DEFINER VIEW view_stock_mov AS SELECT prod_id, prod_desc, prod_cant as CantVend ,0 as CantComp, fact_fecha as fecha FROM factura_detalle fd INNER JOIN factura f ON (f.fact_id=fd.fact_id)  UNION  SELECT prod_id, prod_descrip, 0, prod_cant, compra_fecha  FROM compras_det cd INNER JOIN compras c ON (c.compra_id=cd.compra_id);  "
+            scc_cmd.CommandText = "CREATE OR REPLACE ALGORITHM=UNDEFINED  SQL SECURITY DEFINER VIEW view_stock_mov AS SELECT prod_id, prod_desc, prod_cant as CantVend ,0 as CantComp, fact_fecha as fecha FROM factura_detalle fd INNER JOIN factura f ON (f.fact_id=fd.fact_id)  UNION ALL  SELECT prod_id, prod_descrip, 0, prod_cant, compra_fecha  FROM compras_det cd INNER JOIN compras c ON (c.compra_id=cd.compra_id);  "
             scc_cmd.ExecuteNonQuery()
 
             scc_cmd.CommandText = "DROP VIEW IF EXISTS view_productos; "
