@@ -63,10 +63,10 @@ Module mod_rapipago
                 unaCadena = "0" & unValor
             Case 8
                 unaCadena = unValor
-            ' Any other length, including empty or over eight digits, yields a single "0" rather
-            ' than eight characters.
+            ' Any other length, including empty or over eight digits, is rejected because it
+            ' cannot fill exactly eight characters.
             Case Else
-                unaCadena = "0"
+                Throw New System.ArgumentException("El identificador de cliente debe tener entre 1 y 8 digitos.", "unValor")
         End Select
 
         rellenoCerosString = unaCadena
