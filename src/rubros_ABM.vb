@@ -27,15 +27,18 @@ Public Class rubros_ABM
         com.Parameters.Add(New OdbcParameter("@busqueda1", "%" & tbus.Text & "%"))
         com.Parameters.Add(New OdbcParameter("@busqueda2", "%" & tbus.Text & "%"))
         Dim lect As OdbcDataReader = com.ExecuteReader
-        grilla.Rows.Clear()
+        Try
+            grilla.Rows.Clear()
 
-        While lect.Read
-            ' The reader's column order must match the grid columns Codigo, Descripcion and
-            ' CodRemoto.
-            grilla.Rows.Add(lect.GetString(0), lect.GetString(1), lect.GetString(2))
-        End While
-        litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
-        lect.Close()
+            While lect.Read
+                ' The reader's column order must match the grid columns Codigo, Descripcion and
+                ' CodRemoto.
+                grilla.Rows.Add(lect.GetString(0), lect.GetString(1), lect.GetString(2))
+            End While
+            litems.Text = "Cantidad de Items en Seleccion: " & grilla.RowCount
+        Finally
+            lect.Close()
+        End Try
     End Sub
 
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
@@ -45,6 +48,7 @@ Public Class rubros_ABM
 
     Private Sub grilla_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
 
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim i As Integer = grilla.CurrentRow.Index
 
         tcod.Text = grilla.Item(0, i).Value
@@ -137,10 +141,11 @@ Public Class rubros_ABM
             ' Button2 makes "No" the default answer.
             resp = MessageBox.Show("Esta seguro que desea eliminar el rubro " & tdes.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If resp = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sql)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sql) Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
