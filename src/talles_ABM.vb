@@ -150,10 +150,11 @@ Public Class talles_ABM
             ' Button2 makes "No" the default answer.
             resultado = MessageBox.Show("Esta seguro que desea eliminar el talle " & tdes.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If resultado = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sql)
-                class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sql) = True Then
+                    class_ConexionODBC.CargoEventoLog(vlog, "Eliminacion de " & vlog & ": " & tdes.Text)
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -185,7 +186,12 @@ Public Class talles_ABM
         ubicacion = Application.StartupPath() & "\" & vtitulo & ".csv"
 
         ' Eliminamos el archivo
-        File.Delete(ubicacion)
+        Try
+            File.Delete(ubicacion)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
 
         ' Creamos la secuencia y le damos su estructura
         Dim secuencia As Stream = File.OpenWrite(ubicacion)
