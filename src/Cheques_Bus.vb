@@ -166,7 +166,7 @@ Public Class Cheques_Bus
             Dim Condicion As String = String.Empty
             ' A row matches if Banco, ChequeNro or Destino holds the whole text, or if Banco holds
             ' every space-separated word. "Nacion Banco" matches a Banco of "Banco de la Nacion".
-            Dim vtexto As String = EscapaLike(tbus.Text.Trim)
+            Dim vtexto As String = EscaparFiltro(tbus.Text.Trim)
             Condicion = " (([Banco] like '%" & vtexto & "%' ) OR ([ChequeNro] like '%" & vtexto & "%' ) OR ([Destino] like '%" & vtexto & "%' )) OR ( " & Filtro_Desc() & " )"
             bindingSource1.Filter = Condicion
             lcant.Text = "Cantidad en Seleccion: " + grilla.Rows.Count.ToString
@@ -184,26 +184,12 @@ Public Class Cheques_Bus
         For Each Palabra In Palabras
             ' Consecutive spaces give empty words, and '%%' matches any non-null Banco.
             If cadena = "" Then
-                cadena = "  ([Banco] LIKE '%" & EscapaLike(Palabra) & "%') "
+                cadena = "  ([Banco] LIKE '%" & EscaparFiltro(Palabra) & "%') "
             Else
-                cadena = cadena & " AND ([Banco] LIKE '%" & EscapaLike(Palabra) & "%') "
+                cadena = cadena & " AND ([Banco] LIKE '%" & EscaparFiltro(Palabra) & "%') "
             End If
         Next
         Filtro_Desc = cadena
-    End Function
-    Private Function EscapaLike(ByVal texto As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In texto
-            Select Case c
-                Case "*"c, "%"c, "["c, "]"c
-                    sb.Append("[").Append(c).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(c)
-            End Select
-        Next
-        Return sb.ToString
     End Function
     Private Sub AbrirProductoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbrirProductoToolStripMenuItem.Click
         If Me.grilla.RowCount = 0 Then

@@ -159,7 +159,7 @@ Public Class Destinatarios_BUS
             Dim filtro As String = String.Empty
             ' Single quotes are doubled for the filter expression, and pasted text can still
             ' contain them. The % on both sides matches the typed text anywhere in Descripcion.
-            filtro = "([Descripcion] like '%" & EscaparLike(Me.tbus.Text).Replace("'", "''") & "%' )  "
+            filtro = "([Descripcion] like '%" & EscaparFiltro(Me.tbus.Text) & "%' )  "
 
             bindingSource1.Filter = filtro
 
@@ -169,18 +169,6 @@ Public Class Destinatarios_BUS
             MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)
         End Try
     End Sub
-
-    Private Function EscaparLike(ByVal texto As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In texto
-            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
 
     Public Function Recupero_Seleccion() As String
         ' Needs a current row. Returns "code - description".

@@ -202,12 +202,4 @@ Public Class Localidades_ABM
         End Try
     End Sub
 
-    Private Function CampoCsv(ByVal valor As Object) As String
-        Dim texto As String = Convert.ToString(valor)
-        If texto.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
-            Return """" & texto.Replace("""", """""") & """"
-        End If
-        Return texto
-    End Function
-
 End Class

@@ -96,7 +96,7 @@ Public Class Logs_LIST
         'escribo los datos
         For f As Integer = 0 To filas - 1 Step 1
             For c As Integer = 0 To columnas - 1 Step 1
-                str = str & CampoCSV("" & grilla.Item(c, f).Value) & ";"
+                str = str & CampoCsv(grilla.Item(c, f).Value) & ";"
             Next
             str = Mid(str, 1, str.ToString.Length - 1)
             ficheroEsc.WriteLine(str)
@@ -112,13 +112,6 @@ Public Class Logs_LIST
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
-
-    Private Function CampoCSV(texto As String) As String
-        If texto.Contains(";") OrElse texto.Contains("""") OrElse texto.Contains(vbCr) OrElse texto.Contains(vbLf) Then
-            Return """" & texto.Replace("""", """""") & """"
-        End If
-        Return texto
-    End Function
 
     Private Sub menuSalir_Click(sender As Object, e As EventArgs) Handles menuSalir.Click
         Me.Close()

@@ -180,11 +180,4 @@ Public Class Marcas_ABM
             MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
         End Try
     End Sub
-    Private Function CampoCsv(ByVal valor As Object) As String
-        Dim texto As String = If(valor Is Nothing, "", valor.ToString())
-        If texto.Contains(";") OrElse texto.Contains("""") OrElse texto.Contains(vbCr) OrElse texto.Contains(vbLf) Then
-            texto = """" & texto.Replace("""", """""") & """"
-        End If
-        Return texto
-    End Function
 End Class

@@ -151,14 +151,6 @@ Public Class Productos_BUS_OBJ
         End Try
     End Sub
 
-    Private Function CampoCsv(valor As Object) As String
-        Dim texto As String = Convert.ToString(valor)
-        If texto.Contains(";") Then
-            Return """" & texto.Replace("""", """""") & """"
-        End If
-        Return texto
-    End Function
-
     Private Sub tbus_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbus.KeyPress
         ' The apostrophe becomes an acute accent so typed text cannot end the quoted literals that
         ' Aplicar_Filtro builds.
@@ -244,20 +236,6 @@ Public Class Productos_BUS_OBJ
             End If
         Next
         Return regreso
-    End Function
-    Private Function EscaparFiltro(texto As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In texto
-            Select Case c
-                Case "*"c, "%"c, "["c, "]"c
-                    sb.Append("[").Append(c).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(c)
-            End Select
-        Next
-        Return sb.ToString()
     End Function
     '---------FIN
     Private Sub AbrirProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AbrirProductoToolStripMenuItem.Click

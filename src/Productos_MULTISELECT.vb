@@ -191,21 +191,6 @@ Public Class Productos_MULTISELECT
         End Try
     End Sub
 
-    Private Function EscaparFiltro(ByVal texto As String) As String
-        Dim sb As New StringBuilder()
-        For Each c As Char In texto
-            Select Case c
-                Case "*"c, "%"c, "["c, "]"c
-                    sb.Append("[").Append(c).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(c)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub bAPLICAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bAplicar.Click
         vseleccion = True
         RetornoProducto()

@@ -182,7 +182,6 @@ Public Class SUB_Rubros_3_ABM
 
         Dim x As Object
         Dim z As Object
-        Dim celda As String
         'Si ya existia el archivo de excel lo borro
         Try
             Call System.IO.File.Delete(archivo)
@@ -208,10 +207,7 @@ Public Class SUB_Rubros_3_ABM
         'cargo los datos en el excel
         For z = 0 To fila - 1
             For x = 0 To columna - 1
-                ' A value holding the separator is quoted, with its own quotes doubled.
-                celda = grilla.Item(x, z).Value & ""
-                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
-                texto = texto & celda & ";"
+                texto = texto & CampoCsv(grilla.Item(x, z).Value) & ";"
             Next
             texto = Mid(texto, 1, texto.ToString.Length - 1)
             str.WriteLine(texto)

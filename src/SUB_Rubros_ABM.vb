@@ -246,7 +246,6 @@ Public Class SUB_Rubros_ABM
         End Try
 
         Dim variable As Object
-        Dim celda As String
         Dim stream As Stream
         Dim streamWriter As StreamWriter
         stream = File.OpenWrite(depurador)
@@ -267,10 +266,7 @@ Public Class SUB_Rubros_ABM
 
         For fila = 0 To filas - 1
             For Columna = 0 To Columnas - 1
-                ' A value holding the separator is quoted, with its own quotes doubled.
-                celda = grilla.Item(Columna, fila).Value & ""
-                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
-                variable = variable & celda & ";"
+                variable = variable & CampoCsv(grilla.Item(Columna, fila).Value) & ";"
             Next
 
             variable = Mid(variable, 1, variable.ToString.Length - 1)

@@ -166,7 +166,6 @@ Public Class Tarjetas_ABM
         Dim filas, columnas As Integer
         Dim i, j
         Dim texto
-        Dim celda As String
         filas = grilla.Rows.Count
         columnas = grilla.Columns.Count
         Dim a As String = Application.StartupPath & "\" & vtitulo & ".csv"
@@ -193,10 +192,7 @@ Public Class Tarjetas_ABM
             For i = 0 To columnas - 1
                 ' Each row gets three fields, including the empty CodRemoto. For example,
                 ' "5;ABC;;" is trimmed to "5;ABC;".
-                celda = grilla.Item(i, j).Value & ""
-                ' A value holding the separator is quoted, with its own quotes doubled.
-                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
-                texto = texto & celda & ";"
+                texto = texto & CampoCsv(grilla.Item(i, j).Value) & ";"
             Next
             texto = Mid(texto, 1, texto.ToString.Length - 1)
             sw.WriteLine(texto)

@@ -202,7 +202,6 @@ Public Class Transportistas_ABM
         Dim cotxfila As Object
         Dim cantcolumnas As Integer
         Dim cantfilas As Integer
-        Dim celda As String
         cantfilas = Me.grilla.Rows.Count
         cantcolumnas = Me.grilla.Columns.Count
 
@@ -237,10 +236,7 @@ Public Class Transportistas_ABM
         Dim y As Object
         For y = 0 To cantfilas - 1
             For i = 0 To cantcolumnas - 1
-                ' A value holding the separator is quoted, with its own quotes doubled.
-                celda = Me.grilla.Item(i, y).Value & ""
-                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
-                cotxfila = cotxfila & celda & ";"
+                cotxfila = cotxfila & CampoCsv(Me.grilla.Item(i, y).Value) & ";"
             Next
             cotxfila = Mid(cotxfila, 1, cotxfila.ToString.Length - 1)
             sw.WriteLine(cotxfila)

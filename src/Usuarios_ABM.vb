@@ -153,7 +153,6 @@ Public Class Usuarios_ABM
         Dim ii, jj As Object
         Dim cantfilas, cantcolum As Integer
         Dim encabezado As Object
-        Dim celda As String
         cantfilas = grilla.Rows.Count
         cantcolum = grilla.Columns.Count
         Dim fic As String
@@ -176,10 +175,7 @@ Public Class Usuarios_ABM
         encabezado = Nothing
         For ii = 0 To cantfilas - 1
             For jj = 0 To cantcolum - 1
-                ' A value holding the separator is quoted, with its own quotes doubled.
-                celda = grilla.Item(jj, ii).Value & ""
-                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
-                encabezado = encabezado & celda & ";"
+                encabezado = encabezado & CampoCsv(grilla.Item(jj, ii).Value) & ";"
             Next
             encabezado = Mid(encabezado, 1, encabezado.ToString.Length - 1)
             ficherosalida.WriteLine(encabezado)

@@ -164,7 +164,6 @@ Public Class Vendedores_ABM
         Dim filas, i As Integer
         Dim j, x As Object
         Dim linea As Object
-        Dim celda As String
         filas = Me.grilla.Rows.Count
         i = Me.grilla.Columns.Count
         Dim vNombre As String = Application.StartupPath & "\" & vtitulo & ".csv"
@@ -189,10 +188,7 @@ Public Class Vendedores_ABM
 
         For x = 0 To filas - 1
             For j = 0 To i - 1
-                ' A value holding the separator is quoted, with its own quotes doubled.
-                celda = grilla(j, x).Value & ""
-                If InStr(celda, ";") > 0 Then celda = """" & Replace(celda, """", """""") & """"
-                linea = linea & celda & ";"
+                linea = linea & CampoCsv(grilla(j, x).Value) & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             objWriter.WriteLine(linea)

@@ -204,9 +204,7 @@ Public Class colores_ABM
 
         For Linea2 = 0 To registrosTotales - 1
             For Columna = 0 To columnasTotales - 1
-                Dim valor As String = grilla.Item(Columna, Linea2).Value & ""
-                If InStr(valor, ";") > 0 Then valor = """" & Replace(valor, """", """""") & """"
-                linea = linea & valor & ";"
+                linea = linea & CampoCsv(grilla.Item(Columna, Linea2).Value) & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             escritor.WriteLine(linea)

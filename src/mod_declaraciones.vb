@@ -38,6 +38,38 @@ Module mod_declaraciones
         Convertir = Texto
     End Function
 
+    ''' <summary>
+    ''' A grid value as one field of a ";" export, as text the way the exports join it: a value
+    ''' holding the separator, a quote or a line break is quoted, with its own quotes doubled; any
+    ''' other value is written as it is.
+    ''' </summary>
+    Public Function CampoCsv(ByVal valor As Object) As String
+        Dim texto As String = valor & ""
+        If texto.IndexOfAny(New Char() {";"c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & texto.Replace("""", """""") & """"
+        End If
+        Return texto
+    End Function
+
+    ''' <summary>
+    ''' Search text as a literal inside a quoted LIKE pattern of a BindingSource filter: the
+    ''' wildcards and brackets are bracketed and single quotes doubled.
+    ''' </summary>
+    Public Function EscaparFiltro(ByVal texto As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In texto
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
+
 
     Public Function ExisteTabla(ByVal unaTabla As String) As Boolean
         'Compruebo si existe la tabla
