@@ -17,9 +17,9 @@ Public Class Clientes_PAGO_MAN
 
     Private Sub tcant_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tcant.KeyPress
 
-        ' The period key becomes a comma; IsNumeric and CDbl parse with the current culture.
+        ' The period key becomes the regional decimal separator, as IsNumeric and CDbl parse with the current culture.
         If e.KeyChar = "." Then
-            e.KeyChar = ","
+            e.KeyChar = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator(0)
         End If
 
         If e.KeyChar = Chr(13) Then

@@ -16,9 +16,9 @@ Public Class Proveedores_PAGO_MAN
     End Sub
 
     Private Sub tcant_KeyPress1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tcant.KeyPress
-        ' A typed dot becomes a comma, so decimals always reach IsNumeric and CDbl with a comma.
+        ' A typed dot becomes the regional decimal separator, so decimals always reach IsNumeric and CDbl with it.
         If e.KeyChar = "." Then
-            e.KeyChar = ","
+            e.KeyChar = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator(0)
         End If
         If e.KeyChar = Chr(13) Then
             RetornoCantidad()
