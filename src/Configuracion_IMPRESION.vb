@@ -574,6 +574,8 @@ Module Configuracion_IMPRESION
                 reporteFactura.SetParameterValue(0, inicioCentral.ctic_enc_rem)
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
 
     ''' <summary>
@@ -629,6 +631,8 @@ Module Configuracion_IMPRESION
                 reporteFactura.SetParameterValue(0, inicioCentral.ctic_enc_rem)
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
 #End Region
 
@@ -685,6 +689,8 @@ Module Configuracion_IMPRESION
 
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
     ''' <summary>
     ''' Same as ImpresionPresupuesto, but reads the image view and sets parameter 0 to ctic_enc_rem
@@ -739,6 +745,8 @@ Module Configuracion_IMPRESION
                 reporteFactura.SetParameterValue(0, inicioCentral.ctic_enc_rem)
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
 #End Region
 
@@ -1169,6 +1177,8 @@ Module Configuracion_IMPRESION
         reporteEtiqueta.SetDataSource(dtRep)
         reporteEtiqueta.Refresh()
         reporteEtiqueta.PrintToPrinter(1, False, 0, 0)
+        reporteEtiqueta.Close()
+        reporteEtiqueta.Dispose()
     End Sub
 
     Public Sub AbroReporte_ZEBRA_38x20(ByVal unaQuery As String)
@@ -1181,6 +1191,8 @@ Module Configuracion_IMPRESION
         reporteEtiqueta.SetDataSource(dtRep)
         reporteEtiqueta.Refresh()
         reporteEtiqueta.PrintToPrinter(1, False, 0, 0)
+        reporteEtiqueta.Close()
+        reporteEtiqueta.Dispose()
     End Sub
     Public Sub AbroReporte_ZEBRA_29x20(ByVal unaQuery As String)
         Dim reporteEtiqueta As New barcode_zebra_29x30_x3
@@ -1192,6 +1204,8 @@ Module Configuracion_IMPRESION
         reporteEtiqueta.SetDataSource(dtRep)
         reporteEtiqueta.Refresh()
         reporteEtiqueta.PrintToPrinter(1, False, 0, 0)
+        reporteEtiqueta.Close()
+        reporteEtiqueta.Dispose()
     End Sub
 
     Public Sub AbroReporte_ZEBRA_40x30(ByVal unaQuery As String)
@@ -1233,6 +1247,8 @@ Module Configuracion_IMPRESION
         reporteEtiqueta.SetDataSource(dtRep)
         reporteEtiqueta.Refresh()
         reporteEtiqueta.PrintToPrinter(1, False, 0, 0)
+        reporteEtiqueta.Close()
+        reporteEtiqueta.Dispose()
     End Sub
 
     Public Sub AbroReporte_BROTHER_90x29(ByVal unaQuery As String)
@@ -1246,7 +1262,8 @@ Module Configuracion_IMPRESION
         reporteEtiqueta.SetDataSource(dtRep)
         reporteEtiqueta.Refresh()
         reporteEtiqueta.PrintToPrinter(1, False, 0, 0)
-
+        reporteEtiqueta.Close()
+        reporteEtiqueta.Dispose()
     End Sub
 
 #End Region
@@ -1284,6 +1301,8 @@ Module Configuracion_IMPRESION
         Catch ex As Exception
             MsgBox("Se produjo el siguiente error: " & Err.Description, MsgBoxStyle.Critical, vsistema_nombre)
         End Try
+        reporteCliente.Close()
+        reporteCliente.Dispose()
     End Sub
 
 #Region "IMPRESION FACTURA ELECTRONICA"
@@ -1363,6 +1382,8 @@ Module Configuracion_IMPRESION
                 reporteFactura.Refresh()
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
     ''' <summary>
     ''' Electronic B invoice from the sale and company data. Parameter 0 receives TipoFact on every
@@ -1422,6 +1443,8 @@ Module Configuracion_IMPRESION
                 reporteFactura.SetParameterValue(0, TipoFact)
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
     ''' <summary>
     ''' Same as the B version, but the column list also carries prod_iva and prod_preciou_sin_iva
@@ -1479,6 +1502,8 @@ Module Configuracion_IMPRESION
                 reporteFactura.SetParameterValue(0, TipoFact)
                 reporteFactura.PrintToPrinter(inicioCentral.sys_can_rem, False, 0, 0)
         End Select
+        reporteFactura.Close()
+        reporteFactura.Dispose()
     End Sub
 
 
