@@ -260,6 +260,9 @@ Public Class Movimientos_ECONOMICOS
                 tran.Rollback()
             Catch
             End Try
+        Finally
+            comm1.Dispose()
+            tran.Dispose()
         End Try
     End Sub
 
