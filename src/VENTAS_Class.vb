@@ -156,13 +156,13 @@ Public Class VENTAS_Class
             venta_descuentos = Convert.ToDouble(dr("fact_desc"))
             ' The table stores the discount as an amount; here it becomes a percent of the
             ' subtotal, rounded to 2 places. For example, 150 off a subtotal of 1000 gives 15.
-            ' With a zero subtotal, Double division gives Infinity or NaN instead of throwing.
-            venta_descuentos = Math.Round(venta_descuentos * 100 / venta_subtotal, 2)
+            ' A zero subtotal gives 0 for both percents.
+            venta_descuentos = If(venta_subtotal = 0, 0.0, Math.Round(venta_descuentos * 100 / venta_subtotal, 2))
 
             venta_intereses = Convert.ToDouble(dr("fact_recargo"))
             ' Same conversion for the surcharge: 50 on a subtotal of 1000 gives 5. total_venta and
             ' the *_porc properties expect this percent form.
-            venta_intereses = Math.Round(venta_intereses * 100 / venta_subtotal, 2)
+            venta_intereses = If(venta_subtotal = 0, 0.0, Math.Round(venta_intereses * 100 / venta_subtotal, 2))
 
             venta_cliente_desc = Convert.ToString(dr("clie_nomyape"))
             venta_cliente_id = Convert.ToDouble(dr("clie_id"))
