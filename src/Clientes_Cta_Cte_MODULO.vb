@@ -81,7 +81,7 @@ Module Clientes_Cta_Cte_MODULO
     Private Function BuscoSiguienteCompraNro_con_deuda(ByVal unClie_id As Integer) As Double
         Dim Deudas_nro_Query As [String] = "SELECT f.fact_id " & _
                      " FROM factura f INNER JOIN cuenta_corriente cc ON f.fact_id=cc.fact_id INNER JOIN factura_cliente fc ON f.fact_id=fc.fact_id" & _
-                     " WHERE fc.clie_id = '" & unClie_id & "'  and (f.fact_total - f_pagos_cliente(fc.clie_id,f.fact_id)) >0 order by f.fact_id asc limit 1"
+                     " WHERE fc.clie_id = '" & unClie_id & "'  and (f.fact_total - f_pagos_cliente(fc.clie_id,f.fact_id)) >0 and operacion ='DEUDA' order by f.fact_id asc limit 1"
 
         Dim Deudas_nro_Command As New OdbcCommand(Deudas_nro_Query, class_ConexionODBC.CONN)
         Dim Deudas_nro_Lector As OdbcDataReader
