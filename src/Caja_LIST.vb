@@ -127,7 +127,7 @@ Public Class Caja_LIST
         'Escribo los datos de las filas de los productos
         For fi = 0 To CantidadRows - 1
             For dato = 0 To CantidadFilas - 1
-                datos = datos & grilla.Item(dato, fi).Value & ";"
+                datos = datos & CampoCsv(grilla.Item(dato, fi).Value) & ";"
             Next
             datos = Mid(datos, 1, datos.ToString().Length - 1)
             st.WriteLine(datos)

@@ -94,7 +94,7 @@ Public Class Cheques_Bus
         ' Grid rows follow the current filter, so only the rows on screen are exported.
         For j = 0 To vfilas - 1
             For i = 0 To vcolumns - 1
-                textoo = textoo & Me.grilla.Item(i, j).Value & ";"
+                textoo = textoo & CampoCsv(Me.grilla.Item(i, j).Value) & ";"
             Next
             textoo = Mid(textoo, 1, textoo.ToString.Length - 1)
             swLogsDet.WriteLine(textoo)

@@ -74,9 +74,14 @@ Public Class Clientes_BUS
         strArchivo = Application.StartupPath + "\clientes_bus.csv"
 
         ' OpenWrite no trunca: se borra antes el archivo anterior.
-        System.IO.File.Delete(strArchivo)
-
-        Dim stream As System.IO.Stream = System.IO.File.OpenWrite(strArchivo)
+        Dim stream As System.IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(strArchivo)
+            stream = System.IO.File.OpenWrite(strArchivo)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, ex.Source)
+            Exit Sub
+        End Try
         Dim wr As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
         strFila = ""
@@ -89,7 +94,7 @@ Public Class Clientes_BUS
 
         For i As Integer = 0 To fila - 1
             For j As Integer = 0 To columna - 1
-                strFila = strFila & grilla.Item(j, i).Value & ";"
+                strFila = strFila & CampoCsv(grilla.Item(j, i).Value) & ";"
             Next
             strFila = Mid(strFila, 1, strFila.ToString.Length - 1)
             wr.WriteLine(strFila)
@@ -126,7 +131,7 @@ Public Class Clientes_BUS
 
     Private Sub Aplicar_Filtro()
         Try
-            bindingSource1.Filter = "([Nombre] like '%" & Me.tbus.Text.Replace("'", "''") & "%' )  "
+            bindingSource1.Filter = "([Nombre] like '%" & EscaparFiltro(Me.tbus.Text) & "%' )  "
             lcant.Text = "Cantidad en Seleccion: " + grilla.Rows.Count.ToString
         Catch ex As Exception
             MsgBox(ex.Message.ToString, MsgBoxStyle.Critical)

@@ -116,7 +116,7 @@ Public Class Destinatarios_BUS
 
         For i As Integer = 0 To fila - 1
             For j As Integer = 0 To columna - 1
-                strFila = strFila & grilla.Item(j, i).Value & ";"
+                strFila = strFila & CampoCsv(grilla.Item(j, i).Value) & ";"
             Next
             strFila = Mid(strFila, 1, strFila.ToString.Length - 1)
             wr.WriteLine(strFila)

@@ -49,6 +49,7 @@ Public Class Formas_Pago_ABM
     End Sub
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim fila As Integer
         fila = Me.grilla.CurrentRow.Index
 
@@ -152,9 +153,10 @@ Public Class Formas_Pago_ABM
             resul = MsgResult
 
             If resul = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sql)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sql) Then
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -191,9 +193,15 @@ Public Class Formas_Pago_ABM
 
         'borro el archivo si es que existe
 
-        System.IO.File.Delete(strFile)
-        'creo el archivo
-        Dim stream As System.IO.Stream = System.IO.File.OpenWrite(strFile)
+        Dim stream As System.IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(strFile)
+            'creo el archivo
+            stream = System.IO.File.OpenWrite(strFile)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         'creo las lineas 
         Dim sWriter As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
@@ -220,7 +228,7 @@ Public Class Formas_Pago_ABM
             For contCols = 0 To numCols - 1
                 ' textotemp starts as Nothing, which concatenates as empty, so a row builds as
                 ' "3;Cash;1;" and the last semicolon is cut.
-                textotemp = textotemp & Me.grilla.Item(contCols, contFilas).Value & ";"
+                textotemp = textotemp & CampoCsv(Me.grilla.Item(contCols, contFilas).Value) & ";"
 
             Next
             'corto el ultimo punto y coma

@@ -37,6 +37,7 @@ Public Class Formas_Pago_DET
     End Sub
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim val As Integer = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, val).Value
         tdes.Text = grilla.Item(1, val).Value
@@ -103,9 +104,10 @@ Public Class Formas_Pago_DET
             ' MessageBox.Show returns a DialogResult. It is compared as MsgBoxResult here, and
             ' both enums use 6 for Yes. The default button is No.
             If resp = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sql)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sql) Then
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -127,14 +129,19 @@ Public Class Formas_Pago_DET
         ' because File.OpenWrite does not truncate, so a shorter export would keep old trailing
         ' bytes; File.Delete does not throw when the file is absent.
         nomarch = Application.StartupPath & "\" & vtitulo & ".csv"
-        System.IO.File.Delete(nomarch)
         Dim b, i
         Dim strContents As Object
         strContents = ""
         Dim stream As System.IO.Stream
         Dim streamWriter As System.IO.StreamWriter
         Dim utf8 = System.Text.Encoding.UTF8
-        stream = System.IO.File.OpenWrite(nomarch)
+        Try
+            System.IO.File.Delete(nomarch)
+            stream = System.IO.File.OpenWrite(nomarch)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         streamWriter = New System.IO.StreamWriter(stream, utf8)
         'escribo titulo de columnas
         For b = 0 To columnas - 1
@@ -151,7 +158,7 @@ Public Class Formas_Pago_DET
         For i = 0 To filas - 1
             'escribo contenido de cada fila
             For b = 0 To columnas - 1
-                strContents = strContents & grilla.Item(b, i).Value & ";"
+                strContents = strContents & CampoCsv(grilla.Item(b, i).Value) & ";"
             Next
             strContents = Mid(strContents, 1, strContents.ToString.Length - 1)
             streamWriter.WriteLine(strContents)

@@ -47,6 +47,7 @@ Public Class Gastos_Detalle_ABM
     End Sub
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim fila As Integer
         fila = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, fila).Value

@@ -180,8 +180,14 @@ Public Class IVA_Tipos
         filecsv = Application.StartupPath & "\" & vtitulo & ".csv"
         ' OpenWrite does not truncate an existing file. Deleting first stops a shorter export from
         ' keeping the tail of the previous one.
-        System.IO.File.Delete(filecsv)
-        Dim stream As System.IO.Stream = System.IO.File.OpenWrite(filecsv)
+        Dim stream As System.IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(filecsv)
+            stream = System.IO.File.OpenWrite(filecsv)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim sw As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
         linea = ""
         For c = 0 To numColumnas - 1
@@ -196,7 +202,7 @@ Public Class IVA_Tipos
         linea = Nothing
         For f = 0 To numFilas - 1
             For c = 0 To numColumnas - 1
-                linea = linea & grilla(c, f).Value & ";"
+                linea = linea & CampoCsv(grilla(c, f).Value) & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             sw.WriteLine(linea)

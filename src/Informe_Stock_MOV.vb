@@ -107,9 +107,14 @@ Public Class Informe_Stock_MOV
 
         ' OpenWrite does not truncate an existing file, so the old export is deleted first.
         ' Otherwise a shorter export would keep the tail of the previous one.
-        File.Delete(path)
-
-        Dim os As Stream = File.OpenWrite(path)
+        Dim os As Stream = Nothing
+        Try
+            File.Delete(path)
+            os = File.OpenWrite(path)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, ex.Source)
+            Exit Sub
+        End Try
         Dim wr As StreamWriter = New StreamWriter(os, System.Text.Encoding.UTF8)
         Dim texto = ""
         Try
@@ -125,7 +130,7 @@ Public Class Informe_Stock_MOV
         For x = 0 To fila - 1
 
             For i = 0 To columna - 1
-                texto = texto & grilla.Item(i, x).Value & ";"
+                texto = texto & CampoCsv(grilla.Item(i, x).Value) & ";"
             Next
 
             texto = Mid(texto, 1, texto.ToString.Length - 1)

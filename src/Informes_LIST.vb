@@ -136,7 +136,14 @@ Partial Public MustInherit Class Informes_LIST
         If unaGrilla.ColumnCount = 0 Then Exit Sub
         Dim ruta As String = IO.Path.Combine(Application.StartupPath, unArchivo & ".csv")
         Dim celdas As New List(Of String)
-        Using sw As New IO.StreamWriter(ruta, False, System.Text.Encoding.UTF8)
+        Dim sw As IO.StreamWriter
+        Try
+            sw = New IO.StreamWriter(ruta, False, System.Text.Encoding.UTF8)
+        Catch ex As IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
+        Using sw
             For Each columna As DataGridViewColumn In unaGrilla.Columns
                 celdas.Add(columna.Name)
             Next
@@ -144,7 +151,7 @@ Partial Public MustInherit Class Informes_LIST
             For Each fila As DataGridViewRow In unaGrilla.Rows
                 celdas.Clear()
                 For Each celda As DataGridViewCell In fila.Cells
-                    celdas.Add(Convert.ToString(celda.Value))
+                    celdas.Add(CampoCsv(Convert.ToString(celda.Value)))
                 Next
                 sw.WriteLine(String.Join(";", celdas))
             Next

@@ -131,9 +131,10 @@ Public Class Localidades_ABM
             ' MessageBox.Show returns a DialogResult. DialogResult.Yes and MsgBoxResult.Yes both
             ' have the value 6, so this comparison holds.
             If rta = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(sql)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sql) Then
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -166,10 +167,14 @@ Public Class Localidades_ABM
         ' OpenWrite does not truncate an existing file, so the old export is deleted first.
         ' Otherwise a shorter list would leave the old file's tail behind. Delete does nothing
         ' when the file is missing.
-        File.Delete(NombreArchivo)
-
         Dim fs As Stream
-        fs = File.OpenWrite(NombreArchivo)
+        Try
+            File.Delete(NombreArchivo)
+            fs = File.OpenWrite(NombreArchivo)
+        Catch exArchivo As IOException
+            MsgBox(exArchivo.Message, MsgBoxStyle.Critical, exArchivo.Source)
+            Exit Sub
+        End Try
         Dim wr As New StreamWriter(fs, System.Text.Encoding.UTF8)
 
         Encabezado = ""

@@ -118,9 +118,10 @@ Public Class Marcas_ABM
                 opcion = MessageBox.Show("Esta seguro que desea eliminar el item " & tdes.Text & "?", mod_declaraciones.vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
                 If Not opcion = MsgBoxResult.Yes Then Exit Sub
 
-                class_ConexionODBC.ExecuteTransaction(sql)
-                Call ActualizoGrilla()
-                Call inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(sql) Then
+                    Call ActualizoGrilla()
+                    Call inicializoCampos()
+                End If
             End If
         End If
 

@@ -42,6 +42,7 @@ Public Class Negocios_ABM
     End Sub
 
     Private Sub grilla_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim fila As Integer = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, fila).Value
         tdes.Text = grilla.Item(1, fila).Value
@@ -130,9 +131,10 @@ Public Class Negocios_ABM
         If vedicion Then
             respuesta = MessageBox.Show("Esta seguro que desea eliminar el item " + tdes.Text + "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             If respuesta = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(query)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(query) Then
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub
@@ -156,8 +158,14 @@ Public Class Negocios_ABM
         ruta = Application.StartupPath + "\" + vtitulo + ".csv"
         ' File.OpenWrite does not truncate, so the old file is removed first to avoid leftover
         ' bytes.
-        File.Delete(ruta)
-        Dim flujo As Stream = File.OpenWrite(ruta)
+        Dim flujo As Stream = Nothing
+        Try
+            File.Delete(ruta)
+            flujo = File.OpenWrite(ruta)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim writer As New StreamWriter(flujo, System.Text.Encoding.UTF8)
 
         linea = ""
@@ -172,7 +180,7 @@ Public Class Negocios_ABM
 
         For i = 0 To fila - 1
             For j = 0 To columna - 1
-                linea = linea & grilla.Item(j, i).Value & ";"
+                linea = linea & CampoCsv(grilla.Item(j, i).Value) & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             writer.WriteLine(linea)

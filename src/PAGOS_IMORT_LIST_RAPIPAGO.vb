@@ -125,7 +125,7 @@ Public Class PAGOS_IMORT_LIST_RAPIPAGO
 
         For Fila = 0 To NroFilas - 1 Step 1
             For Columna = 0 To NroColumnas - 1 Step 1
-                renglon = renglon & grilla.Item(Columna, Fila).Value & ";"
+                renglon = renglon & CampoCsv(grilla.Item(Columna, Fila).Value) & ";"
             Next
             renglon = Mid(renglon, 1, renglon.ToString.Length - 1)
             Writer.WriteLine(renglon)

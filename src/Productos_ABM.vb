@@ -901,7 +901,7 @@ Public Class Productos_ABM
             cmdBorrar.ExecuteNonQuery()
             Dim ms As MemoryStream = New MemoryStream()
             pImagenTipo.Image.Save(ms, Imaging.ImageFormat.Jpeg)
-            cmd.Parameters.Add("", OdbcType.VarBinary).Value = ms.GetBuffer()
+            cmd.Parameters.Add("", OdbcType.VarBinary).Value = ms.ToArray()
 
             cmd.ExecuteNonQuery()
 
@@ -925,7 +925,12 @@ Public Class Productos_ABM
         If abrir.ShowDialog() = Windows.Forms.DialogResult.OK Then
             str_origen = abrir.FileName
 
-            pImagenTipo.Image = Image.FromFile(str_origen)
+            ' The file is copied into a new bitmap so it is not kept open, and the previous image is released.
+            Dim anterior As Image = pImagenTipo.Image
+            Using img As Image = Image.FromFile(str_origen)
+                pImagenTipo.Image = New Bitmap(img)
+            End Using
+            If anterior IsNot Nothing Then anterior.Dispose()
         End If
 
     End Sub
@@ -993,7 +998,7 @@ Public Class Productos_ABM
     Private Sub bVerRemoto_Click(sender As System.Object, e As System.EventArgs) Handles bVerRemoto.Click
         If Not AbroConexionWeb() Then Exit Sub
         Dim vDescripcion As String = ""
-        ' The shared table keeps earlier rows, and the last row read gives the name.
+        ' Recupero_Descripcion_REMOTA resets the shared table itself; the last row read gives the name.
         class_ConexionRemota.vDataTable.Clear()
         Try
             vDescripcion = class_ConexionRemota.Recupero_Descripcion_REMOTA(Me.tcodalt.Text)

@@ -90,8 +90,14 @@ Public Class Productos_BUS
         ' holds the rows currently shown, hidden columns included.
         SaveFileDialog1 = Application.StartupPath & "\productos_list.csv"
         'Creacion del archivo de texto
-        System.IO.File.Delete(SaveFileDialog1)
-        Dim fs As System.IO.Stream = System.IO.File.OpenWrite(SaveFileDialog1)
+        Dim fs As System.IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(SaveFileDialog1)
+            fs = System.IO.File.OpenWrite(SaveFileDialog1)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim ArchEscritor As New System.IO.StreamWriter(fs, System.Text.Encoding.UTF8)
         Linea = ""
         For j = 0 To ultimoColumna - 1
@@ -103,7 +109,7 @@ Public Class Productos_BUS
         Linea = Nothing
         For i = 0 To ultimoFila - 1
             For j = 0 To ultimoColumna - 1
-                Linea = Linea & grilla.Item(j, i).Value & ";"
+                Linea = Linea & CampoCsv(grilla.Item(j, i).Value) & ";"
             Next
             Linea = Mid(Linea, 1, Linea.ToString.Length - 1)
             ArchEscritor.WriteLine(Linea)
@@ -231,11 +237,11 @@ Public Class Productos_BUS
             ' Typing filters the rows already loaded without querying the database again. Codigo
             ' and CodAlt are matched by prefix here, while the SQL query matches the code anywhere
             ' in it.
-            myfilterexp = " (([Codigo] like '" & tcod.Text.Trim & "%' ) OR ([CodAlt] like '" & tcod.Text.Trim & "%' )) " & Filtro_Desc()
+            myfilterexp = " (([Codigo] like '" & EscaparFiltro(tcod.Text.Trim) & "%' ) OR ([CodAlt] like '" & EscaparFiltro(tcod.Text.Trim) & "%' )) " & Filtro_Desc()
             If tdep.Text <> "Todos" Then
                 ' DepComp is built as "dep_id - dependencia", so the combo text is matched against
                 ' that combined form.
-                myfilterexp = myfilterexp & " and ([DepComp] like '" & tdep.Text & "%' ) "
+                myfilterexp = myfilterexp & " and ([DepComp] like '" & EscaparFiltro(tdep.Text) & "%' ) "
             End If
 
             bindingSource1.Filter = myfilterexp
@@ -258,9 +264,9 @@ Public Class Productos_BUS
         vecSplit = Split(tbus.Text, " ")
         For Each i In vecSplit
             If DescTotal = "" Then
-                DescTotal = " AND ([Descripcion] LIKE '%" & i & "%') "
+                DescTotal = " AND ([Descripcion] LIKE '%" & EscaparFiltro(i) & "%') "
             Else
-                DescTotal = DescTotal & " AND ([Descripcion] LIKE '%" & i & "%') "
+                DescTotal = DescTotal & " AND ([Descripcion] LIKE '%" & EscaparFiltro(i) & "%') "
             End If
 
         Next

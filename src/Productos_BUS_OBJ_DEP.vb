@@ -198,7 +198,7 @@ Public Class Productos_BUS_OBJ_DEP
         For Fila = 0 To (Filas - 1)
             For col = 0 To (Columnas - 1)
 
-                LineaExportar = LineaExportar & grilla.Item(col, Fila).Value & ";"
+                LineaExportar = LineaExportar & CampoCsv(grilla.Item(col, Fila).Value) & ";"
 
             Next
 
@@ -309,8 +309,8 @@ Public Class Productos_BUS_OBJ_DEP
             Dim Cadenafinal As String = String.Empty
 
             'Concateno un filtro sobre la grilla
-            Cadenafinal = " ((([Codigo] like '%" & Me.tbus.Text.Trim & "%' ) OR ([CodAlt] like '%" & Me.tbus.Text.Trim & "%' ) ) OR ( " & Filtro_Desc() & " )) AND " & _
-                            " ([DepComp] like '%" & tdep.Text.Trim & "%' )   "
+            Cadenafinal = " ((([Codigo] like '%" & EscaparFiltro(Me.tbus.Text.Trim) & "%' ) OR ([CodAlt] like '%" & EscaparFiltro(Me.tbus.Text.Trim) & "%' ) ) OR ( " & Filtro_Desc() & " )) AND " & _
+                            " ([DepComp] like '%" & EscaparFiltro(tdep.Text.Trim) & "%' )   "
 
             bindingSource1.Filter = Cadenafinal
             lcant.Text = "Cantidad en Seleccion: " & grilla.Rows.Count.ToString
@@ -337,9 +337,9 @@ Public Class Productos_BUS_OBJ_DEP
         For Each strCelda In arrPalabras
 
             If Filtro_Desc = "" Then
-                Filtro_Desc = "  ([Descripcion] LIKE '%" & strCelda & "%')  "
+                Filtro_Desc = "  ([Descripcion] LIKE '%" & EscaparFiltro(strCelda) & "%')  "
             Else
-                Filtro_Desc = Filtro_Desc & " AND " & "([Descripcion] LIKE '%" & strCelda & "%') "
+                Filtro_Desc = Filtro_Desc & " AND " & "([Descripcion] LIKE '%" & EscaparFiltro(strCelda) & "%') "
             End If
 
         Next

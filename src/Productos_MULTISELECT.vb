@@ -112,7 +112,7 @@ Public Class Productos_MULTISELECT
 
         For j = 0 To fila - 1
             For i = 0 To col - 1
-                texto = texto & grilla.Item(i, j).Value & ";"
+                texto = texto & CampoCsv(grilla.Item(i, j).Value) & ";"
             Next
 
             texto = Mid(texto, 1, texto.ToString.Length - 1)

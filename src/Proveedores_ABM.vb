@@ -233,9 +233,10 @@ Public Class Proveedores_ABM
                           vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, _
                            MessageBoxDefaultButton.Button2)
             If vresp = vbYes Then
-                ExecuteTransaction(sql)
-                CargoEventoLogQuery(vlog, ingreso, sql)
-                Call inicializoCampos()
+                If ExecuteTransaction(sql) Then
+                    CargoEventoLogQuery(vlog, ingreso, sql)
+                    Call inicializoCampos()
+                End If
             End If
         End If
 
@@ -772,7 +773,7 @@ Public Class Proveedores_ABM
             filtro = String.Empty
             If tfac_nro.Text <> "" Then
                 filtro = "([Factura] like '%" & _
-                tfac_nro.Text & "%' ) "
+                EscaparFiltro(tfac_nro.Text) & "%' ) "
             Else
                 filtro = "([Factura] like '%" & _
                   tfac_nro.Text & "%' ) or ([Factura] is null)  "

@@ -32,7 +32,7 @@ Public Class Proveedores_BUS
     End Sub
 
     Private Sub Aplicar_Filtro()
-        bindingSource1.Filter = "([RazonSocial] like '%" & tbus.Text.Replace("'", "''").Replace("[", "[[]").Replace("%", "[%]").Replace("*", "[*]") & "%' )"
+        bindingSource1.Filter = "([RazonSocial] like '%" & EscaparFiltro(tbus.Text) & "%' )"
         lcant.Text = "Cantidad en Seleccion: " & grilla.Rows.Count.ToString
     End Sub
 

@@ -197,7 +197,7 @@ Public Class Proveedores_COMPRAS
 
         For x = 0 To maxfilas - 1
             For y = 0 To maxcols - 1
-                vrenglon = vrenglon & grilla.Item(y, x).Value & ";"
+                vrenglon = vrenglon & CampoCsv(grilla.Item(y, x).Value) & ";"
             Next
             ' Drops the trailing semicolon.
             vrenglon = Mid(vrenglon, 1, vrenglon.ToString.Length - 1)

@@ -257,10 +257,15 @@ Public Class Proveedores_PED
         If grilla.Rows.Count = 0 Then
             Exit Sub
         End If
-        Dim wstream As Stream
-        File.Delete(Nombrerchivo)
+        Dim wstream As Stream = Nothing
+        Try
+            File.Delete(Nombrerchivo)
 
-        wstream = File.OpenWrite(Nombrerchivo)
+            wstream = File.OpenWrite(Nombrerchivo)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
 
         ' Representa un flujo de caracteres para poder escribir líneas de
         ' texto en el archivo.
@@ -280,7 +285,7 @@ Public Class Proveedores_PED
 
         For I = 0 To nFil - 1
             For j = 0 To NCol - 1
-                ch = ch & grilla.Item(j, I).Value & ";"
+                ch = ch & CampoCsv(grilla.Item(j, I).Value) & ";"
             Next
             ' Descarta el último caracter
             ch = Mid(ch, 1, ch.ToString.Length - 1)
@@ -359,10 +364,11 @@ Public Class Proveedores_PED
 
     Private Sub menuSalir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuSalir.Click
         Me.Close()
-        Me.Dispose()
+        If Not Me.Visible Then Me.Dispose()
     End Sub
 
     Private Sub DGLineas_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles grilla.EditingControlShowing
+        RemoveHandler e.Control.KeyPress, AddressOf ValidarPunto
         AddHandler e.Control.KeyPress, AddressOf ValidarPunto
     End Sub
 

@@ -79,11 +79,15 @@ Public Class Proveedores_PED_LIST
         If grilla.ColumnCount = 0 Then Exit Sub
         ' OpenWrite does not truncate, so deleting first keeps a shorter export from leaving bytes
         ' of an older one behind.
-        System.IO.File.Delete(r)
-        'Abro el archivo
-        Dim wStream As IO.Stream
-
-        wStream = IO.File.OpenWrite(r)
+        Dim wStream As IO.Stream = Nothing
+        Try
+            System.IO.File.Delete(r)
+            'Abro el archivo
+            wStream = IO.File.OpenWrite(r)
+        Catch ex As IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
 
         Dim sw As New IO.StreamWriter(wStream, System.Text.Encoding.UTF8)
         'Columnas
@@ -98,7 +102,7 @@ Public Class Proveedores_PED_LIST
         linea = Nothing
         For i = 0 To Filas - 1
             For x = 0 To Columnas - 1
-                linea = linea & grilla.Item(x, i).Value & ";"
+                linea = linea & CampoCsv(grilla.Item(x, i).Value) & ";"
             Next x
             linea = Mid$(linea, 1, linea.ToString.Length - 1)
             sw.WriteLine(linea)

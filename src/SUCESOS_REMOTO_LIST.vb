@@ -113,9 +113,15 @@ Public Class SUCESOS_REMOTO_LIST
         ' The export is written to a fixed file name and is replaced on every export.
         file_name = System.Windows.Forms.Application.StartupPath + "\suceso_remoto.csv"
 
-        File.Delete(file_name)
+        Dim stm As Stream = Nothing
+        Try
+            File.Delete(file_name)
 
-        Dim stm As Stream = File.OpenWrite(file_name)
+            stm = File.OpenWrite(file_name)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim sw As StreamWriter = New StreamWriter(stm, Encoding.UTF8)
 
         Dim str_linea = ""
@@ -135,7 +141,7 @@ Public Class SUCESOS_REMOTO_LIST
 
         For j = 0 To row_select - 1
             For i = 0 To col_select - 1
-                str_linea = str_linea & grilla.Item(i, j).Value & ";"
+                str_linea = str_linea & CampoCsv(grilla.Item(i, j).Value) & ";"
             Next
 
             str_linea = Mid(str_linea, 1, str_linea.ToString.Length - 1)

@@ -134,9 +134,10 @@ Public Class Usuarios_ABM
         If vedicion Then
             Dim RESULT As MsgBoxResult = MessageBox.Show("Esta seguro que desea eliminar el item " & tdes.Text & "?", vsistema_nombre, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2)
             If RESULT = MsgBoxResult.Yes Then
-                class_ConexionODBC.ExecuteTransaction(SqlStr_elimina)
-                ActualizoGrilla()
-                inicializoCampos()
+                If class_ConexionODBC.ExecuteTransaction(SqlStr_elimina) = True Then
+                    ActualizoGrilla()
+                    inicializoCampos()
+                End If
             End If
         End If
     End Sub

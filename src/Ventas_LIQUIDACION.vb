@@ -38,11 +38,11 @@ Public Class Ventas_LIQUIDACION
             Dim CadenaConsulta As String
             ' Each row is 5% of the amount less 21% of itself: 1000 gives 1000 - 210 = 790 without
             ' VAT and 39.50 commission. The first half lists account payments, the second whole
-            ' invoices, both under the same Condiciones filter. UNION drops rows that match in
-            ' every column.
+            ' invoices, both under the same Condiciones filter. UNION ALL keeps rows that match
+            ' in every column.
             CadenaConsulta = "SELECT f.fact_id as Nro, fiscal_numero as Factura,fecha as Fecha,clie_nomyape  as Cliente, " & _
             "'PAGO CTA CTE' as operacion,monto, round((monto - (monto*21/100)),2) as TotalSinIva, round(((monto - (monto*21/100))*5/100),2) as Comision  FROM factura f INNER JOIN cuenta_corriente cc ON f.fact_id=cc.fact_id INNER JOIN factura_cliente fc ON f.fact_id = fc.fact_id  where cc.comision_vendedor='SI' " & Condiciones() & _
-            "UNION SELECT f.fact_id as Nro, fiscal_numero as Factura,fact_fecha  as Fecha, clie_nomyape as Cliente,fact_tipo as operacion, fact_total, " & _
+            "UNION ALL SELECT f.fact_id as Nro, fiscal_numero as Factura,fact_fecha  as Fecha, clie_nomyape as Cliente,fact_tipo as operacion, fact_total, " & _
             "round((fact_total - (fact_total*21/100)),2) as TotalSinIva, round(((fact_total - (fact_total*21/100))*5/100),2) as Comision  FROM factura f INNER JOIN factura_cliente fc ON f.fact_id = fc.fact_id where comision_vendedor='SI' " & Condiciones()
 
             Dim sqlDatos As New Odbc.OdbcDataAdapter(CadenaConsulta, class_ConexionODBC.CONN_STRING)
@@ -139,8 +139,14 @@ Public Class Ventas_LIQUIDACION
 
         ' OpenWrite does not truncate, so a longer earlier file would leave trailing bytes.
         ' Deleting it first avoids that.
-        System.IO.File.Delete(Filname)
-        Dim fs As System.IO.Stream = System.IO.File.OpenWrite(Filname)
+        Dim fs As System.IO.Stream
+        Try
+            System.IO.File.Delete(Filname)
+            fs = System.IO.File.OpenWrite(Filname)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim sw As New System.IO.StreamWriter(fs, System.Text.Encoding.UTF8)
 
         'Obtengo los nombres de las columnas de destino
@@ -160,7 +166,7 @@ Public Class Ventas_LIQUIDACION
 
         For fila = 0 To cant_fila - 1
             For columna = 0 To cant_col - 1
-                txtLinea = txtLinea & grilla.Item(columna, fila).Value & ";"
+                txtLinea = txtLinea & CampoCsv(grilla.Item(columna, fila).Value) & ";"
             Next
             txtLinea = Mid(txtLinea, 1, txtLinea.ToString.Length - 1)
             sw.WriteLine(txtLinea)
@@ -299,7 +305,7 @@ Public Class Ventas_LIQUIDACION
             cmd.CommandText = "INSERT INTO liquidaciones_det (fact_id, factura_fiscal,fecha,cliente,operacion,monto,montosiniva,comision,liq_id) " & _
              " SELECT f.fact_id as Nro, fiscal_numero as Factura,fecha as Fecha,clie_nomyape  as Cliente, " & _
              "'PAGO CTA CTE' as operacion,monto, round((monto - (monto*21/100)),2) as TotalSinIva, round(((monto - (monto*21/100))*5/100),2) as Comision, '" & ultimoId & "'  FROM factura f INNER JOIN cuenta_corriente cc ON f.fact_id=cc.fact_id INNER JOIN factura_cliente fc ON f.fact_id = fc.fact_id  where cc.comision_vendedor='SI' " & Condiciones() & _
-            "UNION SELECT f.fact_id as Nro, fiscal_numero as Factura,fact_fecha  as Fecha, clie_nomyape as Cliente,fact_tipo as operacion, fact_total, " & _
+            "UNION ALL SELECT f.fact_id as Nro, fiscal_numero as Factura,fact_fecha  as Fecha, clie_nomyape as Cliente,fact_tipo as operacion, fact_total, " & _
             "round((fact_total - (fact_total*21/100)),2) as TotalSinIva, round(((fact_total - (fact_total*21/100))*5/100),2) as Comision, '" & ultimoId & "'  FROM factura f INNER JOIN factura_cliente fc ON f.fact_id = fc.fact_id where comision_vendedor='SI' " & Condiciones()
 
             cmd.ExecuteNonQuery()

@@ -121,7 +121,7 @@ Public Class Ventas_LIQUIDACION_ANTERIOR
         Texto = Nothing
         For f = 0 To CantidadFilas - 1
             For col = 0 To CantidadColumnas - 1
-                Texto = Texto & grilla.Item(col, f).Value & ";"
+                Texto = Texto & CampoCsv(grilla.Item(col, f).Value) & ";"
             Next
             Texto = Mid(CStr(Texto), 1, Texto.ToString.Length - 1)
             oEscribir.WriteLine(Texto)

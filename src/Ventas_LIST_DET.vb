@@ -137,10 +137,14 @@ Public Class Ventas_LIST_DET
 
         If grilla.Rows.Count = 0 Then Exit Sub
 
-        System.IO.File.Delete(ruta)
-
         Dim stream As System.IO.Stream
-        stream = System.IO.File.OpenWrite(ruta)
+        Try
+            System.IO.File.Delete(ruta)
+            stream = System.IO.File.OpenWrite(ruta)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim sw As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8) ''habia utf7
         'Creo los encabezados de columna 
         Celda1 = ""
@@ -153,7 +157,7 @@ Public Class Ventas_LIST_DET
         'Creo las filas 
         For row = 0 To filas - 1
             For i = 0 To columnas - 1
-                Celda1 = Celda1 & grilla.Item(i, row).Value & ";"
+                Celda1 = Celda1 & CampoCsv(grilla.Item(i, row).Value) & ";"
             Next
             Celda1 = Mid(Celda1, 1, Celda1.ToString.Length - 1)
             sw.WriteLine(Celda1)

@@ -156,11 +156,16 @@ Public Class bancos_ABM
 
         Dim sRuta As String
             sRuta = Application.StartupPath & "\" & vtitulo & ".csv"
+            Dim oStream As Stream, oWriter As StreamWriter
             ' OpenWrite does not truncate, so without this delete a shorter export would keep
             ' trailing bytes from the previous file.
-            Call File.Delete(sRuta)
-            Dim oStream As Stream, oWriter As StreamWriter
-            oStream = File.OpenWrite(sRuta)
+            Try
+                Call File.Delete(sRuta)
+                oStream = File.OpenWrite(sRuta)
+            Catch ex As IOException
+                MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+                Exit Sub
+            End Try
             oWriter = New StreamWriter(oStream, System.Text.Encoding.UTF8)
 
             Dim fila As Object
@@ -179,7 +184,7 @@ Public Class bancos_ABM
             ' Contenido del Archivo
             For x = 0 To filas - 1
                 For i = 0 To columnas - 1
-                    fila = fila & grilla.Item(i, x).Value & ";"
+                    fila = fila & CampoCsv(grilla.Item(i, x).Value) & ";"
                 Next
                 fila = Mid(fila, 1, fila.ToString.Length - 1)
                 oWriter.WriteLine(fila)

@@ -54,6 +54,7 @@ Public Class colores_ABM
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
         Dim r As Integer
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         r = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, r).Value
         tdes.Text = grilla.Item(1, r).Value
@@ -175,17 +176,22 @@ Public Class colores_ABM
 
         'Establecemos la ruta del archivo a almacenar
         rutaArchivo = Application.StartupPath() & "\" & vtitulo & ".csv"
-        ' OpenWrite does not truncate, so the old file is removed first. Otherwise a longer
-        ' earlier export would leave stray bytes at the end.
-        File.Delete(rutaArchivo)
         Dim Columna As Object
         Dim Linea2 As Object
 
         Dim escritor As StreamWriter
         Dim Stream As Stream
 
-        'Abrimos el archivo con codificación UTF8
-        Stream = File.OpenWrite(rutaArchivo)
+        ' OpenWrite does not truncate, so the old file is removed first. Otherwise a longer
+        ' earlier export would leave stray bytes at the end.
+        Try
+            File.Delete(rutaArchivo)
+            'Abrimos el archivo con codificación UTF8
+            Stream = File.OpenWrite(rutaArchivo)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         escritor = New StreamWriter(Stream, System.Text.Encoding.UTF8)
 
         'Recorremos todas las filas, y por cada fila todas las columnas

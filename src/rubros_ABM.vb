@@ -169,8 +169,14 @@ Public Class rubros_ABM
         Dim ruta As String = Application.StartupPath & "\" & vtitulo & ".csv"
         ' OpenWrite does not truncate, so a shorter export would otherwise keep bytes from the
         ' last one.
-        File.Delete(ruta)
-        Dim s As System.IO.Stream = System.IO.File.OpenWrite(ruta)
+        Dim s As System.IO.Stream
+        Try
+            File.Delete(ruta)
+            s = System.IO.File.OpenWrite(ruta)
+        Catch ex As IOException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Exit Sub
+        End Try
         Dim escritor As System.IO.StreamWriter = New System.IO.StreamWriter(s, System.Text.Encoding.UTF8)
         Dim linea As String = ""
         For i As Integer = 0 To columna - 1
@@ -183,7 +189,7 @@ Public Class rubros_ABM
         linea = Nothing
         For i As Integer = 0 To fila - 1
             For x As Integer = 0 To columna - 1
-                linea = linea & grilla.Item(x, i).Value & ";"
+                linea = linea & CampoCsv(grilla.Item(x, i).Value) & ";"
             Next
             linea = Mid(linea, 1, linea.ToString.Length - 1)
             escritor.WriteLine(linea)

@@ -61,6 +61,7 @@ Public Class talles_ABM
 
     Private Sub grilla_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grilla.CellClick
         Dim index As Integer
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         index = grilla.CurrentRow.Index
         tcod.Text = grilla.Item(0, index).Value
         tdes.Text = grilla.Item(1, index).Value
@@ -220,7 +221,7 @@ Public Class talles_ABM
             Dim linea = ""
             ' Pasamos los datos por linea
             For c = 0 To Cols - 1
-                linea = linea & grilla.Item(c, f).Value & ";"
+                linea = linea & CampoCsv(grilla.Item(c, f).Value) & ";"
             Next
 
             linea = Mid(linea, 1, linea.ToString().Length - 1)
