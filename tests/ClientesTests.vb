@@ -322,6 +322,9 @@ Public Class ClientesTests
         Assert.Equal("", importacion.grilla.Item(12, 0).Value)
         Assert.Contains("La importacion fue efectuada correctamente; se importaron 1 items.", Responder(Sub() importacion.MenuImportar.PerformClick()))
         Assert.Equal(12345.0, CDbl(Valor("SELECT importe FROM import_rapipago WHERE terminal = ? AND identclie = ?", terminal, codigo.ToString)))
+        ' Importar otra vez sin comprobar no vuelve a guardar el pago.
+        Assert.Contains("Antes de guardar la importacion debe presionar el boton Comprobar", Responder(Sub() importacion.MenuImportar.PerformClick()))
+        Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM import_rapipago WHERE terminal = ? AND identclie = ?", terminal, codigo.ToString)))
 
         ' El mismo archivo otra vez: el pago ya existe y no se vuelve a importar.
         leo()

@@ -169,11 +169,14 @@ Public Class FacturacionTests
         central.sys_FormaFactura = "IMPRESORA FISCAL"
         central.ven_est_dev = "Nota de Credito"
         Dim id = Venta("20123456786", {3}, "FACTURA B")
+        ' Una factura B antes: la nota de credito lleva su propia numeracion.
+        Facturar("FACTURA B", Venta("20123456786", {1}))
         Dim antes = FinDeTiques()
 
         Assert.Empty(Facturar("NOTA CREDITO B", id))
         Dim tique = TiquesDesde(antes)
         Assert.Contains("NOTA DE CREDITO B Nro ", tique)
+        Assert.Contains("REFERENCIA 1: " & id, tique)
         Dim numero = CLng(tique.Substring(tique.IndexOf(" Nro ") + 5, 8))
         Assert.Equal(1L, CLng(Valor("SELECT count(*) FROM factura_notas_credito WHERE fact_id = ? AND fact_tipo = 'NOTA CREDITO B' AND fiscal_numero = ? AND fiscal_total = -363", id, numero)))
         Assert.Equal(1L, CLng(Valor("SELECT count(*) FROM factura_notas_credito_det WHERE fact_id = ? AND prod_cant = 3", id)))

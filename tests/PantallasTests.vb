@@ -314,6 +314,11 @@ Public Class PantallasTests
             c.cestado.Text = "Cobrado" : c.timp.Text = "1600"
             Responder(Sub() c.botonGUARDAR.PerformClick())
             Assert.Equal("1 1600 Cobrado", Texto(Valor("SELECT concat(count(*), ' ', max(cheque_imp), ' ', max(estado)) FROM cheques WHERE cheque_nro = ?", nro)))
+            ' Vuelto a abrir con la misma fecha en el selector, el cheque la conserva al guardar.
+            c.menuNuevo.PerformClick()
+            Assert.True(c.RecuperoCheque(CDbl(Valor("SELECT cheque_id FROM cheques WHERE cheque_nro = ?", nro))))
+            Responder(Sub() c.botonGUARDAR.PerformClick())
+            Assert.Equal("2024-03-05 00:00:00", Texto(Valor("SELECT concat(fecha_emi, '') FROM cheques WHERE cheque_nro = ?", nro)))
 
             Assert.Empty(Responder(Sub() m.SubMenuCheques_Bus.PerformClick()))
             Dim b = LanteVia.My.MyProject.Forms.Cheques_Bus
@@ -355,6 +360,12 @@ Public Class PantallasTests
 
         EnPantalla(Of Proveedores_COMPRAS)(m.ComprasToolStripMenuItem, Sub(c)
             c.cprov.Text = razon
+            ' El porcentaje de Imp entra en el total del renglon.
+            c.timp.Text = "10"
+            c.Agrego_Un_Producto_A_Grilla_EXTERNO(prod)
+            Assert.Equal("Total $110", c.ltotal.Text)
+            c.grilla.Rows.Clear()
+            c.timp.Text = "0"
             c.Agrego_Un_Producto_A_Grilla_EXTERNO(prod)
             c.grilla.CurrentCell = c.grilla.Item(5, 0)
             c.grilla.Item(5, 0).Value = "2"

@@ -109,6 +109,10 @@ Public Class ProductosTests
         Dim titulo As String = ""
         Dim filas = FilasDelReporte(titulo)
         CerrarReporte()
+        ' El codigo se cambia desde la ficha.
+        f.tcod.Text = codigo & "N"
+        Assert.Contains("La operación fue realizada correctamente", Responder(Sub() f.menuGuardar.PerformClick()))
+        Assert.Equal(250.0, Numero("SELECT prod_pre1 FROM productos WHERE prod_id = ?", codigo & "N"))
         f.Close()
         Assert.Equal(1, filas.Rows.Count)
         Assert.Equal(dep.Split(" "c)(0), filas.Rows(0)("dep_id"))
@@ -183,6 +187,18 @@ Public Class ProductosTests
         CerrarReporte()
         Assert.Equal(1, filas.Rows.Count)
         Assert.Equal(codigo, filas.Rows(0)("prod_id"))
+
+        ' Dos renglones de compra iguales cuentan los dos.
+        Dim otro As String = Producto(desc & " BIS")
+        For i As Integer = 1 To 2
+            Valor("INSERT INTO compras_det (compra_id, prod_id, prod_descrip, prod_cant) VALUES ((SELECT max(compra_id) FROM compras WHERE compra_fact = ?), ?, ?, 3)", desc, otro, desc & " BIS")
+        Next
+        Assert.Empty(Responder(Sub() Central.InformeDeMovimientosDeStockToolStripMenuItem.PerformClick()))
+        f = LanteVia.My.MyProject.Forms.Informe_Stock_MOV
+        f.tdes.Text = desc & " BIS"
+        Assert.Empty(Responder(Sub() f.bREQUERIR_REPORTE.PerformClick()))
+        Assert.Equal(6.0, Convert.ToDouble(f.grilla.Item(3, 0).Value))
+        f.Close()
     End Sub
 
     ''' <summary>

@@ -374,6 +374,7 @@ Public Class VentasTests
         Dim g = Gestion(venta)
         CambioEstado(g, "Cancelado")
         Assert.Equal(10.0, Stock(p))
+        Assert.Equal(1.0, Numero("SELECT COUNT(*) FROM productos_hist WHERE prod_id = ? AND forma_act = 'Devolucion de Stock' AND stock_ant = 6 AND stock_nue = 10", p))
         Assert.Equal("SI", Valor("SELECT devol_stock FROM factura WHERE fact_id = ?", venta))
         CambioEstado(g, "En Ruta")
         Assert.Equal(6.0, Stock(p))
@@ -435,6 +436,44 @@ Public Class VentasTests
 
         Tecla(f, Keys.F10, DialogResult.Yes)
         Assert.Equal(0, f.grilla.RowCount)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CodigoDeBultoIngresaLaCantidadDelBultoEnVentaYEntrega()
+        Dim p = Producto(100, 50)
+        Dim bulto = "B" & Unico()
+        Valor("UPDATE productos SET prod_cod_bulto = ?, prod_cant_bulto = 12 WHERE prod_id = ?", bulto, p)
+        Dim f = NuevaVenta()
+        Assert.Empty(Ingreso(f, bulto, 1))
+        Assert.Equal(12.0, CDbl(f.grilla(2, 0).Value))
+        f.Close()
+
+        Dim e As New ENTREGAS_ABM
+        e.Show()
+        e.cori.Text = Deposito(0)
+        Assert.Empty(Ingreso(e, bulto, 1))
+        Assert.Equal(12, CInt(e.grilla(2, 0).Value))
+        e.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EntregaNoCorrigeLaCantidadPorEncimaDelStockDelOrigen()
+        Dim ori = Deposito(1)
+        Dim p = Producto(100, 0)
+        Valor("INSERT INTO productos_dep (prod_id, dep_id, prod_stock_act) VALUES (?,?,3)", p, ori.Split(" "c)(0))
+        Dim f As New ENTREGAS_ABM
+        f.Show()
+        f.cori.Text = ori
+        Assert.Empty(Ingreso(f, p, 1))
+        f.grilla.CurrentCell = f.grilla(0, 0)
+        Dim mensajes = ConDialogos(Sub() f.EditarPrecioToolStripMenuItem.PerformClick(),
+                                   Sub(d)
+                                       CType(d, Entregas_Cant_PROD_MANUAL).tcantidad.Text = "5"
+                                       CType(d, Entregas_Cant_PROD_MANUAL).menuAplicar.PerformClick()
+                                   End Sub)
+        Assert.Contains("No hay stock suficiente", String.Join("|", mensajes))
+        Assert.Equal(1, CInt(f.grilla(2, 0).Value))
         f.Close()
     End Sub
 
