@@ -532,7 +532,7 @@ Public Class Productos_ABM
     Private Sub tmail_TextChanged(sender As System.Object, e As System.EventArgs)
         vedicion_data = True
     End Sub
-    Private Sub tobs_TextChanged(sender As System.Object, e As System.EventArgs) Handles tobs.TextChanged, tdes.TextChanged, tprecos.TextChanged, _
+    Private Sub Datos_TextChanged(sender As System.Object, e As System.EventArgs) Handles tobs.TextChanged, tdes.TextChanged, tprecos.TextChanged, _
             tpre1.TextChanged, tpre2.TextChanged, tpre3.TextChanged, tpre4.TextChanged, tstoact.TextChanged, tstocri.TextChanged, _
             tstoped.TextChanged, tcodalt.TextChanged, tubi.TextChanged, tcodbul.TextChanged, tcanbul.TextChanged
         vedicion_data = True

@@ -535,7 +535,7 @@ Public Class Productos_IMPORT
 
     End Sub
 
-    Private Sub crub_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles crub.CheckedChanged, cprov.CheckedChanged, cmar.CheckedChanged
+    Private Sub AgregoFaltantes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles crub.CheckedChanged, cprov.CheckedChanged, cmar.CheckedChanged
         ' Changing any add box changes which rows count as errors, so the earlier check no longer holds.
         vcomprob = False
     End Sub
