@@ -103,14 +103,8 @@ Public Class Caja_LIST
         End If
 
         'Creo el archivo que contendra los datos
-        Dim fs As Stream = Nothing
-        Try
-            File.Delete(pathArchivo)
-            fs = File.OpenWrite(pathArchivo)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim fs As Stream = AbroArchivoExportacion(pathArchivo)
+        If fs Is Nothing Then Exit Sub
         ' Encoding.UTF8 writes a byte-order mark at the start of the file.
         Dim st As New StreamWriter(fs, Encoding.UTF8)
 

@@ -74,14 +74,9 @@ Public Class Cheques_Bus
         rutacc = Application.StartupPath + "\cheques_list.csv"
         ' OpenWrite doesn't truncate, so deleting first keeps a longer earlier file from leaving
         ' its tail behind.
-        Dim textoo As Object, fsLogsDet As IO.Stream
-        Try
-            IO.File.Delete(rutacc)
-            fsLogsDet = IO.File.OpenWrite(rutacc)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim textoo As Object
+        Dim fsLogsDet As IO.Stream = AbroArchivoExportacion(rutacc)
+        If fsLogsDet Is Nothing Then Exit Sub
         Dim swLogsDet As New IO.StreamWriter(fsLogsDet, System.Text.Encoding.UTF8)
         textoo = ""
         For i = 0 To vcolumns - 1

@@ -74,14 +74,8 @@ Public Class Clientes_BUS
         strArchivo = Application.StartupPath + "\clientes_bus.csv"
 
         ' OpenWrite no trunca: se borra antes el archivo anterior.
-        Dim stream As System.IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(strArchivo)
-            stream = System.IO.File.OpenWrite(strArchivo)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(strArchivo)
+        If stream Is Nothing Then Exit Sub
         Dim wr As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
         strFila = ""

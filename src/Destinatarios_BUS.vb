@@ -93,14 +93,8 @@ Public Class Destinatarios_BUS
 
         ' OpenWrite does not truncate, so without this delete, a shorter export would keep bytes
         ' left over from the previous file.
-        Dim stream As System.IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(strArchivo)
-            stream = System.IO.File.OpenWrite(strArchivo)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(strArchivo)
+        If stream Is Nothing Then Exit Sub
         Dim wr As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 
         strFila = ""

@@ -193,15 +193,8 @@ Public Class Formas_Pago_ABM
 
         'borro el archivo si es que existe
 
-        Dim stream As System.IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(strFile)
-            'creo el archivo
-            stream = System.IO.File.OpenWrite(strFile)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(strFile)
+        If stream Is Nothing Then Exit Sub
         'creo las lineas 
         Dim sWriter As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 

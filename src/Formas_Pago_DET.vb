@@ -132,16 +132,10 @@ Public Class Formas_Pago_DET
         Dim b, i
         Dim strContents As Object
         strContents = ""
-        Dim stream As System.IO.Stream
         Dim streamWriter As System.IO.StreamWriter
         Dim utf8 = System.Text.Encoding.UTF8
-        Try
-            System.IO.File.Delete(nomarch)
-            stream = System.IO.File.OpenWrite(nomarch)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(nomarch)
+        If stream Is Nothing Then Exit Sub
         streamWriter = New System.IO.StreamWriter(stream, utf8)
         'escribo titulo de columnas
         For b = 0 To columnas - 1

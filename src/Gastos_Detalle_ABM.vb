@@ -155,14 +155,8 @@ Public Class Gastos_Detalle_ABM
         Dim fileName As String = Application.StartupPath & "\" & vtitulo & ".csv"
         ' OpenWrite does not truncate an existing file, so the old export is deleted first to
         ' avoid leftover bytes from a longer previous file.
-        Dim oStream As Stream
-        Try
-            File.Delete(fileName)
-            oStream = System.IO.File.OpenWrite(fileName)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim oStream As Stream = AbroArchivoExportacion(fileName)
+        If oStream Is Nothing Then Exit Sub
         Dim writer As New StreamWriter(oStream, Encoding.UTF8)
         Dim strLine As Object = ""
         For i As Object = 0 To (lcolumnas - 1)

@@ -180,14 +180,8 @@ Public Class IVA_Tipos
         filecsv = Application.StartupPath & "\" & vtitulo & ".csv"
         ' OpenWrite does not truncate an existing file. Deleting first stops a shorter export from
         ' keeping the tail of the previous one.
-        Dim stream As System.IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(filecsv)
-            stream = System.IO.File.OpenWrite(filecsv)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(filecsv)
+        If stream Is Nothing Then Exit Sub
         Dim sw As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
         linea = ""
         For c = 0 To numColumnas - 1

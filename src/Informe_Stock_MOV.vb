@@ -107,14 +107,8 @@ Public Class Informe_Stock_MOV
 
         ' OpenWrite does not truncate an existing file, so the old export is deleted first.
         ' Otherwise a shorter export would keep the tail of the previous one.
-        Dim os As Stream = Nothing
-        Try
-            File.Delete(path)
-            os = File.OpenWrite(path)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, ex.Source)
-            Exit Sub
-        End Try
+        Dim os As Stream = AbroArchivoExportacion(path)
+        If os Is Nothing Then Exit Sub
         Dim wr As StreamWriter = New StreamWriter(os, System.Text.Encoding.UTF8)
         Dim texto = ""
         Try

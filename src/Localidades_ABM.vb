@@ -167,14 +167,8 @@ Public Class Localidades_ABM
         ' OpenWrite does not truncate an existing file, so the old export is deleted first.
         ' Otherwise a shorter list would leave the old file's tail behind. Delete does nothing
         ' when the file is missing.
-        Dim fs As Stream
-        Try
-            File.Delete(NombreArchivo)
-            fs = File.OpenWrite(NombreArchivo)
-        Catch exArchivo As IOException
-            MsgBox(exArchivo.Message, MsgBoxStyle.Critical, exArchivo.Source)
-            Exit Sub
-        End Try
+        Dim fs As Stream = AbroArchivoExportacion(NombreArchivo)
+        If fs Is Nothing Then Exit Sub
         Dim wr As New StreamWriter(fs, System.Text.Encoding.UTF8)
 
         Encabezado = ""

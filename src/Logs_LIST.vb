@@ -78,14 +78,8 @@ Public Class Logs_LIST
         Dim ficheroCSV As String = Application.StartupPath & "\sucesos_list.csv"
         ' OpenWrite does not truncate an existing file, so the old export is deleted first;
         ' otherwise bytes from a longer earlier export would remain after the new data.
-        Dim fs As Stream = Nothing
-        Try
-            File.Delete(ficheroCSV)
-            fs = File.OpenWrite(ficheroCSV)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim fs As Stream = AbroArchivoExportacion(ficheroCSV)
+        If fs Is Nothing Then Exit Sub
         Dim ficheroEsc As New StreamWriter(fs, System.Text.Encoding.UTF8)
         Dim str As Object = ""
         Try

@@ -144,14 +144,8 @@ Public Class Marcas_ABM
         Dim columnatotal As Integer = grilla.Columns.Count
         ' OpenWrite does not truncate, so deleting first stops leftover bytes from a longer
         ' earlier export.
-        Dim fstream As IO.Stream
-        Try
-            System.IO.File.Delete(ruta) ' Elimina el archivo si existe.
-            fstream = System.IO.File.OpenWrite(ruta) ' Abre un Stream para escribir el archivo CSV.
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ATENCION")
-            Exit Sub
-        End Try
+        Dim fstream As IO.Stream = AbroArchivoExportacion(ruta) ' Abre un Stream para escribir el archivo CSV.
+        If fstream Is Nothing Then Exit Sub
         Dim sw As New System.IO.StreamWriter(fstream, System.Text.Encoding.UTF8) ' Abre un UTF8 StreamWriter para el fichero resultado
         Dim cadena
         'Nombre de columnas

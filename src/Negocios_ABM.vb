@@ -158,14 +158,8 @@ Public Class Negocios_ABM
         ruta = Application.StartupPath + "\" + vtitulo + ".csv"
         ' File.OpenWrite does not truncate, so the old file is removed first to avoid leftover
         ' bytes.
-        Dim flujo As Stream = Nothing
-        Try
-            File.Delete(ruta)
-            flujo = File.OpenWrite(ruta)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim flujo As Stream = AbroArchivoExportacion(ruta)
+        If flujo Is Nothing Then Exit Sub
         Dim writer As New StreamWriter(flujo, System.Text.Encoding.UTF8)
 
         linea = ""

@@ -103,14 +103,8 @@ Public Class PAGOS_IMORT_LIST_RAPIPAGO
         End If
         ' The file is deleted first because OpenWrite does not truncate; a shorter export would
         ' otherwise keep the old file's trailing bytes.
-        Dim Stream As Stream = Nothing
-        Try
-            File.Delete(archivoTemporal)
-            Stream = File.OpenWrite(archivoTemporal)
-        Catch errores As IOException
-            MsgBox(errores.Message, MsgBoxStyle.Critical, errores.Source)
-            Exit Sub
-        End Try
+        Dim Stream As Stream = AbroArchivoExportacion(archivoTemporal)
+        If Stream Is Nothing Then Exit Sub
         Dim Writer As New StreamWriter(Stream, System.Text.Encoding.UTF8)
 
         renglon = ""

@@ -90,14 +90,8 @@ Public Class Productos_BUS
         ' holds the rows currently shown, hidden columns included.
         SaveFileDialog1 = Application.StartupPath & "\productos_list.csv"
         'Creacion del archivo de texto
-        Dim fs As System.IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(SaveFileDialog1)
-            fs = System.IO.File.OpenWrite(SaveFileDialog1)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim fs As System.IO.Stream = AbroArchivoExportacion(SaveFileDialog1)
+        If fs Is Nothing Then Exit Sub
         Dim ArchEscritor As New System.IO.StreamWriter(fs, System.Text.Encoding.UTF8)
         Linea = ""
         For j = 0 To ultimoColumna - 1

@@ -96,16 +96,8 @@ Public Class Productos_BUS_OBJ
         Dim dir As String = Application.StartupPath & "\productos_list.csv"
         ' OpenWrite does not truncate an existing file, so the old export is deleted first to
         ' avoid leftover bytes from a longer earlier file.
-        Dim stream As IO.Stream = Nothing
-        Try
-            IO.File.Delete(dir)
-
-            'Creamos el archivo
-            stream = IO.File.OpenWrite(dir)
-        Catch ex As IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As IO.Stream = AbroArchivoExportacion(dir)
+        If stream Is Nothing Then Exit Sub
         ' Encoding.UTF8 writes a byte order mark at the start of the file.
         Dim escritor As New IO.StreamWriter(stream, System.Text.Encoding.UTF8)
 

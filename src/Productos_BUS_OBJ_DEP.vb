@@ -167,14 +167,8 @@ Public Class Productos_BUS_OBJ_DEP
 
         ' The old file is deleted first because OpenWrite does not truncate. A shorter export
         ' would otherwise keep the old trailing bytes.
-        Dim fi As System.IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(arc)
-            fi = System.IO.File.OpenWrite(arc)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim fi As System.IO.Stream = AbroArchivoExportacion(arc)
+        If fi Is Nothing Then Exit Sub
 
         Dim sw As System.IO.StreamWriter
         sw = New System.IO.StreamWriter(fi, System.Text.Encoding.UTF8)

@@ -85,16 +85,9 @@ Public Class Productos_MULTISELECT
         Dim j As Object
 
         Dim archivo As String = Application.StartupPath & "\productos_multi.csv"
-        Dim flujo As System.IO.Stream
-        Try
-            ' Borra el archivo
-            File.Delete(archivo)
-            ' Crea el archivo
-            flujo = File.OpenWrite(archivo)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, vtitulo)
-            Exit Sub
-        End Try
+        ' Crea el archivo
+        Dim flujo As System.IO.Stream = AbroArchivoExportacion(archivo)
+        If flujo Is Nothing Then Exit Sub
         Dim sw As New StreamWriter(flujo, System.Text.Encoding.UTF8)
 
         Dim texto As Object = ""

@@ -257,15 +257,8 @@ Public Class Proveedores_PED
         If grilla.Rows.Count = 0 Then
             Exit Sub
         End If
-        Dim wstream As Stream = Nothing
-        Try
-            File.Delete(Nombrerchivo)
-
-            wstream = File.OpenWrite(Nombrerchivo)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim wstream As Stream = AbroArchivoExportacion(Nombrerchivo)
+        If wstream Is Nothing Then Exit Sub
 
         ' Representa un flujo de caracteres para poder escribir líneas de
         ' texto en el archivo.

@@ -79,15 +79,8 @@ Public Class Proveedores_PED_LIST
         If grilla.ColumnCount = 0 Then Exit Sub
         ' OpenWrite does not truncate, so deleting first keeps a shorter export from leaving bytes
         ' of an older one behind.
-        Dim wStream As IO.Stream = Nothing
-        Try
-            System.IO.File.Delete(r)
-            'Abro el archivo
-            wStream = IO.File.OpenWrite(r)
-        Catch ex As IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim wStream As IO.Stream = AbroArchivoExportacion(r)
+        If wStream Is Nothing Then Exit Sub
 
         Dim sw As New IO.StreamWriter(wStream, System.Text.Encoding.UTF8)
         'Columnas

@@ -183,14 +183,8 @@ Public Class SUB_Rubros_3_ABM
         Dim x As Object
         Dim z As Object
         'Si ya existia el archivo de excel lo borro
-        Try
-            Call System.IO.File.Delete(archivo)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "ATENCION")
-            Exit Sub
-        End Try
-
-        Dim stream As System.IO.Stream = System.IO.File.OpenWrite(archivo)
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(archivo)
+        If stream Is Nothing Then Exit Sub
         Dim str As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8)
         texto = ""
         '****** genero los encabezados

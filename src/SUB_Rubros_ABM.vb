@@ -238,17 +238,11 @@ Public Class SUB_Rubros_ABM
         ' export.
         depurador = Application.StartupPath & "\" & vtitulo & ".csv"
         'se borra el archivo si ya existe
-        Try
-            File.Delete(depurador)
-        Catch myException As Exception
-            MsgBox(myException.Message, MsgBoxStyle.Critical, myException.Source)
-            Exit Sub
-        End Try
+        Dim stream As Stream = AbroArchivoExportacion(depurador)
+        If stream Is Nothing Then Exit Sub
 
         Dim variable As Object
-        Dim stream As Stream
         Dim streamWriter As StreamWriter
-        stream = File.OpenWrite(depurador)
         streamWriter = New StreamWriter(stream, System.Text.Encoding.UTF8)
 
 

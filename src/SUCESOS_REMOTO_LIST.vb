@@ -113,15 +113,8 @@ Public Class SUCESOS_REMOTO_LIST
         ' The export is written to a fixed file name and is replaced on every export.
         file_name = System.Windows.Forms.Application.StartupPath + "\suceso_remoto.csv"
 
-        Dim stm As Stream = Nothing
-        Try
-            File.Delete(file_name)
-
-            stm = File.OpenWrite(file_name)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim stm As Stream = AbroArchivoExportacion(file_name)
+        If stm Is Nothing Then Exit Sub
         Dim sw As StreamWriter = New StreamWriter(stm, Encoding.UTF8)
 
         Dim str_linea = ""

@@ -171,13 +171,8 @@ Public Class Tarjetas_ABM
         Dim a As String = Application.StartupPath & "\" & vtitulo & ".csv"
         ' The file is deleted first because OpenWrite does not truncate, so a shorter export would
         ' keep old bytes at the end.
-        Try
-            System.IO.File.Delete(a)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-        Dim str As System.IO.Stream = System.IO.File.OpenWrite(a)
+        Dim str As System.IO.Stream = AbroArchivoExportacion(a)
+        If str Is Nothing Then Exit Sub
         Dim sw As New System.IO.StreamWriter(str, System.Text.Encoding.UTF8)
         texto = ""
         'Titulos

@@ -210,13 +210,8 @@ Public Class Transportistas_ABM
 
         ' File.OpenWrite does not truncate, so without the delete a shorter export would keep the
         ' tail of the old file.
-        Try
-            File.Delete(archivo)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-        Dim myStream As Stream = File.OpenWrite(archivo)
+        Dim myStream As Stream = AbroArchivoExportacion(archivo)
+        If myStream Is Nothing Then Exit Sub
 
         Dim sw As New StreamWriter(myStream, System.Text.Encoding.UTF8)
 

@@ -158,14 +158,8 @@ Public Class Usuarios_ABM
         cantcolum = grilla.Columns.Count
         Dim fic As String
         fic = System.Windows.Forms.Application.StartupPath & "\" & vtitulo & ".csv"
-        Try
-            System.IO.File.Delete(fic)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-        Dim ss As System.IO.Stream
-        ss = System.IO.File.OpenWrite(fic)
+        Dim ss As System.IO.Stream = AbroArchivoExportacion(fic)
+        If ss Is Nothing Then Exit Sub
         Dim ficherosalida As New System.IO.StreamWriter(ss, System.Text.Encoding.UTF8)
         encabezado = ""
         For ii = 0 To cantcolum - 1

@@ -168,14 +168,8 @@ Public Class Vendedores_ABM
         i = Me.grilla.Columns.Count
         Dim vNombre As String = Application.StartupPath & "\" & vtitulo & ".csv"
         Dim objWriter As System.IO.StreamWriter
-        Try
-            IO.File.Delete(vNombre)
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-        Dim OBJstream As System.IO.Stream
-        OBJstream = System.IO.File.OpenWrite(vNombre)
+        Dim OBJstream As System.IO.Stream = AbroArchivoExportacion(vNombre)
+        If OBJstream Is Nothing Then Exit Sub
         objWriter = New System.IO.StreamWriter(OBJstream, System.Text.Encoding.UTF8)
         linea = ""
 

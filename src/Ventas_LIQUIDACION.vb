@@ -139,14 +139,8 @@ Public Class Ventas_LIQUIDACION
 
         ' OpenWrite does not truncate, so a longer earlier file would leave trailing bytes.
         ' Deleting it first avoids that.
-        Dim fs As System.IO.Stream
-        Try
-            System.IO.File.Delete(Filname)
-            fs = System.IO.File.OpenWrite(Filname)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim fs As System.IO.Stream = AbroArchivoExportacion(Filname)
+        If fs Is Nothing Then Exit Sub
         Dim sw As New System.IO.StreamWriter(fs, System.Text.Encoding.UTF8)
 
         'Obtengo los nombres de las columnas de destino

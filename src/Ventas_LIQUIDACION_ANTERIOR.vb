@@ -100,13 +100,8 @@ Public Class Ventas_LIQUIDACION_ANTERIOR
         If Me.grilla.Rows.Count = 0 Then Exit Sub
         ' OpenWrite does not truncate, so the old file is removed first to keep a shorter export
         ' from leaving stale bytes at the end.
-        Try
-            IO.File.Delete(Archivo)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-        Dim ostream As Stream = File.OpenWrite(Archivo)
+        Dim ostream As Stream = AbroArchivoExportacion(Archivo)
+        If ostream Is Nothing Then Exit Sub
         ' Encoding.UTF8 writes a byte order mark at the start of the file.
         Dim oEscribir As New System.IO.StreamWriter(ostream, System.Text.Encoding.UTF8)
 

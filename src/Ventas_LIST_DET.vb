@@ -137,14 +137,8 @@ Public Class Ventas_LIST_DET
 
         If grilla.Rows.Count = 0 Then Exit Sub
 
-        Dim stream As System.IO.Stream
-        Try
-            System.IO.File.Delete(ruta)
-            stream = System.IO.File.OpenWrite(ruta)
-        Catch ex As System.IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim stream As System.IO.Stream = AbroArchivoExportacion(ruta)
+        If stream Is Nothing Then Exit Sub
         Dim sw As New System.IO.StreamWriter(stream, System.Text.Encoding.UTF8) ''habia utf7
         'Creo los encabezados de columna 
         Celda1 = ""

@@ -156,16 +156,11 @@ Public Class bancos_ABM
 
         Dim sRuta As String
             sRuta = Application.StartupPath & "\" & vtitulo & ".csv"
-            Dim oStream As Stream, oWriter As StreamWriter
+            Dim oWriter As StreamWriter
             ' OpenWrite does not truncate, so without this delete a shorter export would keep
             ' trailing bytes from the previous file.
-            Try
-                Call File.Delete(sRuta)
-                oStream = File.OpenWrite(sRuta)
-            Catch ex As IOException
-                MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-                Exit Sub
-            End Try
+            Dim oStream As Stream = AbroArchivoExportacion(sRuta)
+            If oStream Is Nothing Then Exit Sub
             oWriter = New StreamWriter(oStream, System.Text.Encoding.UTF8)
 
             Dim fila As Object

@@ -180,18 +180,11 @@ Public Class colores_ABM
         Dim Linea2 As Object
 
         Dim escritor As StreamWriter
-        Dim Stream As Stream
 
         ' OpenWrite does not truncate, so the old file is removed first. Otherwise a longer
         ' earlier export would leave stray bytes at the end.
-        Try
-            File.Delete(rutaArchivo)
-            'Abrimos el archivo con codificación UTF8
-            Stream = File.OpenWrite(rutaArchivo)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim Stream As Stream = AbroArchivoExportacion(rutaArchivo)
+        If Stream Is Nothing Then Exit Sub
         escritor = New StreamWriter(Stream, System.Text.Encoding.UTF8)
 
         'Recorremos todas las filas, y por cada fila todas las columnas

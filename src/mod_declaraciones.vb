@@ -52,6 +52,21 @@ Module mod_declaraciones
     End Function
 
     ''' <summary>
+    ''' Opens an export file anew: OpenWrite does not truncate, so an earlier file is deleted first.
+    ''' When the earlier file is still open in another program, the error is shown and Nothing is
+    ''' returned.
+    ''' </summary>
+    Public Function AbroArchivoExportacion(ByVal unaRuta As String) As IO.Stream
+        Try
+            IO.File.Delete(unaRuta)
+            Return IO.File.OpenWrite(unaRuta)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Search text as a literal inside a quoted LIKE pattern of a BindingSource filter: the
     ''' wildcards and brackets are bracketed and single quotes doubled.
     ''' </summary>

@@ -169,14 +169,8 @@ Public Class rubros_ABM
         Dim ruta As String = Application.StartupPath & "\" & vtitulo & ".csv"
         ' OpenWrite does not truncate, so a shorter export would otherwise keep bytes from the
         ' last one.
-        Dim s As System.IO.Stream
-        Try
-            File.Delete(ruta)
-            s = System.IO.File.OpenWrite(ruta)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
+        Dim s As System.IO.Stream = AbroArchivoExportacion(ruta)
+        If s Is Nothing Then Exit Sub
         Dim escritor As System.IO.StreamWriter = New System.IO.StreamWriter(s, System.Text.Encoding.UTF8)
         Dim linea As String = ""
         For i As Integer = 0 To columna - 1

@@ -187,15 +187,9 @@ Public Class talles_ABM
         ubicacion = Application.StartupPath() & "\" & vtitulo & ".csv"
 
         ' Eliminamos el archivo
-        Try
-            File.Delete(ubicacion)
-        Catch ex As IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-
         ' Creamos la secuencia y le damos su estructura
-        Dim secuencia As Stream = File.OpenWrite(ubicacion)
+        Dim secuencia As Stream = AbroArchivoExportacion(ubicacion)
+        If secuencia Is Nothing Then Exit Sub
         ' Creamos el Escritor de Datos
         Dim escritor As New StreamWriter(secuencia, System.Text.Encoding.UTF8)
 
