@@ -136,14 +136,9 @@ Partial Public MustInherit Class Informes_LIST
         If unaGrilla.ColumnCount = 0 Then Exit Sub
         Dim ruta As String = IO.Path.Combine(Application.StartupPath, unArchivo & ".csv")
         Dim celdas As New List(Of String)
-        Dim sw As IO.StreamWriter
-        Try
-            sw = New IO.StreamWriter(ruta, False, System.Text.Encoding.UTF8)
-        Catch ex As IO.IOException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, ex.Source)
-            Exit Sub
-        End Try
-        Using sw
+        Dim archivo As IO.Stream = AbroArchivoExportacion(ruta)
+        If archivo Is Nothing Then Exit Sub
+        Using sw As New IO.StreamWriter(archivo, System.Text.Encoding.UTF8)
             For Each columna As DataGridViewColumn In unaGrilla.Columns
                 celdas.Add(columna.Name)
             Next
