@@ -951,11 +951,14 @@ Public Class CrystalReport
 
 
 #Region "ABRO REPORTE PARA UN PRODUCTO"
-    Public Sub AbroReporte_STOCK_UN_PRODUCTO(ByVal unaQuery As String)
+    Public Sub AbroReporte_STOCK_UN_PRODUCTO(ByVal unaQuery As String, ByVal ParamArray valores() As Object)
         Dim rptlibIVA As New stock_producto_rep
 
 
         Dim miAdaptador As New Odbc.OdbcDataAdapter(unaQuery, class_ConexionODBC.CONN_STRING)
+        For Each valor As Object In valores
+            miAdaptador.SelectCommand.Parameters.AddWithValue("?", valor)
+        Next
         Dim miDataTable As New DataTable
         miAdaptador.Fill(miDataTable)
 

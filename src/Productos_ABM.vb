@@ -971,8 +971,8 @@ Public Class Productos_ABM
 
     Private Sub bVerStock_Click(sender As System.Object, e As System.EventArgs) Handles bVerStock.Click
         If Me.tcod.Text = "" Then Exit Sub
-        Dim Sql_Grilla As String = "SELECT * FROM view_productos_dep WHERE prod_id = '" & Me.tcod.Text & "' "
-        CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(Sql_Grilla)
+        Dim Sql_Grilla As String = "SELECT * FROM view_productos_dep WHERE prod_id = ? "
+        CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(Sql_Grilla, Me.tcod.Text)
         CrystalReport.Show()
     End Sub
 

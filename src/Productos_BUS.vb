@@ -350,8 +350,8 @@ Public Class Productos_BUS
             Exit Sub
         End If
         Dim SQLMensaje As String
-        SQLMensaje = "SELECT * FROM view_productos_dep WHERE prod_id = '" + grilla(0, grilla.CurrentRow.Index).Value + "' "
-        Call CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(SQLMensaje)
+        SQLMensaje = "SELECT * FROM view_productos_dep WHERE prod_id = ? "
+        Call CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(SQLMensaje, CStr(grilla(0, grilla.CurrentRow.Index).Value))
         CrystalReport.Show()
     End Sub
 

@@ -422,8 +422,8 @@ Public Class Productos_BUS_OBJ_DEP
     Private Sub VerStockPorDependenciaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VerStockPorDependenciaToolStripMenuItem.Click
         If grilla.RowCount = 0 Then Exit Sub
 
-        Dim varSql As String = "SELECT * FROM view_productos_dep WHERE prod_id = '" + grilla.Item(0, grilla.CurrentRow.Index).Value + "' "
-        CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(varSql)
+        Dim varSql As String = "SELECT * FROM view_productos_dep WHERE prod_id = ? "
+        CrystalReport.AbroReporte_STOCK_UN_PRODUCTO(varSql, CStr(grilla.Item(0, grilla.CurrentRow.Index).Value))
         CrystalReport.Show()
 
     End Sub

@@ -109,6 +109,23 @@ Public Class ProductosTests
         Dim titulo As String = ""
         Dim filas = FilasDelReporte(titulo)
         CerrarReporte()
+        ' Un codigo con apostrofo muestra su propio stock, desde la ficha y desde la busqueda.
+        Dim conApostrofo As String = "D'" & codigo
+        Valor("INSERT INTO productos (prod_id, prod_descrip) VALUES (?, ?)", conApostrofo, "APOSTROFO " & codigo)
+        Stock(conApostrofo, dep, 5)
+        f.tcod.Text = conApostrofo
+        f.bVerStock.PerformClick()
+        Assert.Equal(conApostrofo, FilasDelReporte(titulo).Rows.Cast(Of DataRow)().Single()("prod_id"))
+        CerrarReporte()
+        Assert.Empty(Responder(Sub() Central.SubProductoBuscar.PerformClick()))
+        Dim bus = LanteVia.My.MyProject.Forms.Productos_BUS
+        Assert.Empty(Responder(Sub() bus.brefresh.PerformClick()))
+        bus.tbus.Text = "APOSTROFO " & codigo
+        bus.grilla.CurrentCell = bus.grilla(0, 0)
+        bus.VerToolStripMenuItem.PerformClick()
+        Assert.Equal(conApostrofo, FilasDelReporte(titulo).Rows.Cast(Of DataRow)().Single()("prod_id"))
+        CerrarReporte()
+        bus.Close()
         ' El codigo se cambia desde la ficha.
         f.tcod.Text = codigo & "N"
         Assert.Contains("La operación fue realizada correctamente", Responder(Sub() f.menuGuardar.PerformClick()))
