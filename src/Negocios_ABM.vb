@@ -190,6 +190,7 @@ Public Class Negocios_ABM
     End Sub
 
     Private Sub menuRemoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuRemoto.Click
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim fila As Integer = grilla.CurrentRow.Index
         Negocios_HABILITA_REMOTO.vNegocioID = grilla.Item(0, fila).Value
         Negocios_HABILITA_REMOTO.ShowDialog()

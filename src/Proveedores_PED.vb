@@ -160,6 +160,7 @@ Public Class Proveedores_PED
             vedicion = False
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, vsistema_nombre)
         End Try
     End Sub
 
@@ -590,6 +591,7 @@ Public Class Proveedores_PED
     End Function
 
     Private Sub MenuContextualImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuContextualImprimir.Click
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         grilla.Rows.Remove(grilla.CurrentRow)
         ltotal.Text = "Total $" & SumoColumna(7).ToString
     End Sub
@@ -682,6 +684,9 @@ Public Class Proveedores_PED
         If grilla.Rows.Count <> 0 Then
             MessageBox.Show("Existe un pedido en curso, presione boton Nuevo para efectuar una busqueda", vsistema_nombre, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        ElseIf Not IsNumeric(tbus.Text) Then
+            MessageBox.Show("Ingrese un numero de pedido válido", vsistema_nombre, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         Else
             EjecutoBusqueda(tbus.Text)
         End If
@@ -731,6 +736,11 @@ Public Class Proveedores_PED
                 proveedor = ds("prov_razsoc")
             End While
             ds.Close()
+            If grilla.Rows.Count = 0 Then
+                MsgBox("El numero de pedido ingresado no existe o figura como ENTREGADO", MsgBoxStyle.Critical, vsistema_nombre)
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
             TamanioColumnas()
 
             cprov.Text = proveedor

@@ -111,6 +111,7 @@ Public Class Proveedores_PED_LIST
         End Try
     End Sub
     Private Sub MenuContextualEliminoPedido_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuContextualEliminaPedido.Click
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim command As New System.Data.Odbc.OdbcCommand()
         ' Reads the order number from column 0 of the current row, so a row must be selected.
         Dim ped_id As Double = grilla.Item(0, grilla.CurrentRow.Index).Value
@@ -172,7 +173,7 @@ Public Class Proveedores_PED_LIST
 
     End Sub
     Private Sub VerResumenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerResumenToolStripMenuItem.Click
-
+        If grilla.CurrentRow Is Nothing Then Exit Sub
         Dim ped_id As Double = grilla.Item(0, grilla.CurrentRow.Index).Value
         CrystalReport.AbroReporte_PEDIDO_PROVEEDOR(ped_id)
         CrystalReport.Show()

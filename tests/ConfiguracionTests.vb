@@ -185,6 +185,9 @@ Public Class ConfiguracionTests
         ConDialogos(Sub() Central.NegociosToolStripMenuItem.PerformClick(),
                     Sub(f)
                         Dim abm = CType(f, Negocios_ABM)
+                        abm.tbus.Text = "Sin " & nombre
+                        abm.menuBuscar.PerformClick()
+                        abm.menuRemoto.PerformClick()
                         abm.tbus.Text = nombre
                         abm.menuBuscar.PerformClick()
                         abm.grilla.CurrentCell = abm.grilla.Item(0, 0)

@@ -386,6 +386,12 @@ Public Class PantallasTests
 
         Dim pedido As Integer
         EnPantalla(Of Proveedores_PED)(m.SubMenuGestionDePedidos, Sub(pe)
+            pe.tbus.Text = ""
+            Assert.Equal({"Ingrese un numero de pedido válido"}, Responder(Sub() pe.menuBuscar.PerformClick()))
+            pe.tbus.Text = "999999999"
+            Assert.Equal({"El numero de pedido ingresado no existe o figura como ENTREGADO"}, Responder(Sub() pe.menuBuscar.PerformClick()))
+            Assert.NotEqual("Nro Pedido: 999999999", pe.lnroped.Text)
+            pe.MenuContextualImprimir.PerformClick()
             pe.cprov.Text = razon
             Responder(Sub() pe.bquery.PerformClick())
             Assert.Equal(prod, Texto(pe.grilla.Item(0, 0).Value))
@@ -414,6 +420,7 @@ Public Class PantallasTests
         Assert.Equal(5.0, CDbl(Valor("SELECT sum(prod_stock_act) FROM productos_dep WHERE prod_id = ?", prod)))
 
         EnPantalla(Of Proveedores_PED_LIST)(m.ListadoDePedidosToolStripMenuItem, Sub(pl)
+            Assert.Empty(Responder(Sub() pl.VerResumenToolStripMenuItem.PerformClick()))
             pl.cprov.Text = razon
             Assert.Empty(Responder(Sub() pl.menuNuevo.PerformClick()))
             Assert.Equal("ENTREGADO", Texto(pl.grilla.Item(5, 0).Value))
