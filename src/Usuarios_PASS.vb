@@ -13,10 +13,11 @@ Public Class Usuarios_PASS
 
 
     Public Function VerificoDatosUsuario() As Boolean
-        Dim commandstring As String = "SELECT * from usuarios where usu_nombre =  "
+        Dim commandstring As String = "SELECT * from usuarios where usu_nombre = ? "
         Dim cmd As System.Data.Odbc.OdbcCommand
         Dim dr As System.Data.Odbc.OdbcDataReader
         cmd = New System.Data.Odbc.OdbcCommand(commandstring, class_ConexionODBC.CONN)
+        cmd.Parameters.Add(New System.Data.Odbc.OdbcParameter("usu_nombre", vclass_login.NombreUsuario))
         dr = cmd.ExecuteReader
 
         Dim loret As Boolean = False

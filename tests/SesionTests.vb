@@ -59,6 +59,10 @@ Public Class SesionTests
             pass.tpas3.Text = "dos"
             Responder(Sub() pass.menuGuardar.PerformClick())
             Assert.Equal("dos", CStr(Valor("SELECT usu_clave FROM usuarios WHERE usu_nombre = ?", nombre)))
+            pass = LanteVia.My.MyProject.Forms.Usuarios_PASS
+            pass.tpas2.Text = "dos"
+            Assert.True(pass.VerificoDatosUsuario())
+            pass.Dispose()
         Finally
             Ingresar(Usuario, Clave)
         End Try
