@@ -160,12 +160,15 @@ Module mod_declaraciones
 
     ''' <summary>
     ''' Each step below runs only when its marker column or table is missing, so a later run skips
-    ''' work already applied. Every step catches its own errors, shows a message box and returns
-    ''' without rethrowing. A failing step therefore never stops the steps after it, the view
-    ''' rebuild or the version call at the end.
+    ''' work already applied. Every step catches its own errors, shows a message box, marks the
+    ''' upgrade as failed and returns without rethrowing. A failing step therefore never stops the
+    ''' steps after it or the view rebuild, but the version is stamped only when none failed, so the
+    ''' next start tries again.
     ''' </summary>
+    Private vfallo_actualizacion As Boolean
     Private Sub Actualizo_Version_del_Sistema()
         Dim hubo_cambio_tabla = False
+        vfallo_actualizacion = False
 
         ' The ctic_def step places its column AFTER enc_remito, so this check must stay ahead of
         ' the next one.
@@ -406,8 +409,7 @@ Module mod_declaraciones
 
         ' ACTUALIZO SIEMPRE LAS VISTAS
         ACTUALIZO_VISTAS()
-        ' Reached even when earlier steps or the view rebuild failed, since none of them rethrows.
-        LIBRERIAS.Version_UPDATE()
+        If Not vfallo_actualizacion Then LIBRERIAS.Version_UPDATE()
     End Sub
 
 
@@ -494,6 +496,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
                 scc_tran.Rollback()
@@ -531,6 +534,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
@@ -562,6 +566,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -579,6 +584,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -596,6 +602,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -613,6 +620,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -630,6 +638,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -655,6 +664,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -674,6 +684,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -695,6 +706,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -713,6 +725,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -735,6 +748,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -759,6 +773,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -777,6 +792,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -794,6 +810,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -821,6 +838,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -837,6 +855,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE productos_temp ADD COLUMN prod_prov VARCHAR(50), ADD COLUMN prod_color VARCHAR(50), ADD COLUMN prod_temporada VARCHAR(50)  ;"
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -866,6 +885,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE caja ADD COLUMN negocio   VARCHAR(100) NOT NULL DEFAULT '' COMMENT 'Negocio al cual pertenece la venta actual'; "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -887,6 +907,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "INSERT INTO negocios (descrip) VALUES ('Sin Especificar');"
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -908,6 +929,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -924,6 +946,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE conf_sistema ADD COLUMN proc_blq VARCHAR(2) NOT NULL DEFAULT 'NO' COMMENT 'Cuando se ejecuta el proceso, marca bloqueo, para no ejecutar 2 veces', ADD COLUMN cad_ult_act Date NOT NULL DEFAULT '2014-01-01'  COMMENT 'Fecha con ultima actualizacion de Caducados' ;"
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -940,6 +963,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -957,6 +981,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -972,6 +997,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE factura ADD COLUMN devol_stock VARCHAR(2) NOT NULL DEFAULT 'NO' COMMENT 'Hubo devolucion de stock por ultimo cambio de estado' ;"
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -988,6 +1014,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "  ALTER TABLE conf_ventas ADD COLUMN ven_est_def VARCHAR(50) NOT NULL DEFAULT 'Finalizado',ADD COLUMN ven_est_dev VARCHAR(50) NOT NULL DEFAULT 'Nunca', ADD COLUMN ven_dias_cad integer NOT NULL DEFAULT 0 ; "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -1007,6 +1034,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -1023,6 +1051,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "  ALTER TABLE actualizacion_remota ADD COLUMN cat1 VARCHAR(45)  NOT NULL DEFAULT '0',  ADD COLUMN cat2 VARCHAR(45)  NOT NULL DEFAULT '0' , ADD COLUMN cat3 VARCHAR(45)  NOT NULL DEFAULT '0'; "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
 
@@ -1053,6 +1082,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1080,6 +1110,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1107,6 +1138,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1133,6 +1165,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1158,6 +1191,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1184,6 +1218,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1214,6 +1249,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1233,6 +1269,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
         End Try
@@ -1246,6 +1283,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = " CREATE TABLE  actualizacion_remota (prod_id varchar(150) NOT NULL, prod_desc varchar(500) NOT NULL, prod_pre1 double DEFAULT NULL, prod_cant double DEFAULT NULL, tipo_act varchar(45) DEFAULT NULL COMMENT 'INSERT / UPDATE / DELETE',   fecha timestamp NOT NULL DEFAULT CURRENT_TIMESTAMP ON UPDATE CURRENT_TIMESTAMP,   cod_alt varchar(150) DEFAULT NULL,   PRIMARY KEY (prod_id) ) ENGINE=InnoDB DEFAULT CHARSET=latin1 COMMENT='Actualizacion con osCommerce'; "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
         End Try
     End Sub
@@ -1257,6 +1295,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE conf_com ADD COLUMN com_host_db VARCHAR(50) NOT NULL DEFAULT ''  "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Exit Sub
         End Try
@@ -1273,6 +1312,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE conf_sistema ADD COLUMN sys_can_item_fb TINYINT(3) NOT NULL DEFAULT '0' AFTER sys_can_item_fa;  "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Exit Sub
         End Try
@@ -1286,6 +1326,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE factura_cliente ADD COLUMN clie_telefono2 VARCHAR(145) AFTER clie_transport; "
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Exit Sub
         End Try
@@ -1299,6 +1340,7 @@ Module mod_declaraciones
             scc_cmd.CommandText = "ALTER TABLE conf_seguridad ADD COLUMN seg_det_ven TINYINT(1) UNSIGNED DEFAULT 0 AFTER seg_imp_ven, ADD COLUMN seg_det_enc TINYINT(1) UNSIGNED DEFAULT 0 AFTER seg_det_ven, ADD COLUMN seg_det_adm TINYINT(1) UNSIGNED DEFAULT 0 AFTER seg_det_enc;"
             scc_cmd.ExecuteNonQuery()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Exit Sub
         End Try
@@ -1330,6 +1372,7 @@ Module mod_declaraciones
 
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
@@ -1359,6 +1402,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
                 scc_tran.Rollback()
@@ -1401,6 +1445,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
                 scc_tran.Rollback()
@@ -1426,6 +1471,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
             scc_tran.Commit()
         Catch ex As Exception
+            vfallo_actualizacion = True
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
             Try
                 scc_tran.Rollback()
@@ -1444,6 +1490,7 @@ Module mod_declaraciones
             scc_cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 
@@ -1464,6 +1511,7 @@ Module mod_declaraciones
 
 
         Catch ex As Exception
+            vfallo_actualizacion = True
 
             MsgBox("Se produjo el siguiente error: " & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ATENCION")
 

@@ -29,6 +29,11 @@ Public Class BaseDeDatosTests
             Assert.Equal(vsistema_version, LIBRERIAS.Version_Sistema_BD())
             Assert.Equal(3L, CLng(Valor("SELECT count(*) FROM information_schema.views WHERE table_schema = 'scc_fresca' AND table_name IN ('view_destinatarios', 'view_ventas_detalle', 'view_productos')")))
             Assert.Equal(0, mod_declaraciones.VerificoVersion())
+            ' Si la reconstruccion de una vista falla, la version no se marca y el proximo inicio lo intenta otra vez.
+            Valor("UPDATE version SET version = '3.0.1'")
+            Valor("ALTER TABLE factura DROP COLUMN remito_interno")
+            Assert.NotEmpty(Responder(Sub() mod_declaraciones.VerificoVersion()))
+            Assert.Equal("3.0.1", LIBRERIAS.Version_Sistema_BD())
         Finally
             class_ConexionODBC.CONN = principal
             class_ConexionODBC.vdb = base
