@@ -145,7 +145,7 @@ Public Class Pagos_IMPORT_PAGOFACIL
             varchivo = OpenFileDialog1.FileName
 
             'VALIDO EL TAMAÑO DEL ARCHIVO
-            If varchivo.Length > 50 Then
+            If IO.Path.GetFileName(varchivo).Length > 50 Then
                 MsgBox("Error, el archivo seleccionado es incorrecto. " & vbCrLf & vbCrLf & "Verifique el archivo seleccionado.", MsgBoxStyle.Critical, vsistema_nombre)
                 Exit Sub
             End If

@@ -298,8 +298,10 @@ Public Class ClientesTests
         Dim azar As New Random
         Dim terminal = azar.Next(100000, 999999).ToString
         Dim hoy = Format(Today, "yyyyMMdd")
-        ' Cabecera, registro "5" con su linea "6" (codigo de barras con el cliente) y cola "9".
-        Dim archivo = "/tmp/pf_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".txt"
+        ' Cabecera, registro "5" con su linea "6" (codigo de barras con el cliente) y cola "9", en una
+        ' carpeta de nombre largo.
+        Dim carpeta = Directory.CreateDirectory("/tmp/pagos_pagofacil_recibidos_de_la_cobranza_diaria").FullName
+        Dim archivo = Path.Combine(carpeta, "pf_" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".txt")
         File.WriteAllLines(archivo, {
             Linea(1, "1", 2, hoy, 44, "MI COMERCIO"),
             Linea(1, "5", 9, hoy, 17, hoy, 46, "ARS", 49, "0000012345", 59, terminal, 65, hoy, 73, "0930", 77, "0001"),
