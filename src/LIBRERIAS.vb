@@ -1505,7 +1505,7 @@ Module LIBRERIAS
             Dim reader As System.Data.OleDb.OleDbDataReader
 
             'borramos los datos de la tabla
-            cmd.CommandText = "DELETE FROM productos "
+            cmd.CommandText = "DELETE FROM rubros "
             cmd.ExecuteNonQuery()
 
             'abrimos la conexion
