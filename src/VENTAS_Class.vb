@@ -237,11 +237,12 @@ Public Class VENTAS_Class
             venta_cant_items = Convert.ToDouble(dr("fact_items"))
             venta_forma_pago = Convert.ToString(dr("fact_fpago"))
             venta_forma_pago_det = Convert.ToString(dr("fact_fpago_det"))
-            ' Unlike the other overload, the discount and surcharge stay as stored amounts and are
-            ' not turned into percents. After this call, descuentos_porc, intereses_porc and
-            ' total_venta work on amounts.
+            ' As in the other overload, the stored discount and surcharge amounts become percents
+            ' of the subtotal, the form descuentos_porc, intereses_porc and total_venta expect.
             venta_descuentos = Convert.ToDouble(dr("fact_desc"))
+            venta_descuentos = If(venta_subtotal = 0, 0.0, Math.Round(venta_descuentos * 100 / venta_subtotal, 2))
             venta_intereses = Convert.ToDouble(dr("fact_recargo"))
+            venta_intereses = If(venta_subtotal = 0, 0.0, Math.Round(venta_intereses * 100 / venta_subtotal, 2))
             venta_cliente_desc = Convert.ToString(dr("clie_nomyape"))
             venta_cliente_id = Convert.ToDouble(dr("clie_id"))
             venta_entrega_forma = Convert.ToString(dr("fact_envio"))
